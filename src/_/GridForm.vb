@@ -1,0 +1,277 @@
+Imports System.Data.SqlClient
+Imports System.Data.SQLite
+Imports System.Threading
+Imports System.Runtime.InteropServices
+Imports System.Drawing.Text
+
+Namespace 헢
+    <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+    Partial Public Class GridForm
+        Inherits System.Windows.Forms.Form
+
+        Private isDragging As Boolean
+        Private isResizing As Boolean
+        ''' <summary>
+        ''' Fonts created from a PrivateFontCollection stay valid only while the collection is
+        ''' alive. It must not be disposed while any control still uses one of its fonts.
+        ''' </summary>
+        Private customFonts As PrivateFontCollection
+        Private installedFonts As InstalledFontCollection
+        Private dragOffset As Point
+        ''' <summary>
+        ''' Tracked separately because a borderless form has no system maximize button to report the
+        ''' state.
+        ''' </summary>
+        Private isMaximized As Boolean
+        ''' <summary>
+        ''' WM_NCHITTEST is 0x84. If the window procedure answers it with one of the HT codes below,
+        ''' Windows shows the matching resize cursor and resizes the form from that edge, even
+        ''' though the form has no system border.
+        ''' </summary>
+        Private Const WM_NCHITTEST As Int32 = 132
+        ''' <summary>
+        ''' These are the standard Win32 hit-test values. Only the bottom, right and bottom-right
+        ''' edges are declared, so only those edges can act as resize handles.
+        ''' </summary>
+        Private Const HTBOTTOMRIGHT As Int32 = 17
+        Private Const HTBOTTOM As Int32 = 15
+        Private Const HTRIGHT As Int32 = 11
+        ''' <summary>
+        ''' Sending WM_NCLBUTTONDOWN (0xA1) with wParam HT_CAPTION makes Windows treat the press as
+        ''' a click on a real caption, so it moves the borderless form itself, including snapping
+        ''' and multi-monitor handling.
+        ''' </summary>
+        Public Const WM_NCLBUTTONDOWN As Int32 = 161
+        Public Const HT_CAPTION As Int32 = 2
+
+        Private components As System.ComponentModel.IContainer
+        ''' <summary>
+        ''' These WithEvents fields are maintained by the Windows Forms designer. Renaming one by
+        ''' hand breaks every Handles clause that names it.
+        ''' </summary>
+        Friend WithEvents TabControl As TabControl
+        Friend WithEvents tabMessages As TabPage
+        Friend WithEvents gridSMS As DataGridView
+        Friend WithEvents tabAutoReplies As TabPage
+        Friend WithEvents datFrom As DateTimePicker
+        Friend WithEvents Label1 As Label
+        Friend WithEvents timeFrom As DateTimePicker
+        Friend WithEvents btnFilter As Button
+        Friend WithEvents cmbRecipient As ComboBox
+        Friend WithEvents Label4 As Label
+        Friend WithEvents cmbDevice As ComboBox
+        Friend WithEvents Label3 As Label
+        Friend WithEvents Label2 As Label
+        Friend WithEvents timeTo As DateTimePicker
+        Friend WithEvents datTo As DateTimePicker
+        Friend WithEvents numRefresh As NumericUpDown
+        Friend WithEvents chkRefresh As CheckBox
+        Friend WithEvents btnRefresh As Button
+        Friend WithEvents btnSendSheet As Button
+        Friend WithEvents btnSendAddressbook As Button
+        Friend WithEvents Label5 As Label
+        Friend WithEvents btnSendSingle As Button
+        Friend WithEvents cmbStatus As ComboBox
+        Friend WithEvents Label6 As Label
+        Friend WithEvents gridRules As DataGridView
+        Friend WithEvents cmbType As ComboBox
+        Friend WithEvents Label7 As Label
+        Friend WithEvents tabLog As TabPage
+        Friend WithEvents btnExport As Button
+        Friend WithEvents statusLabel As ToolStripStatusLabel
+        Friend WithEvents statusProgress As ToolStripProgressBar
+        Friend WithEvents btnRuleProperties As Button
+        Friend WithEvents btnDeleteRule As Button
+        Friend WithEvents btnNewRule As Button
+        Friend WithEvents MenuBar As MenuStrip
+        Friend WithEvents HelpMenu As ToolStripMenuItem
+        Friend WithEvents TopicsMenu As ToolStripMenuItem
+        Friend WithEvents HelpdeskMenu As ToolStripMenuItem
+        Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+        Friend WithEvents LicenseMenu As ToolStripMenuItem
+        Friend WithEvents AboutMenu As ToolStripMenuItem
+        ''' <summary>
+        ''' A NotifyIcon that is not hidden or disposed at exit stays in the tray until the mouse
+        ''' passes over it.
+        ''' </summary>
+        Friend WithEvents NotifyIcon As NotifyIcon
+        Friend WithEvents cmbSender As ComboBox
+        Friend WithEvents Label8 As Label
+        Friend WithEvents menuGridSMS As ContextMenuStrip
+        Friend WithEvents menuDelete As ToolStripMenuItem
+        Friend WithEvents menuSendAgain As ToolStripMenuItem
+        Friend WithEvents menuProperties As ToolStripMenuItem
+        Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+        Friend WithEvents btnReset As Button
+        ''' <summary>
+        ''' DoWork runs off the UI thread. Grids and labels may be touched only from ProgressChanged
+        ''' or RunWorkerCompleted, or through Invoke.
+        ''' </summary>
+        Friend WithEvents WorkerSMS As System.ComponentModel.BackgroundWorker
+        Friend WithEvents TimerSMS As Timer
+        Friend WithEvents txtLog As TextBox
+        Friend WithEvents btnGetLog As Button
+        Friend WithEvents menuReply As ToolStripMenuItem
+        Friend WithEvents Column1 As DataGridViewTextBoxColumn
+        Friend WithEvents colRuleName As DataGridViewTextBoxColumn
+        Friend WithEvents colPriority As DataGridViewTextBoxColumn
+        Friend WithEvents colFlag As DataGridViewTextBoxColumn
+        Friend WithEvents colConditions As DataGridViewTextBoxColumn
+        Friend WithEvents colResponse As DataGridViewTextBoxColumn
+        Friend WithEvents colActive As DataGridViewTextBoxColumn
+        Friend WithEvents Panel1 As Panel
+        Friend WithEvents PictureBox1 As PictureBox
+        Friend WithEvents LabelCaption2 As Label
+        Friend WithEvents LabelCaption1 As Label
+        Friend WithEvents NarzędziaToolStripMenuItem As ToolStripMenuItem
+        Friend WithEvents ZmianaPINuToolStripMenuItem As ToolStripMenuItem
+        Friend WithEvents KonfiguracjaNumeruKartySIMToolStripMenuItem As ToolStripMenuItem
+        Friend WithEvents KopiaZapasowaToolStripMenuItem As ToolStripMenuItem
+        Friend WithEvents SprawdźAktualizacjeToolStripMenuItem As ToolStripMenuItem
+        Friend WithEvents UpdateCheck As Timer
+        ''' <summary>
+        ''' The same threading rule applies here as to WorkerSMS: no direct control access inside
+        ''' DoWork.
+        ''' </summary>
+        Friend WithEvents UpdateCheckWorker As System.ComponentModel.BackgroundWorker
+        ''' <summary>
+        ''' These columns are named in Polish, and any code that looks up cells by column name must
+        ''' use these exact names.
+        ''' </summary>
+        Friend WithEvents Kierunek As DataGridViewTextBoxColumn
+        Friend WithEvents Id As DataGridViewTextBoxColumn
+        Friend WithEvents Typ As DataGridViewTextBoxColumn
+        Friend WithEvents Data As DataGridViewTextBoxColumn
+        Friend WithEvents Urządzenie As DataGridViewTextBoxColumn
+        Friend WithEvents Nadawca As DataGridViewTextBoxColumn
+        Friend WithEvents Adresat As DataGridViewTextBoxColumn
+        Friend WithEvents Treść As DataGridViewTextBoxColumn
+        Friend WithEvents KodStatusu As DataGridViewTextBoxColumn
+        Friend WithEvents Status As DataGridViewTextBoxColumn
+        Friend WithEvents cmbTask As ComboBox
+        Friend WithEvents Label20 As Label
+        Friend WithEvents tabTasks As TabPage
+        Friend WithEvents tabPhonebook As TabPage
+        Friend WithEvents dgTasks As DataGridView
+        Friend WithEvents dgvPhonebookEntries As DataGridView
+        Friend WithEvents StatusBar As CustomStatusBar
+        Friend WithEvents ButtonMaximize As Button
+        Friend WithEvents ButtonMinimize As Button
+        Friend WithEvents ButtonClose As Button
+        Friend WithEvents PictureBox2 As PictureBox
+        Friend WithEvents imgTabs As ImageList
+        Friend WithEvents Panel3 As Panel
+        Friend WithEvents Panel2 As Panel
+        Friend WithEvents btnPhonebookSaveFile As Button
+        Friend WithEvents btnPhonebookLoadFile As Button
+        Friend WithEvents btnPhonebookRemoveContact As Button
+        Friend WithEvents btnPhonebookNewContact As Button
+        Friend WithEvents btnPhonegroupRemove As Button
+        Friend WithEvents btnPhonegroupNew As Button
+        Friend WithEvents lvPhonebookGroups As TreeView
+        Friend WithEvents colPhonebookId As DataGridViewTextBoxColumn
+        Friend WithEvents colPhonebookName As DataGridViewTextBoxColumn
+        Friend WithEvents colPhonebookNumber As DataGridViewTextBoxColumn
+        Friend WithEvents colPhonebookComment As DataGridViewTextBoxColumn
+        Friend WithEvents colP1 As DataGridViewTextBoxColumn
+        Friend WithEvents colP2 As DataGridViewTextBoxColumn
+        Friend WithEvents colP3 As DataGridViewTextBoxColumn
+        Friend WithEvents imgButtons As ImageList
+        Friend WithEvents ToolTip As ToolTip
+        Friend WithEvents btnPhonebookSearch As Button
+        Friend WithEvents btnPhonegroupSend As Button
+        Friend WithEvents btnPhonebookSend As Button
+        Friend WithEvents btnRecipientPhonebook As Button
+        Friend WithEvents btnSenderPhonebook As Button
+        Friend WithEvents menuAddToPhonebook As ToolStripMenuItem
+        Friend WithEvents Panel4 As Panel
+        Friend WithEvents btnPropertiesTask As Button
+        Friend WithEvents btnDeleteTask As Button
+        Friend WithEvents btnRefreshTasks As Button
+        Friend WithEvents DataGridViewTextBoxColumn1 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn2 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn3 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn4 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn5 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn6 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn7 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn8 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn9 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn10 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn11 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn12 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn13 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn14 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewProgressBarColumn1 As DataGridViewProgressBarColumn
+        Friend WithEvents DataGridViewTextBoxColumn15 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn16 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn17 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn18 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn19 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn20 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn21 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn22 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn23 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn24 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn25 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn26 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn27 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn28 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn29 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn30 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn31 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn32 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn33 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn34 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn35 As DataGridViewTextBoxColumn
+        Friend WithEvents DataGridViewTextBoxColumn36 As DataGridViewTextBoxColumn
+        Friend WithEvents menuGridTasks As ContextMenuStrip
+        Friend WithEvents menuTasksProperties As ToolStripMenuItem
+        Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+        Friend WithEvents menuTasksRemove As ToolStripMenuItem
+        Friend WithEvents menuTasksHold As ToolStripMenuItem
+        Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+        Friend WithEvents menuTasksRefresh As ToolStripMenuItem
+        Friend WithEvents menuTasksRun As ToolStripMenuItem
+        Friend WithEvents menuTasksMessages As ToolStripMenuItem
+        Friend WithEvents colTaskId As DataGridViewTextBoxColumn
+        Friend WithEvents colTaskName As DataGridViewTextBoxColumn
+        Friend WithEvents colTaskCountAll As DataGridViewTextBoxColumn
+        Friend WithEvents colTaskCountStat As DataGridViewTextBoxColumn
+        Friend WithEvents colTaskProgress As DataGridViewProgressBarColumn
+        Friend WithEvents colPercentage As DataGridViewTextBoxColumn
+        Friend WithEvents colTaskCreated As DataGridViewTextBoxColumn
+        Friend WithEvents colTaskFinished As DataGridViewTextBoxColumn
+        Friend WithEvents colTaskStatus As DataGridViewTextBoxColumn
+        Friend WithEvents colStatusDescription As DataGridViewTextBoxColumn
+        Friend WithEvents SettingsMenu As ToolStripMenuItem
+        Friend WithEvents menuSettingsGeneral As ToolStripMenuItem
+        Friend WithEvents menuSettingsDevices As ToolStripMenuItem
+
+        Private Declare Function BringWindowToTop Lib "user32" Alias "BringWindowToTop" (ByVal hWnd As IntPtr) As IntPtr
+
+        ''' <summary>
+        ''' wParam and lParam are declared Integer. That is enough for the message and hit-test
+        ''' codes above, but any value wider than 32 bits cannot be passed through this declaration.
+        ''' </summary>
+        <DllImport("User32", EntryPoint:="SendMessage")>
+        Private Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal hMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+        End Function
+
+        ''' <summary>
+        ''' Call this before sending WM_NCLBUTTONDOWN. While a control holds the mouse capture after
+        ''' a button press, Windows does not start its own move loop, so dragging the custom title
+        ''' bar would do nothing.
+        ''' </summary>
+        <DllImport("User32", EntryPoint:="ReleaseCapture")>
+        Private Shared Function ReleaseCapture() As Boolean
+        End Function
+
+        ''' <summary>
+        ''' Declare Auto marshals the string as Unicode on Windows, so captions containing Polish
+        ''' characters reach the window unchanged.
+        ''' </summary>
+        Private Declare Auto Function SetWindowText Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal text As String) As Boolean
+
+    End Class
+End Namespace

@@ -1,0 +1,236 @@
+Namespace 헢
+Public Class ModemSettingsForm
+
+    Public 수정모드 As Boolean = False
+
+    Private Sub ModemSettingsForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        On Error Resume Next
+        Me.cmbPort.Items.Clear()
+
+        Dim stringComPortsList() As String = System.IO.Ports.SerialPort.GetPortNames()
+
+        ' Port names are sorted by the number after "COM", so COM10 follows COM9, not COM1. If a
+        ' name has no number, Convert throws, On Error Resume Next skips this statement, and the
+        ' list stays unbound.
+        Me.cmbPort.DataSource = stringComPortsList.OrderBy(Function(string1) Convert.ToInt32((string1.Replace("COM", String.Empty)))).ToList()
+
+        ' Binding the data source replaces the shown text, so text set before Load is kept here
+        ' and restored below.
+        Dim txtSEQ As String = Me.cmbSMSCenter.Text
+
+        Me.cmbSMSCenter.Items.Clear()
+
+        Me.cmbSMSCenter.DataSource = New BindingSource(모뎀설정.SMSCenterList, Nothing)
+        Me.cmbSMSCenter.DisplayMember = "Key"
+        Me.cmbSMSCenter.ValueMember = "Value"
+
+        If txtSEQ IsNot Nothing Then
+            Me.cmbSMSCenter.Text = txtSEQ
+        End If
+
+
+        If (수정모드 = True) Then
+            Me.btnSave.Text = "수정"
+        End If
+    End Sub
+
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        Me.DialogResult = DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+
+        If (Me.txtName.Text Is "") Then
+            MsgBox("장비 이름을 입력해주세요", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+
+        ' A duplicate name is refused only when adding. In edit mode the entry is overwritten, or
+        ' added if the name is not there yet.
+        If (모뎀설정.SMS_CLS_Settings.ContainsKey(Me.txtName.Text) And 수정모드 = False) Then
+            MsgBox("이미 동일한 장비 이름이 등록 되어있습니다.", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+
+        If (Me.cmbPort.Text Is "") Then
+            MsgBox("포트를 배정해주세요", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+
+
+        '------------------------------------- 
+        Dim arrData As New Dictionary(Of String, String)
+        arrData.Add("포트", Me.cmbPort.Text)
+        arrData.Add("PIN", Me.txtPIN.Text)
+        arrData.Add("통신방법", Me.cmbStorage.Text)
+        ' An index of 0 or -1 (nothing picked) saves the typed text. Any later entry saves its
+        ' bound Value instead of the shown Key.
+        arrData.Add("SMSCenter", CStr(If(Me.cmbSMSCenter.SelectedIndex <= 0, Me.cmbSMSCenter.Text, Me.cmbSMSCenter.SelectedValue)))
+
+        If (수정모드 = True AndAlso 모뎀설정.SMS_CLS_Settings.ContainsKey(Me.txtName.Text)) Then
+            모뎀설정.SMS_CLS_Settings(Me.txtName.Text) = arrData
+        Else
+            모뎀설정.SMS_CLS_Settings.Add(Me.txtName.Text, arrData)
+        End If
+
+        모뎀설정.설정파일_쓰기()
+        모뎀설정.DeviceList(Me.cmbPort.Text) = True
+
+        Me.DialogResult = DialogResult.OK
+        Me.Close()
+
+    End Sub
+
+    Public Sub btnDiscover_Click(sender As Object, e As EventArgs) Handles btnDiscover.Click
+
+        If (Me.cmbPort.Text.Trim <> "") Then
+
+            Me.lblManufacturerText.Text = ""
+            Me.lblCSQText.Text = ""
+            Me.lblIMEIText.Text = ""
+            Me.lblModelText.Text = ""
+            Me.lblNumberText.Text = ""
+            Me.lblPINText.Text = ""
+            Me.lblSMSCenterText.Text = ""
+            Me.lblSNtext.Text = ""
+            Me.lblCSQText.Text = ""
+
+            Try
+
+                Me.Cursor = Cursors.WaitCursor
+
+                Dim testing_modem As New 모뎀(Me.cmbPort.Text, Me.txtPIN.Text, CStr(If(Me.cmbSMSCenter.SelectedIndex <= 0, Me.cmbSMSCenter.Text, Me.cmbSMSCenter.SelectedValue)), 0, Nothing)
+                testing_modem.측정기.Open()
+
+                If (testing_modem.제조사확인()) Then
+
+                    Me.lblManufacturerText.Text = testing_modem.측정기델명칭
+                    Me.lblIMEIText.Text = testing_modem.측정기모델시리얼
+                    Me.lblModelText.Text = testing_modem.통신사명
+                    Me.lblNumberText.Text = If(testing_modem.SningalLv IsNot "", testing_modem.SningalLv, "확인 불가")
+
+                    Me.lblPINText.Text = If(testing_modem.CARD_Status, "연결", "연결 끊어짐")
+                    Me.lblSMSCenterText.Text = If(testing_modem.SMS_CENTER IsNot "", testing_modem.SMS_CENTER, "확인 불가")
+                    Me.lblSNtext.Text = testing_modem.전화번호
+
+                    Dim 시그널레벨 As Int32
+                    Int32.TryParse(testing_modem.SignalQuality, 시그널레벨)
+                    ' Input that is not a number parses to 0 and gets the same message as 99.
+                    ' Values of 1, 31 or above 31 match no range, so the label stays blank from
+                    ' the clearing above.
+                    If (시그널레벨 = 99 Or 시그널레벨 = 0) Then
+                        Me.lblCSQText.Text = "시그널 측정 할 수 없습니다"
+                    End If
+
+                    If (시그널레벨 >= 2 And 시그널레벨 <= 9) Then
+                        Me.lblCSQText.Text = "시그널 설립 수준이 불량입니다"
+                    End If
+
+                    If (시그널레벨 >= 10 And 시그널레벨 <= 14) Then
+                        Me.lblCSQText.Text = "시그널 설립 수준이 양호합니다"
+                    End If
+
+                    If (시그널레벨 >= 15 And 시그널레벨 <= 19) Then
+                        Me.lblCSQText.Text = "시그널 설립 수준이 보통입니다"
+                    End If
+
+                    If (시그널레벨 >= 20 And 시그널레벨 <= 30) Then
+                        Me.lblCSQText.Text = "시그널 설립 수준이 우수합니다"
+                    End If
+
+                Else
+
+                    MsgBox("모뎀 상태를 확인 하세요.", MsgBoxStyle.Critical)
+
+                End If
+
+                testing_modem.측정기.Close()
+
+            Catch ex As Exception
+                MsgBox("모뎀 상태를 확인 하세요.", MsgBoxStyle.Critical)
+            End Try
+
+            Me.Cursor = Cursors.Default
+
+        End If
+
+
+    End Sub
+
+    Private Sub btnTest_Click(sender As Object, e As EventArgs) Handles btnTest.Click
+
+
+        If (Me.cmbPort.Text Is "") Then
+            MsgBox("포트를 배정해주세요", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+
+        Me.Cursor = Cursors.WaitCursor
+
+        Try
+
+            ' In edit mode the test uses the registered entry under this name instead of a new
+            ' probe.
+            If (수정모드 = True) Then
+
+                모뎀관리.DeviceList_FORM(Me.txtName.Text).헟()
+
+            Else
+
+                Dim tmp As New ProbeWorker()
+                tmp.comport = Me.cmbPort.Text
+                tmp.pin = Me.txtPIN.Text
+                tmp.SMS_CENTER = CStr(If(Me.cmbSMSCenter.SelectedIndex <= 0, Me.cmbSMSCenter.Text, Me.cmbSMSCenter.SelectedValue))
+                Dim th As New Threading.Thread(AddressOf tmp.RunProbe)
+
+                th.Start()
+                ' The probe thread gets 4 seconds while the UI thread blocks. If it still reports
+                ' Running after that, it is aborted and reported as a failure. A thread that has
+                ' already ended shows no message.
+                System.Threading.Thread.Sleep(4000)
+
+                If (th.ThreadState = Threading.ThreadState.Running) Then
+                    '스레드 루틴 체크 
+                    th.Abort()
+                    MsgBox("모뎀 접근에 실패 하였습니다.", MsgBoxStyle.Critical)
+                End If
+
+            End If
+
+        Catch ex As Exception
+            MsgBox("모뎀 접근에 실패 하였습니다.", MsgBoxStyle.Critical)
+        End Try
+
+        Me.Cursor = Cursors.Default
+    End Sub
+
+
+    ''' <summary>
+    ''' All fields must be set before the thread starts. RunProbe touches no form controls.
+    ''' </summary>
+    Friend NotInheritable Class ProbeWorker
+
+        Public comport As String
+        Public pin As String
+        Public SMS_CENTER As String
+
+        Friend Sub RunProbe()
+
+            Dim testing_modem As New 모뎀(Me.comport, Me.pin, Me.SMS_CENTER, 0, Nothing)
+
+            ' 500 ms read and write timeouts let a silent modem fail well inside the 4-second
+            ' window given by btnTest_Click.
+            testing_modem.측정기.ReadTimeout = 500
+            testing_modem.측정기.WriteTimeout = 500
+
+            testing_modem.측정기.Open()
+            testing_modem.사용승인()
+            testing_modem.측정기.Close()
+            testing_modem.Dispose()
+
+        End Sub
+    End Class
+
+End Class
+End Namespace

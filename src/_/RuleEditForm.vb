@@ -1,0 +1,107 @@
+Namespace 헢
+    Public Class RuleEditForm
+
+        ''' <summary>
+        ''' The caller sets IsEdit and EditId before showing the form.
+        ''' </summary>
+        Public IsEdit As Boolean = False
+        Public EditId As Integer = 0
+        Public SelectedConditionDevice As String = ""
+        Public SelectedFlags As String = ""
+        Public SelectedSmsDevice As String = ""
+
+        Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+            Me.Close()
+        End Sub
+
+        Private Sub RuleEditForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+            ' Any failing line here is skipped and loading carries on. With no devices in 단말상태,
+            ' setting SelectedIndex to 0 fails and is skipped.
+            On Error Resume Next
+            If IsEdit Then
+                Me.txtName.Enabled = False
+            End If
+            Dim dev As KeyValuePair(Of String, Dictionary(Of String, String))
+            Me.cmbSmsDevice.Items.Clear()
+            Me.cmbConditionDevice.Items.Clear()
+            For Each dev In 단말상태
+                Me.cmbSmsDevice.Items.Add(dev.Key)
+                Me.cmbConditionDevice.Items.Add(dev.Key)
+            Next
+            Me.cmbSmsDevice.SelectedIndex = 0
+            ' The flag list is bound before SelectedValue is set further down, because
+            ' SelectedValue is matched through ValueMember.
+            Me.cmbFlags.DataSource = New BindingSource(이벤트액션정보.플래그목록(), Nothing)
+            Me.cmbFlags.DisplayMember = "헝혧"
+            Me.cmbFlags.ValueMember = "헝헌"
+            Me.cmbConditionDevice.Text = SelectedConditionDevice
+            Me.cmbFlags.SelectedValue = SelectedFlags
+            Me.cmbSmsDevice.Text = SelectedSmsDevice
+        End Sub
+
+        Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+            ' A name is required only when adding; in edit mode the name box is disabled at load.
+            If IsEdit = False And (Me.txtName.Text.Length = 0 Or Me.txtName.Text.Trim = "") Then
+                MsgBox("이벤트명을 입력하시기 바랍니다", MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
+            ' This compares the whole DateTime values, date part included, not only the hour and
+            ' minute shown.
+            If Me.dtaConditionTimeTo.Value.ToBinary < Me.dtaConditionTimeFrom.Value.ToBinary Then
+                MsgBox("날자오류를 확인하시기 바랍니다", MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
+            If Me.dtaConditionDateTo.Value.ToBinary < Me.dtaCondidionDateFrom.Value.ToBinary Then
+                MsgBox("시간오류를 확인하시기 바랍니다", MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
+
+            Dim sms As 이벤트액션정보 = New 이벤트액션정보
+            sms.EventName = Me.txtName.Text.Trim
+            ' The priority box is editable, so text that is not a number makes CInt throw here.
+            sms.Priority = CInt(Me.cmbPriority.Text)
+            sms.Flags = CStr(Me.cmbFlags.SelectedValue)
+            sms.Active = Me.chkActive.Checked
+            sms.UseConditionContent = Me.chkConditionContent.Checked
+            sms.UseConditionDate = Me.chkConditionDate.Checked
+            sms.UseConditionDevice = Me.chkConditionDevice.Checked
+            sms.UseConditionHours = Me.chkConditionHours.Checked
+            sms.UseConditionSender = Me.chkConditionSender.Checked
+            sms.UseActionCmd = Me.chkActionCMD.Checked
+            sms.UseActionEmail = Me.chkActionEmail.Checked
+            sms.UseActionResponse = Me.chkActionResponse.Checked
+            sms.UseActionSms = Me.chkActionSMS.Checked
+            sms.UseActionUrl = Me.chkActionURL.Checked
+            sms.ConditionDateFrom = Me.dtaCondidionDateFrom.Value
+            sms.ConditionDateTo = Me.dtaConditionDateTo.Value
+            sms.ConditionTimeFrom = Me.dtaConditionTimeFrom.Value
+            sms.ConditionTimeTo = Me.dtaConditionTimeTo.Value
+            sms.ConditionSender = Me.txtConditionSender.Text
+            sms.ConditionDevice = Me.cmbConditionDevice.Text
+            sms.ConditionContent = Me.txtConditionContent.Text
+            sms.ResponseContent = Me.txtResponseContent.Text
+            sms.SmsContent = Me.txtSmsContent.Text
+            sms.SmsDevice = Me.cmbSmsDevice.Text
+            sms.SmsRecipient = Me.txtSmsRecipient.Text
+            sms.EmailContent = Me.txtEmailContent.Text
+            sms.EmailRecipient = Me.txtEmailRecipient.Text
+            sms.EmailSubject = Me.txtEmailSubject.Text
+            sms.Url = Me.txtURL.Text
+            sms.Command = Me.txtCMD.Text
+            ' If the insert fails, the form stays open and the entered values are kept.
+            If IsEdit = False Then
+                If sms.Insert() = False Then
+                    MsgBox("이벤트 추가에 실패하였습니다", MsgBoxStyle.Exclamation)
+                    Exit Sub
+                End If
+            Else
+                sms.Update(EditId)
+            End If
+            Me.Close()
+        End Sub
+
+        Private Sub chkActive_CheckedChanged(sender As Object, e As EventArgs) Handles chkActive.CheckedChanged
+
+        End Sub
+    End Class
+End Namespace

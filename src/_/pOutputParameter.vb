@@ -1,0 +1,11 @@
+Namespace 헢
+
+Public Class pOutputParameter
+    Public ReturnValue As Integer
+    ''' <summary>
+    ''' Each instance starts with its own empty row list, never Nothing.
+    ''' </summary>
+    Public Rows As Object = New List(Of Dictionary(Of String, Object))
+End Class
+
+End Namespace

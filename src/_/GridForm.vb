@@ -108,7 +108,7 @@ Namespace 헢
         ''' or RunWorkerCompleted, or through Invoke.
         ''' </summary>
         Friend WithEvents WorkerSMS As System.ComponentModel.BackgroundWorker
-        Friend WithEvents TimerSMS As Timer
+        Friend WithEvents TimerSMS As System.Windows.Forms.Timer
         Friend WithEvents txtLog As TextBox
         Friend WithEvents btnGetLog As Button
         Friend WithEvents menuReply As ToolStripMenuItem
@@ -128,7 +128,7 @@ Namespace 헢
         Friend WithEvents KonfiguracjaNumeruKartySIMToolStripMenuItem As ToolStripMenuItem
         Friend WithEvents KopiaZapasowaToolStripMenuItem As ToolStripMenuItem
         Friend WithEvents SprawdźAktualizacjeToolStripMenuItem As ToolStripMenuItem
-        Friend WithEvents UpdateCheck As Timer
+        Friend WithEvents UpdateCheck As System.Windows.Forms.Timer
         ''' <summary>
         ''' The same threading rule applies here as to WorkerSMS: no direct control access inside
         ''' DoWork.
@@ -154,7 +154,7 @@ Namespace 헢
         Friend WithEvents tabPhonebook As TabPage
         Friend WithEvents dgTasks As DataGridView
         Friend WithEvents dgvPhonebookEntries As DataGridView
-        Friend WithEvents StatusBar As CustomStatusBar
+        Friend WithEvents StatusBar As TransparentStatusStrip
         Friend WithEvents ButtonMaximize As Button
         Friend WithEvents ButtonMinimize As Button
         Friend WithEvents ButtonClose As Button
@@ -272,6 +272,43 @@ Namespace 헢
         ''' characters reach the window unchanged.
         ''' </summary>
         Private Declare Auto Function SetWindowText Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal text As String) As Boolean
+
+        Private Sub GridForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+            LabelCaption2.Text = App.ResourceStrings.AppInfo_Version_Label & VersionInfo.GetVersion()
+        End Sub
+
+        Private Sub ButtonMinimize_Click(sender As Object, e As EventArgs) Handles ButtonMinimize.Click
+            WindowState = FormWindowState.Minimized
+        End Sub
+
+        Private Sub ButtonMaximize_Click(sender As Object, e As EventArgs) Handles ButtonMaximize.Click
+            isMaximized = Not isMaximized
+            WindowState = If(isMaximized, FormWindowState.Maximized, FormWindowState.Normal)
+        End Sub
+
+        Private Sub ButtonClose_Click(sender As Object, e As EventArgs) Handles ButtonClose.Click
+            Close()
+        End Sub
+
+        Private Sub TitleBar_MouseDown(sender As Object, e As MouseEventArgs) Handles Panel1.MouseDown, LabelCaption1.MouseDown, LabelCaption2.MouseDown
+            If e.Button <> MouseButtons.Left OrElse isMaximized Then Return
+            isDragging = True
+            dragOffset = New Point(MousePosition.X - Left, MousePosition.Y - Top)
+        End Sub
+
+        Private Sub TitleBar_MouseMove(sender As Object, e As MouseEventArgs) Handles Panel1.MouseMove, LabelCaption1.MouseMove, LabelCaption2.MouseMove
+            If isDragging Then Location = New Point(MousePosition.X - dragOffset.X, MousePosition.Y - dragOffset.Y)
+        End Sub
+
+        Private Sub TitleBar_MouseUp(sender As Object, e As MouseEventArgs) Handles Panel1.MouseUp, LabelCaption1.MouseUp, LabelCaption2.MouseUp
+            isDragging = False
+        End Sub
+
+        Private Sub AboutMenu_Click(sender As Object, e As EventArgs) Handles AboutMenu.Click
+            Using about As New AppInfo
+                about.ShowDialog(Me)
+            End Using
+        End Sub
 
     End Class
 End Namespace

@@ -26,5 +26,16 @@ Namespace App
         Public Shared ReadOnly Property AppInfo_OK As String = "Button1"
         Public Shared ReadOnly Property AppInfo_Icon_1 As String = "$this.Icon"
         Public Shared ReadOnly Property XtraMessageBoxForm_buttonOK_Text_48 As String = "OK"
+
+        ' Files and settings keys
+        Public Shared ReadOnly Property DeviceFileName As String = "Devices.xml"
+        Public Shared ReadOnly Property HttpIpKey As String = "APISERVER_IP"
+        Public Shared ReadOnly Property HttpPortKey As String = "APISERVER_PORT"
+        Public Shared ReadOnly Property HttpAuthCodeKey As String = "API_KEY"
+        Public Shared ReadOnly Property WhiteListKey As String = "API_PERMIT_IP"
+
+        ' E-mail check (PriteTo.EmailValidator): the domain part after @, and the whole address
+        Public Shared ReadOnly Property DomainPattern As String = "(@)(.+)$"
+        Public Shared ReadOnly Property EmailPattern As String = "^[^@\s]+@[^@\s]+\.[^@\s]+$"
     End Class
 End Namespace

@@ -304,6 +304,18 @@ Namespace 헢
             isDragging = False
         End Sub
 
+        Private Sub KopiaZapasowaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KopiaZapasowaToolStripMenuItem.Click
+            Using backup As New SaveRestoreForm
+                backup.ShowDialog(Me)
+            End Using
+        End Sub
+
+        Private Sub btnGetLog_Click(sender As Object, e As EventArgs) Handles btnGetLog.Click
+            txtLog.Text = If(IO.File.Exists(Common.LogFile), IO.File.ReadAllText(Common.LogFile), "")
+            txtLog.SelectionStart = txtLog.TextLength
+            txtLog.ScrollToCaret()
+        End Sub
+
         Private Sub AboutMenu_Click(sender As Object, e As EventArgs) Handles AboutMenu.Click
             Using about As New AppInfo
                 about.ShowDialog(Me)

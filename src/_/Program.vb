@@ -7,6 +7,8 @@ Namespace 헢
         Public Sub Main()
             Application.EnableVisualStyles()
             Application.SetCompatibleTextRenderingDefault(False)
+            ApplyPendingRestore()
+            Common.LoadSettings()
             SplashScreen.Show()
             Dim mainForm As New GridForm
             AddHandler mainForm.Shown, Sub() SplashScreen.Close()

@@ -1,0 +1,86 @@
+Imports System.IO
+Imports System.Text.RegularExpressions
+
+Namespace Common
+    ''' <summary>
+    ''' The program's data folder, its one log (Logs.txt) and its one settings file, and the phone
+    ''' number rules. Common.WriteLog, Util.RecordLog and the other log names all write here.
+    ''' </summary>
+    Public Module Util
+        ''' <summary>The live data folder, ending in a separator.</summary>
+        Public DataFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "SMS Gateway") & Path.DirectorySeparatorChar
+
+        Private ReadOnly logLock As New Object
+        Private ReadOnly settings As New Dictionary(Of String, String)
+
+        Public ReadOnly Property LogFile As String
+            Get
+                Return DataFolder & "Logs.txt"
+            End Get
+        End Property
+
+        Public Sub WriteLog(text As String)
+            SyncLock logLock
+                Directory.CreateDirectory(DataFolder)
+                File.AppendAllText(LogFile, Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & text & Environment.NewLine)
+            End SyncLock
+        End Sub
+
+        Public Sub RecordLog(text As String)
+            WriteLog(text)
+        End Sub
+
+        ''' <summary>Reads the settings file; a missing file leaves every setting unset.</summary>
+        Public Sub LoadSettings()
+            SyncLock settings
+                settings.Clear()
+                If Not File.Exists(DataFolder & ProgramSettings) Then Return
+                For Each item In XDocument.Load(DataFolder & ProgramSettings).Root.Elements("Setting")
+                    settings(item.@Key) = item.Value
+                Next
+            End SyncLock
+        End Sub
+
+        Public Sub SaveSettings()
+            SyncLock settings
+                Directory.CreateDirectory(DataFolder)
+                Dim root As New XElement("Settings")
+                For Each item In settings
+                    root.Add(<Setting Key=<%= item.Key %>><%= item.Value %></Setting>)
+                Next
+                root.Save(DataFolder & ProgramSettings)
+            End SyncLock
+        End Sub
+
+        ''' <summary>A stored setting, or Nothing when it was never set.</summary>
+        Public Property Setting(key As String) As Object
+            Get
+                SyncLock settings
+                    Return If(settings.ContainsKey(key), settings(key), Nothing)
+                End SyncLock
+            End Get
+            Set(value As Object)
+                SyncLock settings
+                    settings(key) = CStr(value)
+                End SyncLock
+            End Set
+        End Property
+
+        ''' <summary>A stored setting as text; an unset one is empty, never Nothing.</summary>
+        Public Function ServerConfig(key As String) As String
+            Return If(CStr(Setting(key)), "")
+        End Function
+
+        ''' <summary>The number without blanks, brackets and dots; dashes stay.</summary>
+        Public Function NormalizeNumber(number As String) As String
+            If number Is Nothing Then Return ""
+            Return Regex.Replace(number, "[\s().]", "")
+        End Function
+
+        ''' <summary>True for 3 to 15 digits, with an optional leading plus.</summary>
+        Public Function IsValidNumber(number As String) As Boolean
+            If number Is Nothing Then Return False
+            Return Regex.IsMatch(NormalizeNumber(number).Replace("-", ""), "^\+?\d{3,15}$")
+        End Function
+    End Module
+End Namespace

@@ -1,0 +1,63 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>Test helpers: a private data folder, form controls by name, clicks and message boxes.</summary>
+Public Module Helpers
+    Private ReadOnly Flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+
+    ''' <summary>Points the program's data folder at a new empty folder, once per test run.</summary>
+    Public Sub UseTestDataFolder()
+        If Common.DataFolder.Contains("gateway-tests") Then Return
+        Dim folder = Path.Combine(Path.GetTempPath(), "gateway-tests-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Common.DataFolder = folder & Path.DirectorySeparatorChar
+    End Sub
+
+    ''' <summary>A control or component of a form, by its field name.</summary>
+    Public Function Ctl(Of T)(owner As Object, name As String) As T
+        Return CType(owner.GetType().GetProperty(name, Flags).GetValue(owner), T)
+    End Function
+
+    ''' <summary>Raises the Click event of a button or menu item, as a user's click does.</summary>
+    Public Sub Click(owner As Object, name As String)
+        Dim target = Ctl(Of Object)(owner, name)
+        target.GetType().GetMethod("OnClick", Flags, Nothing, {GetType(EventArgs)}, Nothing).Invoke(target, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Runs the action and answers every message box it shows; returns the boxes' texts.
+    ''' </summary>
+    Public Function AnswerMessages(action As Action, Optional answer As DialogResult = DialogResult.OK) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim answered As New HashSet(Of Form)
+        Dim done = False
+        Dim watcher As New Thread(
+            Sub()
+                While Not done
+                    Dim forms As List(Of Form)
+                    Try
+                        forms = Application.OpenForms.Cast(Of Form)().ToList()
+                    Catch ex As InvalidOperationException
+                        Continue While
+                    End Try
+                    For Each box In forms.Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso Not answered.Contains(f))
+                        answered.Add(box)
+                        SyncLock texts
+                            texts.Add(CStr(box.GetType().GetField("msgbox_text", Flags).GetValue(box)))
+                        End SyncLock
+                        box.BeginInvoke(New Action(Sub() box.DialogResult = answer))
+                    Next
+                    Thread.Sleep(20)
+                End While
+            End Sub) With {.IsBackground = True}
+        watcher.Start()
+        Try
+            action()
+        Finally
+            done = True
+            watcher.Join()
+        End Try
+        Return texts
+    End Function
+End Module

@@ -137,7 +137,7 @@ Module DeviceManager
         ' The blank entry is always present, so a blank operator code resolves to a blank name.
         Operators.Add(App.ResourceStrings.Blank, App.ResourceStrings.Blank)
 
-        Dim filePath = New Uri(IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().CodeBase)).LocalPath & App.ResourceStrings.OperatorFileName
+        Dim filePath = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location) & App.ResourceStrings.OperatorFileName
         If IO.File.Exists(filePath) Then
             Using reader As Xml.XmlReader = Xml.XmlReader.Create(filePath)
                 While reader.Read
@@ -179,6 +179,9 @@ Module DeviceManager
                         info.Add(App.ResourceStrings.SerialKey, App.ResourceStrings.Blank)
                         info.Add(App.ResourceStrings.OperatorKey, App.ResourceStrings.Blank)
                         info.Add(App.ResourceStrings.OptionKey, App.ResourceStrings.Blank)
+                        info.Add(App.ResourceStrings.Key_Pin, App.ResourceStrings.Blank)
+                        info.Add(App.ResourceStrings.Key_SmsCenter, App.ResourceStrings.Blank)
+                        info.Add(App.ResourceStrings.Key_Number, App.ResourceStrings.Blank)
                         info.Add(App.ResourceStrings.StatusKey, 0)
                     End If
                     If info.ContainsKey(reader.Name) Then info(reader.Name) = reader.ReadInnerXml.ToString
@@ -204,18 +207,18 @@ Module DeviceManager
 
     Public Function Refresh()
         For Each entry In Devices
-            Dim device = CType(ModemPool.GetModem(entry.Key), Modem)
+            Dim device = CType(ModemPool.GetModem(entry.Key), GsmModem)
             Dim info = entry.Value
 
             ' Status becomes 1 only when the modem reports both an operator and a registered
             ' network. Otherwise it keeps its current value.
-            If device.ReadInfo Then
-                info(App.ResourceStrings.ManufacturerKey) = device.Manufacturer.ToString
+            If device.ReadDeviceInfo Then
+                info(App.ResourceStrings.ManufacturerKey) = device.Vendor.ToString
                 info(App.ResourceStrings.ModelKey) = device.Model.ToString
                 info(App.ResourceStrings.RevisionKey) = device.Revision.ToString
-                info(App.ResourceStrings.SerialKey) = device.SerialNumber.ToString
-                info(App.ResourceStrings.OperatorKey) = device.OperatorName.ToString
-                If (device.OperatorName.ToString IsNot App.ResourceStrings.UnknownOperator) And (device.NetworkState.ToString IsNot App.ResourceStrings.UnregisteredState) Then
+                info(App.ResourceStrings.SerialKey) = device.Serial.ToString
+                info(App.ResourceStrings.OperatorKey) = CStr(device.Extra)
+                If (CStr(device.Extra) IsNot App.ResourceStrings.UnknownOperator) And (device.Registration.ToString IsNot App.ResourceStrings.UnregisteredState) Then
                     info(App.ResourceStrings.StatusKey) = 1
                 End If
             End If
@@ -244,8 +247,8 @@ Module DeviceManager
             End If
 
             ' Checked last, so a closed port reports 0 even for a locked device.
-            Dim device = CType(ModemPool.GetModem(entry.Key), Modem)
-            If Not device.GetPort.IsOpen Then
+            Dim device = CType(ModemPool.GetModem(entry.Key), GsmModem)
+            If Not device.GSMPort.IsOpen Then
                 entry.Value(App.ResourceStrings.StatusKey) = 0
             End If
         Next
@@ -279,6 +282,10 @@ Module DeviceManager
                 .WriteString(entry.Value(App.ResourceStrings.OptionKey))
                 .WriteEndElement()
 
+                For Each key In {App.ResourceStrings.Key_Pin, App.ResourceStrings.Key_SmsCenter}
+                    If entry.Value.ContainsKey(key) Then .WriteElementString(key, entry.Value(key))
+                Next
+
                 If (entry.Value.ContainsKey(App.ResourceStrings.DescriptionKey)) Then
                     .WriteStartElement(App.ResourceStrings.DescriptionKey)
                     .WriteString(entry.Value(App.ResourceStrings.DescriptionKey))
@@ -297,7 +304,7 @@ Module DeviceManager
 End Module
 
 Public Class ModemPool
-    Private Shared modems As New Dictionary(Of String, Modem)
+    Private Shared modems As New Dictionary(Of String, GsmModem)
     Public Shared Function Contains(key As String)
         If modems.ContainsKey(key) Then
             Return True
@@ -309,12 +316,13 @@ Public Class ModemPool
         If Contains(key) = False Then
             ' The modem is cached even when it fails to connect, marked with status 0. Later calls
             ' return the same instance without retrying.
-            Dim newModem = New Modem(DeviceManager.Devices(key)(App.ResourceStrings.PortKey), DeviceManager.Devices(key)(App.ResourceStrings.BaudRateKey), DeviceManager.Devices(key)(App.ResourceStrings.OptionKey), 0, Nothing)
+            Dim newModem = New GsmModem(DeviceManager.Devices(key)(App.ResourceStrings.PortKey), DeviceManager.Devices(key)(App.ResourceStrings.Key_Pin), DeviceManager.Devices(key)(App.ResourceStrings.Key_SmsCenter), 0, DeviceManager.Devices(key)(App.ResourceStrings.OptionKey))
+            If IsNumeric(DeviceManager.Devices(key)(App.ResourceStrings.BaudRateKey)) Then newModem.GSMPort.BaudRate = CInt(DeviceManager.Devices(key)(App.ResourceStrings.BaudRateKey))
             If Not newModem.Connect(True) Then
                 DeviceManager.Devices(key)(App.ResourceStrings.StatusKey) = 0
             End If
 
-            If (newModem.GetPort.IsOpen = False) Then
+            If (newModem.GSMPort.IsOpen = False) Then
                 DeviceManager.Devices(key)(App.ResourceStrings.StatusKey) = 0
             End If
 

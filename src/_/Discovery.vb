@@ -22,7 +22,7 @@ Public Class Discovery
         ScanThread = New Threading.Thread(Sub()
 
                                               '(비동기 실행) SMS Modem 정보 조회
-                                              WriteLog(ResourceStrings.헽현())
+                                              Common.WriteLog(ResourceStrings.헽현())
 
                                               ' Passing False ignores the user's regional
                                               ' overrides, so vendor title-casing is the same on
@@ -47,19 +47,19 @@ Public Class Discovery
                                                                           Me.txtStatus.Text = ResourceStrings.형헒() + portName
                                                                       End Sub))
 
-                                                                   Dim mdm As Quectel = New Quectel(portName, ResourceStrings.혜(), ResourceStrings.혜(), 500, Nothing)
+                                                                   Dim mdm As GsmModem = New GsmModem(portName, ResourceStrings.혜(), ResourceStrings.혜(), 500, Nothing)
 
                                                                    Try
-                                                                       mdm.Port.Open()
+                                                                       mdm.GSMPort.Open()
 
-                                                                       If mdm.Port.IsOpen Then
+                                                                       If mdm.GSMPort.IsOpen Then
                                                                            ' A port counts as a modem only if the reply to this
                                                                            ' first probe contains the expected text. Otherwise
                                                                            ' it is listed in red without further queries.
-                                                                           If CStr(mdm.SendCommand(ResourceStrings.헵헡() & mdm.CommandTerminator, 5)).Contains(ResourceStrings.햶()) Then
-                                                                               Dim vendor As String = myTI.ToTitleCase(CStr(mdm.GetResponseValue(ResourceStrings.헵혨(), 1, -1, 5)))
-                                                                               Dim product = mdm.GetResponseValue(ResourceStrings.헵혂(), 1, -1, 5)
-                                                                               Dim imei = mdm.GetResponseValue(ResourceStrings.헵혔(), 1, -1, 5)
+                                                                           If CStr(mdm.SendCommand(ResourceStrings.헵헡() & mdm.LineEnd, 5)).Contains(ResourceStrings.햶()) Then
+                                                                               Dim vendor As String = myTI.ToTitleCase(CStr(mdm.QueryValue(ResourceStrings.헵혨(), 1, -1, 5)))
+                                                                               Dim product = mdm.QueryValue(ResourceStrings.헵혂(), 1, -1, 5)
+                                                                               Dim imei = mdm.QueryValue(ResourceStrings.헵혔(), 1, -1, 5)
                                                                                item.SubItems.Add(vendor & ResourceStrings.헊혧() & product & ResourceStrings.형헱() & imei & ResourceStrings.햷())
                                                                            Else
                                                                                ' All three failures (wrong reply, port not open,
@@ -68,7 +68,7 @@ Public Class Discovery
                                                                                item.SubItems.Add(ResourceStrings.형헚())
                                                                            End If
 
-                                                                           mdm.Port.Close()
+                                                                           mdm.GSMPort.Close()
                                                                            mdm.Dispose()
                                                                        Else
                                                                            item.ForeColor = Color.Red
@@ -79,7 +79,7 @@ Public Class Discovery
                                                                        ' The failure path also closes and disposes, so
                                                                        ' every probed port is released whichever branch
                                                                        ' runs.
-                                                                       mdm.Port.Close()
+                                                                       mdm.GSMPort.Close()
                                                                        mdm.Dispose()
                                                                        item.ForeColor = Color.Red
                                                                        item.SubItems.Add(ResourceStrings.형헯())
@@ -101,7 +101,7 @@ Public Class Discovery
                                                     End Sub))
 
 
-                                              WriteLog(ResourceStrings.헽헩())
+                                              Common.WriteLog(ResourceStrings.헽헩())
                                           End Sub)
 
         ScanThread.Start()
@@ -118,7 +118,7 @@ Public Class Discovery
                 ScanThread.Abort()
                 e.Cancel = True
 
-                WriteLog(ResourceStrings.헽혧())
+                Common.WriteLog(ResourceStrings.헽혧())
 
             End If
 

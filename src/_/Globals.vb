@@ -18,7 +18,7 @@ Namespace 헢
         Public ReadOnly ProgramSettings As String = "Settings.xml"
         Public RestoreFile As String
 
-        ''' <summary>Marks a setting that is online (never stored by the settings file).</summary>
+        ''' <summary>A marker object; the settings store never returns it.</summary>
         Public ReadOnly ONLINE As New Object
         Public line_updated As Boolean = False
 
@@ -45,6 +45,18 @@ Namespace 헢
                 Common.WriteLog("Restored " & Path.GetFileName(restored))
             Next
             Directory.Delete(folder, True)
+        End Sub
+
+        ''' <summary>The device store (PriteTo.DeviceManager.Devices).</summary>
+        Public ReadOnly Property DeviceSettings As Dictionary(Of String, Dictionary(Of String, String))
+            Get
+                Return DeviceManager.Devices
+            End Get
+        End Property
+
+        ''' <summary>Runs the action on the control's thread.</summary>
+        Public Sub InvokeControl(control As Control, action As MethodInvoker)
+            If control.InvokeRequired Then control.Invoke(action) Else action()
         End Sub
 
         Public Const TEXT_NOT_VALUE As String = "메일 주소, 아이디, 비밀번호, 포트, 서버를 모두 입력하세요."

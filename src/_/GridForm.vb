@@ -275,6 +275,51 @@ Namespace 헢
 
         Private Sub GridForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
             LabelCaption2.Text = App.ResourceStrings.AppInfo_Version_Label & VersionInfo.GetVersion()
+            FillDevices()
+        End Sub
+
+        Private Sub GridForm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+            NotifyIcon.Visible = False
+            ModemPool.ReleaseAll()
+        End Sub
+
+        ''' <summary>The device filter lists every device of the device store.</summary>
+        Private Sub FillDevices()
+            cmbDevice.Items.Clear()
+            cmbDevice.Items.Add("")
+            cmbDevice.Items.AddRange(DeviceManager.Devices.Keys.ToArray())
+        End Sub
+
+        ''' <summary>Adds a device, or edits the one chosen in the device filter.</summary>
+        Private Sub menuSettingsDevices_Click(sender As Object, e As EventArgs) Handles menuSettingsDevices.Click
+            Using form As New ModemSettingsForm
+                Dim name = cmbDevice.Text
+                If DeviceManager.Devices.ContainsKey(name) Then
+                    Dim info = DeviceManager.Devices(name)
+                    form.수정모드 = True
+                    form.txtName.Text = name
+                    form.txtPIN.Text = info(App.ResourceStrings.Key_Pin)
+                    form.cmbStorage.Text = info(App.ResourceStrings.Key_SmsStorage)
+                    form.cmbSMSCenter.Text = info(App.ResourceStrings.Key_SmsCenter)
+                    AddHandler form.Shown, Sub() form.cmbPort.Text = info(App.ResourceStrings.Key_Port)
+                End If
+                If form.ShowDialog(Me) = DialogResult.OK Then FillDevices()
+            End Using
+        End Sub
+
+        Private Sub ZmianaPINuToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ZmianaPINuToolStripMenuItem.Click
+            Using form As New PIN
+                form.ShowDialog(Me)
+            End Using
+        End Sub
+
+        ''' <summary>Shows the chosen device's properties in a property grid.</summary>
+        Private Sub KonfiguracjaNumeruKartySIMToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KonfiguracjaNumeruKartySIMToolStripMenuItem.Click
+            Using form As New Form With {.Text = "SIM", .Size = New Size(420, 480), .StartPosition = FormStartPosition.CenterParent}
+                form.Controls.Add(New PropertyGrid With {.Dock = DockStyle.Fill, .SelectedObject = New ModemProperties(cmbDevice.Text)})
+                form.ShowDialog(Me)
+                DeviceManager.Save()
+            End Using
         End Sub
 
         Private Sub ButtonMinimize_Click(sender As Object, e As EventArgs) Handles ButtonMinimize.Click

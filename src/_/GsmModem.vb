@@ -27,6 +27,11 @@ Public Class GsmModem
 	Public LineEnd As Char = ControlChars.Cr
 	Public LastPdu As String = ResourceStrings.혜
 	Public LastReference As String = ResourceStrings.혜
+	Public ReadOnly Property SmsCenter As String
+		Get
+			Return serviceCenter
+		End Get
+	End Property
 	Private failureCount As Integer = 0
 	Private savedTimeout As Integer = 0
 	Public ReadOnly Property ErrorCount() As Integer

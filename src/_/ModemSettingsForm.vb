@@ -61,12 +61,12 @@ Public Class ModemSettingsForm
 
         '------------------------------------- 
         Dim arrData As New Dictionary(Of String, String)
-        arrData.Add("포트", Me.cmbPort.Text)
-        arrData.Add("PIN", Me.txtPIN.Text)
-        arrData.Add("통신방법", Me.cmbStorage.Text)
+        arrData.Add(App.ResourceStrings.Key_Port, Me.cmbPort.Text)
+        arrData.Add(App.ResourceStrings.Key_Pin, Me.txtPIN.Text)
+        arrData.Add(App.ResourceStrings.Key_SmsStorage, Me.cmbStorage.Text)
         ' An index of 0 or -1 (nothing picked) saves the typed text. Any later entry saves its
         ' bound Value instead of the shown Key.
-        arrData.Add("SMSCenter", CStr(If(Me.cmbSMSCenter.SelectedIndex <= 0, Me.cmbSMSCenter.Text, Me.cmbSMSCenter.SelectedValue)))
+        arrData.Add(App.ResourceStrings.Key_SmsCenter, CStr(If(Me.cmbSMSCenter.SelectedIndex <= 0, Me.cmbSMSCenter.Text, Me.cmbSMSCenter.SelectedValue)))
 
         If (수정모드 = True AndAlso 모뎀설정.SMS_CLS_Settings.ContainsKey(Me.txtName.Text)) Then
             모뎀설정.SMS_CLS_Settings(Me.txtName.Text) = arrData
@@ -100,22 +100,22 @@ Public Class ModemSettingsForm
 
                 Me.Cursor = Cursors.WaitCursor
 
-                Dim testing_modem As New 모뎀(Me.cmbPort.Text, Me.txtPIN.Text, CStr(If(Me.cmbSMSCenter.SelectedIndex <= 0, Me.cmbSMSCenter.Text, Me.cmbSMSCenter.SelectedValue)), 0, Nothing)
-                testing_modem.측정기.Open()
+                Dim testing_modem As New GsmModem(Me.cmbPort.Text, Me.txtPIN.Text, CStr(If(Me.cmbSMSCenter.SelectedIndex <= 0, Me.cmbSMSCenter.Text, Me.cmbSMSCenter.SelectedValue)), 0, Nothing)
+                testing_modem.GSMPort.Open()
 
-                If (testing_modem.제조사확인()) Then
+                If (testing_modem.ReadDeviceInfo()) Then
 
-                    Me.lblManufacturerText.Text = testing_modem.측정기델명칭
-                    Me.lblIMEIText.Text = testing_modem.측정기모델시리얼
-                    Me.lblModelText.Text = testing_modem.통신사명
-                    Me.lblNumberText.Text = If(testing_modem.SningalLv IsNot "", testing_modem.SningalLv, "확인 불가")
+                    Me.lblManufacturerText.Text = testing_modem.Model
+                    Me.lblIMEIText.Text = testing_modem.Serial
+                    Me.lblModelText.Text = testing_modem.Extra
+                    Me.lblNumberText.Text = If(testing_modem.Quality IsNot "", testing_modem.Quality, "확인 불가")
 
-                    Me.lblPINText.Text = If(testing_modem.CARD_Status, "연결", "연결 끊어짐")
-                    Me.lblSMSCenterText.Text = If(testing_modem.SMS_CENTER IsNot "", testing_modem.SMS_CENTER, "확인 불가")
-                    Me.lblSNtext.Text = testing_modem.전화번호
+                    Me.lblPINText.Text = If(Not testing_modem.PinRequired, "연결", "연결 끊어짐")
+                    Me.lblSMSCenterText.Text = If(testing_modem.SmsCenter IsNot "", testing_modem.SmsCenter, "확인 불가")
+                    Me.lblSNtext.Text = testing_modem.Extra
 
                     Dim 시그널레벨 As Int32
-                    Int32.TryParse(testing_modem.SignalQuality, 시그널레벨)
+                    Int32.TryParse(testing_modem.Quality, 시그널레벨)
                     ' Input that is not a number parses to 0 and gets the same message as 99.
                     ' Values of 1, 31 or above 31 match no range, so the label stays blank from
                     ' the clearing above.
@@ -145,7 +145,7 @@ Public Class ModemSettingsForm
 
                 End If
 
-                testing_modem.측정기.Close()
+                testing_modem.GSMPort.Close()
 
             Catch ex As Exception
                 MsgBox("모뎀 상태를 확인 하세요.", MsgBoxStyle.Critical)
@@ -153,6 +153,11 @@ Public Class ModemSettingsForm
 
             Me.Cursor = Cursors.Default
 
+        Else
+            ' No port given: scan every serial port.
+            Using scan As New Discovery
+                scan.ShowDialog(Me)
+            End Using
         End If
 
 
@@ -174,7 +179,7 @@ Public Class ModemSettingsForm
             ' probe.
             If (수정모드 = True) Then
 
-                모뎀관리.DeviceList_FORM(Me.txtName.Text).헟()
+                CType(ModemPool.GetModem(Me.txtName.Text), GsmModem).TestConnection()
 
             Else
 
@@ -217,16 +222,16 @@ Public Class ModemSettingsForm
 
         Friend Sub RunProbe()
 
-            Dim testing_modem As New 모뎀(Me.comport, Me.pin, Me.SMS_CENTER, 0, Nothing)
+            Dim testing_modem As New GsmModem(Me.comport, Me.pin, Me.SMS_CENTER, 0, Nothing)
 
             ' 500 ms read and write timeouts let a silent modem fail well inside the 4-second
             ' window given by btnTest_Click.
-            testing_modem.측정기.ReadTimeout = 500
-            testing_modem.측정기.WriteTimeout = 500
+            testing_modem.GSMPort.ReadTimeout = 500
+            testing_modem.GSMPort.WriteTimeout = 500
 
-            testing_modem.측정기.Open()
-            testing_modem.사용승인()
-            testing_modem.측정기.Close()
+            testing_modem.GSMPort.Open()
+            testing_modem.TestConnection()
+            testing_modem.GSMPort.Close()
             testing_modem.Dispose()
 
         End Sub

@@ -292,21 +292,21 @@ Public Class ModemProperties
         Dim runningDevices = Globals.DeviceSettings
         If Not runningDevices.ContainsKey(name) Then Return False
         _deviceName = name
-        Dim deviceInDirectory As Modem = Modems.GetDevice(_deviceName)
-        _number = deviceInDirectory.Number
-        _smsStorage = deviceInDirectory.SmsStorage
+        Dim deviceInDirectory As GsmModem = ModemPool.GetModem(_deviceName)
+        _number = deviceInDirectory.Extra
+        _smsStorage = deviceInDirectory.Storage
         _smsCenter = deviceInDirectory.SmsCenter
         ' IsNot compares references rather than text, so only that same NoDevice string object is
         ' replaced by Unknown.
-        _manufacturer = If(deviceInDirectory.Manufacturer IsNot App.ResourceStrings.NoDevice, deviceInDirectory.Manufacturer, App.ResourceStrings.Unknown)
-        _pinStatus = If(deviceInDirectory.PinOk, App.ResourceStrings.PinStatusOk, App.ResourceStrings.PinStatusNotOk)
-        _simSmsCenter = If(deviceInDirectory.SimSmsCenter IsNot App.ResourceStrings.NoDevice, deviceInDirectory.SimSmsCenter, App.ResourceStrings.Unknown)
+        _manufacturer = If(deviceInDirectory.Vendor IsNot App.ResourceStrings.NoDevice, deviceInDirectory.Vendor, App.ResourceStrings.Unknown)
+        _pinStatus = If(Not deviceInDirectory.PinRequired, App.ResourceStrings.PinStatusOk, App.ResourceStrings.PinStatusNotOk)
+        _simSmsCenter = If(deviceInDirectory.SmsCenter IsNot App.ResourceStrings.NoDevice, deviceInDirectory.SmsCenter, App.ResourceStrings.Unknown)
         ' This replaces the SmsCenter value assigned a few lines above, so ServiceCenter is the
         ' one kept.
-        _smsCenter = deviceInDirectory.ServiceCenter
+        _smsCenter = deviceInDirectory.SmsCenter
         Dim ss As Integer
         ' If parsing fails, ss stays 0, so an unreadable value is shown as no signal.
-        Int32.TryParse(deviceInDirectory.SignalStrength, ss)
+        Int32.TryParse(deviceInDirectory.Quality, ss)
         ' Raw readings 0 to 31 and 99 get named levels. Any other value, such as 50 or -3, is
         ' shown as prefix, the number, then the suffix.
         Select Case ss

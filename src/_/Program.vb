@@ -7,9 +7,17 @@ Namespace 헢
         Public Sub Main()
             Application.EnableVisualStyles()
             Application.SetCompatibleTextRenderingDefault(False)
+            IO.Directory.CreateDirectory(ApplicationData)
             ApplyPendingRestore()
             Common.LoadSettings()
             SplashScreen.Show()
+            DeviceManager.LoadOperators()
+            Try
+                DeviceManager.LoadDevices()
+            Catch ex As Exception
+                ' Reading a modem's details can fail; the devices stay loaded with their stored values.
+                Common.WriteLog("Devices: " & ex.Message)
+            End Try
             Dim mainForm As New GridForm
             AddHandler mainForm.Shown, Sub() SplashScreen.Close()
             Application.Run(mainForm)

@@ -17,7 +17,6 @@ Public Class DataTests
 
     <Fact>
     Public Sub BackupZipsOnlyTheCheckedFiles()
-        File.WriteAllText(헢.ApplicationData & 헢.DBFileName, "db")
         File.WriteAllText(헢.ApplicationData & 헢.DeviceFileName, "devices")
         Common.WriteLog("backed up")
         Dim zip = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".zip")

@@ -12,6 +12,7 @@ Public Module Helpers
         Dim folder = Path.Combine(Path.GetTempPath(), "gateway-tests-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Common.DataFolder = folder & Path.DirectorySeparatorChar
+        Common.SmsMessage.CreateTable()
     End Sub
 
     ''' <summary>A control or component of a form, by its field name.</summary>
@@ -59,5 +60,16 @@ Public Module Helpers
             watcher.Join()
         End Try
         Return texts
+    End Function
+End Module
+
+Public Module Servers
+    ''' <summary>A free TCP port on loopback.</summary>
+    Public Function FreePort() As Integer
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+        Return port
     End Function
 End Module

@@ -172,7 +172,7 @@ Namespace Common
 
         Private Sub ProcessSend(ByVal CONTEXT As HttpListenerContext)
             Dim FILE_NAME As String = ResourceStrings.RouteSend()
-            Dim PARAMS As Specialized.NameValueCollection = Web.HttpUtility.ParseQueryString(CONTEXT.Request.Url.Query)
+            Dim PARAMS As Specialized.NameValueCollection = System.Web.HttpUtility.ParseQueryString(CONTEXT.Request.Url.Query)
 
             ' black white list check
             If CheckHttpIp(CONTEXT) = False Then
@@ -480,9 +480,9 @@ Namespace Common
             If CONTEXT.Request.HttpMethod = ResourceStrings.PostMethod() Then
                 ' POST reads a form-encoded body and ignores the query string; other methods use
                 ' only the query string.
-                PARAMS = Web.HttpUtility.ParseQueryString(New IO.StreamReader(CONTEXT.Request.InputStream, CONTEXT.Request.ContentEncoding).ReadToEnd)
+                PARAMS = System.Web.HttpUtility.ParseQueryString(New IO.StreamReader(CONTEXT.Request.InputStream, CONTEXT.Request.ContentEncoding).ReadToEnd)
             Else
-                PARAMS = Web.HttpUtility.ParseQueryString(CONTEXT.Request.Url.Query)
+                PARAMS = System.Web.HttpUtility.ParseQueryString(CONTEXT.Request.Url.Query)
             End If
 
             ' 파라메터 HTTP_AUTH_CODE 가 null or empty , header 인증 필드에 내용 존재, password 가 다른경우

@@ -71,6 +71,36 @@ Namespace Common
             Return If(CStr(Setting(key)), "")
         End Function
 
+        ''' <summary>The MailKit connection for a stored encryption choice: 0 SSL/TLS, 1 none, 2 STARTTLS.</summary>
+        Public Function MailSecurity(choice As Object) As MailKit.Security.SecureSocketOptions
+            Select Case CInt(Val(choice))
+                Case 0 : Return MailKit.Security.SecureSocketOptions.SslOnConnect
+                Case 2 : Return MailKit.Security.SecureSocketOptions.StartTls
+                Case Else : Return MailKit.Security.SecureSocketOptions.None
+            End Select
+        End Function
+
+        ''' <summary>Mails the log to the settings' mail address through the settings' SMTP server.</summary>
+        Public Sub SendEmailErrorLog(prefix As String)
+            Dim address = ServerConfig(헢.m_설정.MAX_ADDRESS)
+            If address = "" OrElse ServerConfig(헢.m_설정.SVR_ADDRESS) = "" Then Return
+            Try
+                Dim message As New MimeKit.MimeMessage()
+                message.From.Add(New MimeKit.MailboxAddress(ServerConfig(헢.m_설정.MAX_FROM), address))
+                message.To.Add(New MimeKit.MailboxAddress(address, address))
+                message.Subject = "Error log: " & prefix
+                message.Body = New MimeKit.TextPart("plain") With {.Text = If(File.Exists(LogFile), File.ReadAllText(LogFile), "")}
+                Using client As New MailKit.Net.Smtp.SmtpClient()
+                    client.Connect(ServerConfig(헢.m_설정.SVR_ADDRESS), CInt(Val(ServerConfig(헢.m_설정.SVR_PORT))), MailSecurity(ServerConfig(헢.m_설정.SVR_ENCRYPT)))
+                    client.Authenticate(ServerConfig(헢.m_설정.SVR_ID), ServerConfig(헢.m_설정.MAX_PW))
+                    client.Send(message)
+                    client.Disconnect(True)
+                End Using
+            Catch ex As Exception
+                WriteLog("Error log mail: " & ex.Message)
+            End Try
+        End Sub
+
         ''' <summary>The number without blanks, brackets and dots; dashes stay.</summary>
         Public Function NormalizeNumber(number As String) As String
             If number Is Nothing Then Return ""

@@ -21,6 +21,8 @@ Namespace 헢
         ''' <summary>A marker object; the settings store never returns it.</summary>
         Public ReadOnly ONLINE As New Object
         Public line_updated As Boolean = False
+        ''' <summary>The HTTP API; started at start when the settings turn it on.</summary>
+        Public m_로딩정지 As New Common.Rest
 
         Public Property gc_Setup(key As String) As Object
             Get

@@ -349,6 +349,12 @@ Namespace 헢
             isDragging = False
         End Sub
 
+        Private Sub menuSettingsGeneral_Click(sender As Object, e As EventArgs) Handles menuSettingsGeneral.Click
+            Using form As New SettingsForm
+                form.ShowDialog(Me)
+            End Using
+        End Sub
+
         Private Sub KopiaZapasowaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KopiaZapasowaToolStripMenuItem.Click
             Using backup As New SaveRestoreForm
                 backup.ShowDialog(Me)

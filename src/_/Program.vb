@@ -18,9 +18,12 @@ Namespace 헢
                 ' Reading a modem's details can fail; the devices stay loaded with their stored values.
                 Common.WriteLog("Devices: " & ex.Message)
             End Try
+            Common.SmsMessage.CreateTable()
+            If CBool(If(gc_Setup(m_설정.API_USELESS), False)) Then m_로딩정지.Initialize()
             Dim mainForm As New GridForm
             AddHandler mainForm.Shown, Sub() SplashScreen.Close()
             Application.Run(mainForm)
+            m_로딩정지.Dispose()
         End Sub
     End Module
 End Namespace

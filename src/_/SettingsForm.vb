@@ -98,7 +98,7 @@ Public Class SettingsForm
         ' False.
         If CBool(gc_Setup(m_설정.API_USELESS)) And Not line_updated Then
             m_로딩정지.Dispose()
-            m_로딩정지.초기화()
+            m_로딩정지.Initialize()
         Else
             m_로딩정지.Dispose()
         End If
@@ -109,7 +109,7 @@ Public Class SettingsForm
     End Sub
 
     Private Sub btnSendTestMsg_Click(sender As Object, e As EventArgs) Handles btnSendTestMsg.Click
-        Dim vTemp As MailChecker = New MailChecker
+        Dim vTemp As EmailValidator = New EmailValidator
 
         ' Sender name and CC are optional. Any other empty field stops the test.
         If Me.txtMailAddress.Text.Length = 0 Or Me.txtMailLogin.Text.Length = 0 Or Me.txtMailPassword.Text.Length = 0 Or Me.txtMailPort.Text.Length = 0 Or Me.txtMailServer.Text.Length = 0 Then
@@ -122,10 +122,10 @@ Public Class SettingsForm
 
             Dim banana As New MimeMessage()
             ' A sender address that is not a valid mail address falls back to the login name.
-            banana.From.Add(New MailboxAddress(Me.txtMailFrom.Text, If(vTemp.IsMailaddress(Me.txtMailAddress.Text), Me.txtMailAddress.Text, Me.txtMailLogin.Text)))
+            banana.From.Add(New MailboxAddress(Me.txtMailFrom.Text, If(vTemp.IsValidEmail(Me.txtMailAddress.Text), Me.txtMailAddress.Text, Me.txtMailLogin.Text)))
             banana.To.Add(New MailboxAddress(Me.txtMailAddress.Text, Me.txtMailAddress.Text))
             ' An invalid CC is dropped without a message.
-            If (Me.txtMailCC.Text.Length > 0 AndAlso vTemp.IsMailaddress(Me.txtMailCC.Text)) Then
+            If (Me.txtMailCC.Text.Length > 0 AndAlso vTemp.IsValidEmail(Me.txtMailCC.Text)) Then
                 banana.Cc.Add(New MailboxAddress(Me.txtMailCC.Text, Me.txtMailCC.Text))
             End If
             banana.Subject = "PriteTo 설정 메일"
@@ -138,7 +138,7 @@ Public Class SettingsForm
             bananaSend.ServerCertificateValidationCallback = Function(certSender, certificate, chain, policyErrors) policyErrors = SslPolicyErrors.None
             ' CInt throws on a non-numeric port, and the general handler reports it.
             bananaSend.Connect(Me.txtMailServer.Text, CInt(Me.txtMailPort.Text),
-                              If((Me.cmbMailEncryption.SelectedValue > 0), If((Me.cmbMailEncryption.SelectedValue = 1), SecureSocketOptions.StartTls, SecureSocketOptions.SslOnConnect), SecureSocketOptions.None))
+                              Common.MailSecurity(Me.cmbMailEncryption.SelectedValue))
             bananaSend.Authenticate(Me.txtMailLogin.Text, Me.txtMailPassword.Text)
             bananaSend.Timeout = 5000
 

@@ -1,0 +1,122 @@
+Imports System.Data.SQLite
+
+Namespace Common
+    ''' <summary>
+    ''' One outgoing SMS in the queue (table SmsQueue of the program's database). The HTTP API,
+    ''' the bulk send dialog, the tasks and the rules all queue through it; the send loop takes
+    ''' the due messages from it.
+    ''' </summary>
+    Public Class SmsMessage
+        Public Enum States
+            Pending = 0
+            Sent = 1
+            Failed = 2
+            Canceled = 3
+        End Enum
+
+        Public Property MessageId As Integer
+        Public Property ModuleKey As String
+        Public Property ModuleName As String
+        Public Property ReceiverNumber As String
+        Public Property ReserveTime As String
+        Public Property Content As String
+        Public Property DeliveryType As Integer
+        Public Property RetryCount As Integer
+        Public Property DeleteAfterTransfer As Boolean
+        Public Property IsBulkTransfer As Boolean
+        Public Property HeaderRegistrant As String
+        Public Property Status As States = States.Pending
+
+        Private Const Columns As String = "ModuleKey, ModuleName, Receiver, ReserveTime, Content, DeliveryType, RetryCount, DeleteAfter, Bulk, Registrant, Status"
+
+        Public Shared Sub CreateTable()
+            Execute("CREATE TABLE IF NOT EXISTS SmsQueue (Id INTEGER PRIMARY KEY AUTOINCREMENT, ModuleKey TEXT, ModuleName TEXT, Receiver TEXT, " &
+                    "ReserveTime TEXT, Content TEXT, DeliveryType INTEGER, RetryCount INTEGER, DeleteAfter INTEGER, Bulk INTEGER, Registrant TEXT, " &
+                    "Status INTEGER DEFAULT 0, TaskId INTEGER DEFAULT 0, Flash INTEGER DEFAULT 0, DeliveryReport INTEGER DEFAULT 0, SentTime TEXT, Result TEXT)", Nothing)
+        End Sub
+
+        ''' <summary>Stores the message in the queue and gives it its id.</summary>
+        Public Function InitSend() As Boolean
+            Try
+                Using connection = Open(), command As New SQLiteCommand("INSERT INTO SmsQueue (" & Columns & ") VALUES (@module, @name, @receiver, @time, @content, @type, @retry, @delete, @bulk, @registrant, @status); SELECT last_insert_rowid();", connection)
+                    With command.Parameters
+                        .AddWithValue("@module", ModuleKey) : .AddWithValue("@name", ModuleName) : .AddWithValue("@receiver", ReceiverNumber)
+                        .AddWithValue("@time", ReserveTime) : .AddWithValue("@content", Content) : .AddWithValue("@type", DeliveryType)
+                        .AddWithValue("@retry", RetryCount) : .AddWithValue("@delete", DeleteAfterTransfer) : .AddWithValue("@bulk", IsBulkTransfer)
+                        .AddWithValue("@registrant", HeaderRegistrant) : .AddWithValue("@status", CInt(Status))
+                    End With
+                    MessageId = CInt(command.ExecuteScalar())
+                End Using
+                Return True
+            Catch ex As Exception
+                WriteLog("Queue: " & ex.Message)
+                Return False
+            End Try
+        End Function
+
+        ''' <summary>
+        ''' The queue as the API lists it, filtered by ids (comma list), sender, module, class
+        ''' (delivery type), receiver and status (flag; -1 for any), one page of the given length
+        ''' (0 for all). Columns: row, id, page, time, module, class, receiver, content, length, status.
+        ''' </summary>
+        Public Shared Function Query(noteIds As String, sender As String, moduleKey As String, deliveryClass As String, receiver As String, page As Integer, length As Integer, flag As Integer) As DataTable
+            Dim command As New SQLiteCommand()
+            Dim where As New List(Of String) From {"(@flag < 0 OR Status = @flag)"}
+            command.Parameters.AddWithValue("@flag", flag)
+            If Not String.IsNullOrEmpty(noteIds) Then
+                Dim ids = noteIds.Split(","c).Select(Function(id, i) New With {.Name = "@id" & i, .Value = id.Trim}).ToList()
+                where.Add("Id IN (" & String.Join(",", ids.Select(Function(id) id.Name)) & ")")
+                ids.ForEach(Sub(id) command.Parameters.AddWithValue(id.Name, id.Value))
+            End If
+            If Not String.IsNullOrEmpty(sender) Then where.Add("Registrant LIKE '%' || @sender || '%'") : command.Parameters.AddWithValue("@sender", sender)
+            If Not String.IsNullOrEmpty(moduleKey) Then where.Add("ModuleKey = @module") : command.Parameters.AddWithValue("@module", moduleKey)
+            If Not String.IsNullOrEmpty(deliveryClass) Then where.Add("DeliveryType = @class") : command.Parameters.AddWithValue("@class", deliveryClass)
+            If Not String.IsNullOrEmpty(receiver) Then where.Add("Receiver = @receiver") : command.Parameters.AddWithValue("@receiver", NormalizeNumber(receiver))
+            command.Parameters.AddWithValue("@page", page)
+            command.Parameters.AddWithValue("@length", If(length > 0, length, -1))
+            command.Parameters.AddWithValue("@offset", Math.Max(page - 1, 0) * Math.Max(length, 0))
+            command.CommandText = "SELECT ROW_NUMBER() OVER (ORDER BY Id) AS row, Id AS id, @page AS page, ReserveTime AS time, ModuleKey AS module, DeliveryType AS class, " &
+                "Receiver AS receiver, Content AS " & App.ResourceStrings.ContentColumn & ", length(Content) AS length, Status AS status FROM SmsQueue WHERE " &
+                String.Join(" AND ", where) & " ORDER BY Id LIMIT @length OFFSET @offset"
+            Return Fill(command)
+        End Function
+
+        ''' <summary>A module's messages, newest first when asked, at most limit rows (0 for all).</summary>
+        Public Shared Function Query(moduleKey As String, newestFirst As Boolean, limit As Integer) As DataTable
+            Dim command As New SQLiteCommand("SELECT Id AS id, ReserveTime AS time, Receiver AS receiver, Content AS " & App.ResourceStrings.ContentParam &
+                ", Status AS status, SentTime AS sent FROM SmsQueue WHERE ModuleKey = @module ORDER BY Id " & If(newestFirst, "DESC", "ASC") & " LIMIT @limit")
+            command.Parameters.AddWithValue("@module", moduleKey)
+            command.Parameters.AddWithValue("@limit", If(limit > 0, limit, -1))
+            Return Fill(command)
+        End Function
+
+        Private Shared Function Open() As SQLiteConnection
+            Dim connection As New SQLiteConnection(DBManager.DbConfig.ConnectionString)
+            connection.Open()
+            Return connection
+        End Function
+
+        Private Shared Function Fill(command As SQLiteCommand) As DataTable
+            Dim table As New DataTable
+            Using connection = Open()
+                command.Connection = connection
+                Using adapter As New SQLiteDataAdapter(command)
+                    adapter.Fill(table)
+                End Using
+            End Using
+            command.Dispose()
+            Return table
+        End Function
+
+        Private Shared Sub Execute(sql As String, values As Dictionary(Of String, Object))
+            Using connection = Open(), command As New SQLiteCommand(sql, connection)
+                If values IsNot Nothing Then
+                    For Each value In values
+                        command.Parameters.AddWithValue(value.Key, value.Value)
+                    Next
+                End If
+                command.ExecuteNonQuery()
+            End Using
+        End Sub
+    End Class
+End Namespace

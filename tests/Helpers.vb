@@ -29,7 +29,7 @@ Public Module Helpers
     ''' <summary>
     ''' Runs the action and answers every message box it shows; returns the boxes' texts.
     ''' </summary>
-    Public Function AnswerMessages(action As Action, Optional answer As DialogResult = DialogResult.OK) As List(Of String)
+    Public Function AnswerMessages(action As Action, Optional answer As DialogResult = DialogResult.OK, Optional fileName As String = Nothing) As List(Of String)
         Dim texts As New List(Of String)
         Dim answered As New HashSet(Of Form)
         Dim done = False
@@ -48,6 +48,16 @@ Public Module Helpers
                             texts.Add(CStr(box.GetType().GetField("msgbox_text", Flags).GetValue(box)))
                         End SyncLock
                         box.BeginInvoke(New Action(Sub() box.DialogResult = answer))
+                    Next
+                    ' A file dialog is answered with the given file, as a user types it and presses Open.
+                    For Each box In forms.Where(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible AndAlso Not answered.Contains(f))
+                        answered.Add(box)
+                        Dim dialog = box.GetType().GetField("owner", Flags).GetValue(box)
+                        box.BeginInvoke(New Action(
+                            Sub()
+                                CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(dialog), ComboBox).Text = fileName
+                                CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(dialog), Button).PerformClick()
+                            End Sub))
                     Next
                     Thread.Sleep(20)
                 End While

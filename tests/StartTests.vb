@@ -1,6 +1,10 @@
 Imports System.Threading
 
 Public Class StartTests
+    Public Sub New()
+        UseTestDataFolder()
+    End Sub
+
     Private Shared Function FindForm(name As String) As Form
         Try
             Return Application.OpenForms.Cast(Of Form)().ToList().FirstOrDefault(Function(f) f.Name = name)

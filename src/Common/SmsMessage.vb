@@ -26,8 +26,12 @@ Namespace Common
         Public Property IsBulkTransfer As Boolean
         Public Property HeaderRegistrant As String
         Public Property Status As States = States.Pending
+        Public Property TaskId As Integer
+        Public Property Flash As Boolean
+        Public Property DeliveryReport As Boolean
 
-        Private Const Columns As String = "ModuleKey, ModuleName, Receiver, ReserveTime, Content, DeliveryType, RetryCount, DeleteAfter, Bulk, Registrant, Status"
+        Private Const Columns As String = "ModuleKey, ModuleName, Receiver, ReserveTime, Content, DeliveryType, RetryCount, DeleteAfter, Bulk, Registrant, Status, TaskId, Flash, DeliveryReport"
+        Private Const Values As String = "@module, @name, @receiver, @time, @content, @type, @retry, @delete, @bulk, @registrant, @status, @task, @flash, @report"
 
         Public Shared Sub CreateTable()
             Execute("CREATE TABLE IF NOT EXISTS SmsQueue (Id INTEGER PRIMARY KEY AUTOINCREMENT, ModuleKey TEXT, ModuleName TEXT, Receiver TEXT, " &
@@ -38,13 +42,8 @@ Namespace Common
         ''' <summary>Stores the message in the queue and gives it its id.</summary>
         Public Function InitSend() As Boolean
             Try
-                Using connection = Open(), command As New SQLiteCommand("INSERT INTO SmsQueue (" & Columns & ") VALUES (@module, @name, @receiver, @time, @content, @type, @retry, @delete, @bulk, @registrant, @status); SELECT last_insert_rowid();", connection)
-                    With command.Parameters
-                        .AddWithValue("@module", ModuleKey) : .AddWithValue("@name", ModuleName) : .AddWithValue("@receiver", ReceiverNumber)
-                        .AddWithValue("@time", ReserveTime) : .AddWithValue("@content", Content) : .AddWithValue("@type", DeliveryType)
-                        .AddWithValue("@retry", RetryCount) : .AddWithValue("@delete", DeleteAfterTransfer) : .AddWithValue("@bulk", IsBulkTransfer)
-                        .AddWithValue("@registrant", HeaderRegistrant) : .AddWithValue("@status", CInt(Status))
-                    End With
+                Using connection = Open(), command As New SQLiteCommand("INSERT INTO SmsQueue (" & Columns & ") VALUES (" & Values & "); SELECT last_insert_rowid();", connection)
+                    AddValues(command)
                     MessageId = CInt(command.ExecuteScalar())
                 End Using
                 Return True
@@ -52,6 +51,46 @@ Namespace Common
                 WriteLog("Queue: " & ex.Message)
                 Return False
             End Try
+        End Function
+
+        Private Sub AddValues(command As SQLiteCommand)
+            With command.Parameters
+                .AddWithValue("@module", ModuleKey) : .AddWithValue("@name", ModuleName) : .AddWithValue("@receiver", ReceiverNumber)
+                .AddWithValue("@time", ReserveTime) : .AddWithValue("@content", Content) : .AddWithValue("@type", DeliveryType)
+                .AddWithValue("@retry", RetryCount) : .AddWithValue("@delete", DeleteAfterTransfer) : .AddWithValue("@bulk", IsBulkTransfer)
+                .AddWithValue("@registrant", HeaderRegistrant) : .AddWithValue("@status", CInt(Status)) : .AddWithValue("@task", TaskId)
+                .AddWithValue("@flash", Flash) : .AddWithValue("@report", DeliveryReport)
+            End With
+        End Sub
+
+        ''' <summary>Reads one queued message.</summary>
+        Public Sub Load(id As Integer)
+            Dim command As New SQLiteCommand("SELECT * FROM SmsQueue WHERE Id = @id")
+            command.Parameters.AddWithValue("@id", id)
+            For Each row As DataRow In Fill(command).Rows
+                MessageId = id : ModuleKey = Text(row("ModuleKey")) : ModuleName = Text(row("ModuleName")) : ReceiverNumber = Text(row("Receiver"))
+                ReserveTime = Text(row("ReserveTime")) : Content = Text(row("Content")) : DeliveryType = CInt(Val(row("DeliveryType"))) : RetryCount = CInt(Val(row("RetryCount")))
+                DeleteAfterTransfer = Val(row("DeleteAfter")) <> 0 : IsBulkTransfer = Val(row("Bulk")) <> 0 : HeaderRegistrant = Text(row("Registrant"))
+                Status = CType(CInt(Val(row("Status"))), States) : TaskId = CInt(Val(row("TaskId"))) : Flash = Val(row("Flash")) <> 0 : DeliveryReport = Val(row("DeliveryReport")) <> 0
+            Next
+        End Sub
+
+        ''' <summary>Writes the message back under its id.</summary>
+        Public Function Save(id As Integer) As Boolean
+            Try
+                Using connection = Open(), command As New SQLiteCommand("UPDATE SmsQueue SET (" & Columns & ") = (" & Values & ") WHERE Id = @id", connection)
+                    AddValues(command)
+                    command.Parameters.AddWithValue("@id", id)
+                    Return command.ExecuteNonQuery() = 1
+                End Using
+            Catch ex As Exception
+                WriteLog("Queue: " & ex.Message)
+                Return False
+            End Try
+        End Function
+
+        Private Shared Function Text(value As Object) As String
+            Return If(IsDBNull(value), Nothing, CStr(value))
         End Function
 
         ''' <summary>

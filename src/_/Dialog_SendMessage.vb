@@ -33,7 +33,7 @@ Public Class Dialog_SendMessage
         End If
 
         'Add tasks to list
-        Dim listOfTas As DataTable = Task.LoadTasksFromDatabase(100)
+        Dim listOfTas As DataTable = CampaignSender.LoadTasksFromDatabase(100)
         ' Inserted at index 0 as the "no task" entry. Display and value are both Naam, so
         ' cbTasks.Text is the name passed to HasTask and GetTaskID.
         Dim row As DataRow = listOfTas.NewRow
@@ -139,13 +139,13 @@ Public Class Dialog_SendMessage
             ' This pass only validates and colours rows. Blank recipients are skipped here and in
             ' the write pass.
             For Each dgr As DataGridViewRow In Me.gridMessages.Rows
-                Dim number As String = Toolbox.CleanLocalPhonenumber(CStr(dgr.Cells(0).Value))
+                Dim number As String = Common.NormalizeNumber(CStr(dgr.Cells(0).Value))
                 'If is empty. Just leave it be.
                 If number.Length = 0 Then
                     GoTo nextrow
                 End If
 
-                If Toolbox.IsValidPhonenumber(number) Then
+                If Common.IsValidNumber(number) Then
                     ' An empty Color lets the row fall back to the grid's own style, which clears
                     ' earlier error colours.
                     dgr.DefaultCellStyle.BackColor = New Color
@@ -194,18 +194,18 @@ nextrow:
         'When a task must be created (or updated), get the id.
         Dim taskid As Integer = 0
         If Me.chkCreateTask.Checked Then
-            If Not Task.HasTask(Me.cbTasks.Text, 0) Then
+            If Not CampaignSender.HasTask(Me.cbTasks.Text, 0) Then
                 'Create non-existent task
-                Dim tsk As New Task
-                tsk.naam = Me.cbTasks.Text
+                Dim tsk As New CampaignSender
+                tsk.Name = Me.cbTasks.Text
                 tsk.CreateInDatabase()
                 taskid = tsk.id
 
             Else
                 'Get or update task
-                taskid = Task.GetTaskID(Me.cbTasks.Text)
-                Dim tsk As New Task
-                tsk.LoadFromDatabase(taskid)
+                taskid = CampaignSender.GetTaskID(Me.cbTasks.Text)
+                Dim tsk As New CampaignSender
+                tsk.Load(taskid)
                 ' Tasks in status 3 are refused with the removed-task message.
                 If tsk.status = 3 Then
                     MsgBox(My.Resources.Dialog_SendMessage_SelectedTaskIsRemoved, MsgBoxStyle.Exclamation)
@@ -229,7 +229,7 @@ nextrow:
 
         For Each dgr As DataGridViewRow In Me.gridMessages.Rows
 
-            Dim number As String = Toolbox.CleanLocalPhonenumber(CStr(dgr.Cells(0).Value))
+            Dim number As String = Common.NormalizeNumber(CStr(dgr.Cells(0).Value))
             If number.Length = 0 Then
                 GoTo nextmessage
             End If
@@ -237,8 +237,8 @@ nextrow:
             Dim message As String = dgr.Cells(1).Value.ToString
 
             ' MOBILE DEVIES
-            If Toolbox.IsValidPhonenumber(number) Then
-                Dim tel As New Telefooncall
+            If Common.IsValidNumber(number) Then
+                Dim tel As New Common.SmsMessage
 
                 Dim device As String = Nothing
 
@@ -248,22 +248,22 @@ nextrow:
                     device = Me.cmbDevice.Text
                 End If
 
-                tel.device = device
-                tel.devtype = Settings.MobileDevices(device)(My.Resources.Misc_Type).ToString
-                tel.recipient = number
+                tel.ModuleKey = device
+                tel.ModuleName = Settings.MobileDevices(device)(My.Resources.Misc_Type).ToString
+                tel.ReceiverNumber = number
                 ' The shifted timestamp only reaches rows when chkDontSendUntil is checked.
                 ' Otherwise daytime comes from column 4.
-                tel.daytime = If(Me.chkDontSendUntil.Checked, timestamp, dgr.Cells(4).Value)
-                tel.message = message
-                tel.gesendterrug = 2
+                tel.ReserveTime = If(Me.chkDontSendUntil.Checked, timestamp, dgr.Cells(4).Value)
+                tel.Content = message
+                tel.RetryCount = 2
                 ' Suspended tasks get message type 4, and all others get 2.
-                tel.messagetype = If(Me.chkTaskSuspended.Checked, 4, 2)
+                tel.DeliveryType = If(Me.chkTaskSuspended.Checked, 4, 2)
                 ' A checked box forces the flag for every row. Otherwise the row's own cell value
                 ' is used.
                 tel.flash = If(Me.chkFlash.Checked = True, True, dgr.Cells(2).Value)
                 tel.deliveryreport = If(Me.chkDeliveryReport.Checked = True, True, dgr.Cells(3).Value)
                 tel.taskid = taskid
-                tel.CreateInDatabase()
+                tel.InitSend()
                 dgr.DefaultCellStyle.BackColor = Color.FromArgb(223, 240, 216)
                 dgr.DefaultCellStyle.ForeColor = Color.FromArgb(60, 118, 61)
                 If Me.chkDelay.Checked Then
@@ -281,11 +281,11 @@ nextrow:
 nextmessage:
         Next
 
-        Task.SetLastTasked(taskid, delayc)
+        CampaignSender.SetLastTasked(taskid, delayc)
 
         ' Suspension is applied after all of the task's messages are written.
         If Me.chkTaskSuspended.Checked Then
-            Task.SuspendTask(taskid, 2)
+            CampaignSender.SuspendTask(taskid, 2)
         End If
         Me.Cursor = Cursors.Default
 

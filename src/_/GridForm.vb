@@ -276,6 +276,7 @@ Namespace 헢
         Private Sub GridForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
             LabelCaption2.Text = App.ResourceStrings.AppInfo_Version_Label & VersionInfo.GetVersion()
             FillDevices()
+            RefreshTasks()
         End Sub
 
         Private Sub GridForm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
@@ -365,6 +366,75 @@ Namespace 헢
             txtLog.Text = If(IO.File.Exists(Common.LogFile), IO.File.ReadAllText(Common.LogFile), "")
             txtLog.SelectionStart = txtLog.TextLength
             txtLog.ScrollToCaret()
+        End Sub
+
+        ''' <summary>Opens the bulk send dialog, optionally with recipients or with the sheet loader.</summary>
+        Private Sub OpenSendDialog(Optional recipients As IEnumerable(Of String) = Nothing, Optional loadSheet As Boolean = False)
+            Using dialog As New Dialog_SendMessage
+                If recipients IsNot Nothing Then
+                    For Each recipient In recipients
+                        dialog.gridMessages.Rows.Add(recipient, "")
+                    Next
+                End If
+                If loadSheet Then AddHandler dialog.Shown, Sub() dialog.btnLoadFile.PerformClick()
+                If dialog.ShowDialog(Me) = DialogResult.OK Then RefreshTasks()
+            End Using
+        End Sub
+
+        Private Sub btnSendSingle_Click(sender As Object, e As EventArgs) Handles btnSendSingle.Click
+            OpenSendDialog()
+        End Sub
+
+        Private Sub btnSendSheet_Click(sender As Object, e As EventArgs) Handles btnSendSheet.Click
+            OpenSendDialog(loadSheet:=True)
+        End Sub
+
+        Private Sub btnSendAddressbook_Click(sender As Object, e As EventArgs) Handles btnSendAddressbook.Click, btnPhonebookSend.Click
+            OpenSendDialog(dgvPhonebookEntries.SelectedRows.Cast(Of DataGridViewRow).Select(Function(row) CStr(row.Cells(colPhonebookNumber.Index).Value)).ToList())
+        End Sub
+
+        ''' <summary>Lists the tasks with their counts and progress.</summary>
+        Private Sub RefreshTasks() Handles btnRefreshTasks.Click, menuTasksRefresh.Click
+            dgTasks.Rows.Clear()
+            For Each task As DataRow In CampaignSender.LoadTasksFromDatabase(100).Rows
+                Dim total = CInt(task("Total")), done = CInt(task("Sent")) + CInt(task("Failed"))
+                Dim percent = If(total = 0, 0, CInt(100 * done / total))
+                Dim finished = Date.Parse(CStr(task("FinishedDate")))
+                Dim status = CType(CInt(task("Status")), CampaignSender.States)
+                dgTasks.Rows.Add(task("Id"), task("Naam"), total, done, percent, percent & "%", Date.Parse(CStr(task("CreationDate"))).ToString("g"),
+                                 If(finished = CampaignSender.DEFAULT_DATE, "", finished.ToString("g")), status.ToString(), CInt(task("Failed")) & " failed")
+            Next
+        End Sub
+
+        Private Function SelectedTaskId() As Integer
+            If dgTasks.CurrentRow Is Nothing Then Return 0
+            Return CInt(dgTasks.CurrentRow.Cells(colTaskId.Index).Value)
+        End Function
+
+        Private Sub btnPropertiesTask_Click(sender As Object, e As EventArgs) Handles btnPropertiesTask.Click, menuTasksProperties.Click, dgTasks.DoubleClick
+            If SelectedTaskId() = 0 Then Return
+            Using form As New SmsTaskForm With {.Id = SelectedTaskId()}
+                form.ShowDialog(Me)
+            End Using
+            RefreshTasks()
+        End Sub
+
+        Private Sub btnDeleteTask_Click(sender As Object, e As EventArgs) Handles btnDeleteTask.Click, menuTasksRemove.Click
+            If SelectedTaskId() = 0 Then Return
+            CampaignSender.Delete(SelectedTaskId())
+            RefreshTasks()
+        End Sub
+
+        Private Sub menuTasksHold_Click(sender As Object, e As EventArgs) Handles menuTasksHold.Click
+            If SelectedTaskId() = 0 Then Return
+            CampaignSender.ChangeStatus(SelectedTaskId(), CampaignSender.States.Paused)
+            RefreshTasks()
+        End Sub
+
+        Private Sub menuTasksRun_Click(sender As Object, e As EventArgs) Handles menuTasksRun.Click
+            If SelectedTaskId() = 0 Then Return
+            CampaignSender.ChangeStatus(SelectedTaskId(), CampaignSender.States.Ready)
+            RefreshTasks()
         End Sub
 
         Private Sub AboutMenu_Click(sender As Object, e As EventArgs) Handles AboutMenu.Click

@@ -111,23 +111,23 @@ Public Class SmsTaskForm
             End If
 
             For Each recipient_id In recipients_id
-                Dim message = New SMSMessage
+                Dim message = New Common.SmsMessage
                 message.Load(recipient_id)
                 If chkSentByDevice.Checked Then
-                    message.DeviceName = cbDevice.Text
+                    message.ModuleKey = cbDevice.Text
                     ' The device entry is looked up by the text shown in cbDevice, so that text
                     ' must match a key in 장치.Devices.
-                    message.DevicePaid = 장치.Devices(cbDevice.Text)(Language.STATUS_PAID).ToString
+                    message.ModuleName = 장치.Devices(cbDevice.Text)(Language.STATUS_PAID).ToString
                 End If
 
                 message.Flash = chkFlash.Checked
-                message.Delivery_Check = chkDeliveryReport.Checked
+                message.DeliveryReport = chkDeliveryReport.Checked
                 If chkDontSendUntil.Checked Then
-                    message.SendDate = nextSentDate
+                    message.ReserveTime = nextSentDate
                 End If
                 ' Every message of the campaign is reset to Pending, or to Canceled if the
                 ' campaign is canceled.
-                message.Status = If(sender_id.Status = CampaignSender.States.Canceled, SMSMessage.States.Canceled, SMSMessage.States.Pending)
+                message.Status = If(sender_id.Status = CampaignSender.States.Canceled, Common.SmsMessage.States.Canceled, Common.SmsMessage.States.Pending)
                 message.Save(recipient_id)
                 messagesSent += 1
                 If chkDelay.Checked Then

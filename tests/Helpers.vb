@@ -83,3 +83,35 @@ Public Module Servers
         Return port
     End Function
 End Module
+
+Public Module ModalForms
+    ''' <summary>Runs the action; when it shows a form of type T, inspects it and closes it.</summary>
+    Public Sub InspectDialog(Of T As Form)(action As Action, inspect As Action(Of T))
+        Dim done = False
+        Dim watcher As New Threading.Thread(
+            Sub()
+                While Not done
+                    Dim found As T = Nothing
+                    Try
+                        found = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                    Catch ex As InvalidOperationException
+                    End Try
+                    If found IsNot Nothing Then
+                        found.Invoke(New Action(Sub()
+                                                    inspect(found)
+                                                    found.Close()
+                                                End Sub))
+                        Return
+                    End If
+                    Threading.Thread.Sleep(20)
+                End While
+            End Sub) With {.IsBackground = True}
+        watcher.Start()
+        Try
+            action()
+        Finally
+            done = True
+            watcher.Join()
+        End Try
+    End Sub
+End Module

@@ -89,6 +89,33 @@ Namespace Common
             End Try
         End Function
 
+        ''' <summary>The waiting messages whose time has come and whose task (if any) is ready.</summary>
+        Public Shared Function Due() As List(Of SmsMessage)
+            Dim waiting As New List(Of SmsMessage)
+            Dim command As New SQLiteCommand("SELECT q.Id, q.ReserveTime FROM SmsQueue q LEFT JOIN Tasks t ON t.Id = q.TaskId WHERE q.Status = 0 AND (q.TaskId = 0 OR t.Status = 0) ORDER BY q.Id")
+            For Each row As DataRow In Fill(command).Rows
+                Dim reserved As Date
+                If Not Date.TryParse(Text(row("ReserveTime")), reserved) OrElse reserved <= Now Then
+                    Dim message As New SmsMessage
+                    message.Load(CInt(row("Id")))
+                    waiting.Add(message)
+                End If
+            Next
+            Return waiting
+        End Function
+
+        ''' <summary>Records the outcome of a send attempt.</summary>
+        Public Sub Record(outcome As States, result As String)
+            Status = outcome
+            Using connection = Open(), command As New SQLiteCommand("UPDATE SmsQueue SET Status = @status, SentTime = @now, Result = @result WHERE Id = @id", connection)
+                command.Parameters.AddWithValue("@status", CInt(outcome))
+                command.Parameters.AddWithValue("@now", Now.ToString("o"))
+                command.Parameters.AddWithValue("@result", result)
+                command.Parameters.AddWithValue("@id", MessageId)
+                command.ExecuteNonQuery()
+            End Using
+        End Sub
+
         Private Shared Function Text(value As Object) As String
             Return If(IsDBNull(value), Nothing, CStr(value))
         End Function
@@ -130,9 +157,7 @@ Namespace Common
         End Function
 
         Private Shared Function Open() As SQLiteConnection
-            Dim connection As New SQLiteConnection(DBManager.DbConfig.ConnectionString)
-            connection.Open()
-            Return connection
+            Return DBManager.DbConfig.Open()
         End Function
 
         Private Shared Function Fill(command As SQLiteCommand) As DataTable

@@ -125,9 +125,7 @@ Namespace 헢
         End Sub
 
         Private Shared Function Open() As SQLiteConnection
-            Dim connection As New SQLiteConnection(DBManager.DbConfig.ConnectionString)
-            connection.Open()
-            Return connection
+            Return DBManager.DbConfig.Open()
         End Function
 
         Private Shared Sub AddValues(command As SQLiteCommand, values As Object())

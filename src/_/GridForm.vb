@@ -277,6 +277,10 @@ Namespace 헢
             LabelCaption2.Text = App.ResourceStrings.AppInfo_Version_Label & VersionInfo.GetVersion()
             FillDevices()
             RefreshTasks()
+            cmbType.Items.AddRange({"", "Received", "Sent", "Temporary"})
+            cmbStatus.Items.AddRange({"", "Read", "Replied", "Deleted", "Failed"})
+            btnReset_Click(Nothing, Nothing)
+            TimerSMS.Start()
         End Sub
 
         Private Sub GridForm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
@@ -435,6 +439,126 @@ Namespace 헢
             If SelectedTaskId() = 0 Then Return
             CampaignSender.ChangeStatus(SelectedTaskId(), CampaignSender.States.Ready)
             RefreshTasks()
+        End Sub
+
+        ''' <summary>Fills the messages grid from the message store, with the filters.</summary>
+        Private Sub FillMessages() Handles btnFilter.Click, btnRefresh.Click
+            Dim messages As DataTable = DataController.Search(datFrom.Value.Date.Add(timeFrom.Value.TimeOfDay).ToString(), datTo.Value.Date.Add(timeTo.Value.TimeOfDay).ToString(),
+                                                              cmbRecipient.Text, cmbSender.Text, "", Math.Max(cmbType.SelectedIndex, 0), Math.Max(cmbStatus.SelectedIndex, 0))
+            gridSMS.AutoGenerateColumns = False
+            For i = 0 To Math.Min(messages.Columns.Count, gridSMS.Columns.Count) - 1
+                gridSMS.Columns(i).DataPropertyName = messages.Columns(i).ColumnName
+            Next
+            gridSMS.DataSource = messages
+            lastRefresh = Now
+        End Sub
+        Private lastRefresh As Date = Now
+
+        Private Sub btnReset_Click(sender As Object, e As EventArgs) Handles btnReset.Click
+            datFrom.Value = Today.AddDays(-7) : timeFrom.Value = Today
+            datTo.Value = Today : timeTo.Value = Today.AddDays(1).AddSeconds(-1)
+            For Each box In {cmbDevice, cmbSender, cmbRecipient, cmbStatus, cmbType, cmbTask}
+                box.SelectedIndex = -1
+                box.Text = ""
+            Next
+            FillMessages()
+        End Sub
+
+        Private Function SelectedMessage(column As DataGridViewColumn) As String
+            If gridSMS.CurrentRow Is Nothing Then Return ""
+            Return CStr(If(gridSMS.CurrentRow.Cells(column.Index).Value, ""))
+        End Function
+
+        Private Sub menuDelete_Click(sender As Object, e As EventArgs) Handles menuDelete.Click
+            If gridSMS.SelectedRows.Count = 0 Then Return
+            Using ask As New hens.DeleteMessagesDlg
+                If ask.ShowDialog(Me) <> DialogResult.Yes Then Return
+                For Each row As DataGridViewRow In gridSMS.SelectedRows
+                    Dim id = CInt(Val(row.Cells(Me.Id.Index).Value))
+                    Try
+                        If ask.RemoveMessages Then
+                            DataController.DeleteMail(id)
+                        Else
+                            Dim message As New DataController
+                            message.Load(id)
+                            message.StatusCode = DataController.StateDeleted
+                            message.Update(id)
+                        End If
+                    Catch ex As Exception
+                        Common.WriteLog("Delete message " & id & ": " & ex.Message)
+                    End Try
+                Next
+            End Using
+            FillMessages()
+        End Sub
+
+        Private Sub menuProperties_Click(sender As Object, e As EventArgs) Handles menuProperties.Click, gridSMS.DoubleClick
+            If gridSMS.CurrentRow Is Nothing Then Return
+            Using details As New 스케쥴러고급설정
+                details.txtSender.Text = SelectedMessage(Nadawca)
+                details.txtRecipient.Text = SelectedMessage(Adresat)
+                details.txtDateTime.Text = SelectedMessage(Data)
+                details.txtType.Text = SelectedMessage(Typ)
+                details.txtDevice.Text = SelectedMessage(Urządzenie)
+                details.txtStatus.Text = SelectedMessage(Status)
+                details.txtContent.Text = SelectedMessage(Treść)
+                details.ShowDialog(Me)
+            End Using
+        End Sub
+
+        Private Sub menuReply_Click(sender As Object, e As EventArgs) Handles menuReply.Click
+            If gridSMS.CurrentRow IsNot Nothing Then OpenSendDialog({SelectedMessage(Nadawca)})
+        End Sub
+
+        Private Sub menuSendAgain_Click(sender As Object, e As EventArgs) Handles menuSendAgain.Click
+            If gridSMS.CurrentRow Is Nothing Then Return
+            Using dialog As New Dialog_SendMessage
+                dialog.gridMessages.Rows.Add(SelectedMessage(Adresat), SelectedMessage(Treść))
+                dialog.ShowDialog(Me)
+            End Using
+        End Sub
+
+        Private Sub menuAddToPhonebook_Click(sender As Object, e As EventArgs) Handles menuAddToPhonebook.Click
+            If gridSMS.CurrentRow Is Nothing Then Return
+            Using contact As New AddEditContact With {.Number = SelectedMessage(Nadawca)}
+                contact.ShowDialog(Me)
+            End Using
+        End Sub
+
+        ''' <summary>Every few seconds: send what is due, and refresh the messages when asked.</summary>
+        Private Sub TimerSMS_Tick(sender As Object, e As EventArgs) Handles TimerSMS.Tick
+            If Not WorkerSMS.IsBusy Then WorkerSMS.RunWorkerAsync()
+            If chkRefresh.Checked AndAlso (Now - lastRefresh).TotalSeconds >= numRefresh.Value Then FillMessages()
+        End Sub
+
+        ''' <summary>The send loop: each due message goes out through its device's modem.</summary>
+        Private Sub WorkerSMS_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles WorkerSMS.DoWork
+            For Each message In Common.SmsMessage.Due()
+                Dim sent As Boolean = False
+                Try
+                    If DeviceManager.Devices.ContainsKey(message.ModuleKey) Then
+                        Dim modem = CType(ModemPool.GetModem(message.ModuleKey), GsmModem)
+                        sent = CBool(modem.SendMessage(message.ReceiverNumber, message.Content, False, message.DeliveryReport))
+                    End If
+                Catch ex As Exception
+                    Common.WriteLog("Send " & message.MessageId & ": " & ex.Message)
+                End Try
+                message.Record(If(sent, Common.SmsMessage.States.Sent, Common.SmsMessage.States.Failed), If(sent, "sent", "not sent"))
+                If Not sent Then Common.WriteLog("Message " & message.MessageId & " to " & message.ReceiverNumber & " via " & message.ModuleKey & " was not sent")
+                Try
+                    Dim record As New DataController With {.Address = message.ReceiverNumber, .Body = message.Content, .DateText = Now.ToString(),
+                        .BoardType = DataController.BoardSent, .StatusCode = If(sent, DataController.StateRead, DataController.StateFailed), .Tag = message.ModuleKey}
+                    record.Insert()
+                Catch ex As Exception
+                    Common.WriteLog("Message store: " & ex.Message)
+                End Try
+                WorkerSMS.ReportProgress(0, message)
+            Next
+        End Sub
+
+        Private Sub WorkerSMS_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles WorkerSMS.ProgressChanged
+            Dim message = CType(e.UserState, Common.SmsMessage)
+            statusLabel.Text = message.ReceiverNumber & ": " & message.Status.ToString()
         End Sub
 
         Private Sub AboutMenu_Click(sender As Object, e As EventArgs) Handles AboutMenu.Click

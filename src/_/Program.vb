@@ -20,6 +20,7 @@ Namespace 헢
             End Try
             Common.SmsMessage.CreateTable()
             CampaignSender.CreateTable()
+            GroupTable.CreateTable()
             If CBool(If(gc_Setup(m_설정.API_USELESS), False)) Then m_로딩정지.Initialize()
             Dim mainForm As New GridForm
             AddHandler mainForm.Shown, Sub() SplashScreen.Close()

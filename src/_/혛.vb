@@ -8,6 +8,27 @@ Namespace 헢
             Common.WriteLog(text)
         End Sub
 
+        ''' <summary>The data folder, ending in a separator.</summary>
+        Public ReadOnly Property 햹헵 As String
+            Get
+                Return Common.DataFolder
+            End Get
+        End Property
+
+        ''' <summary>The folder that holds the data folder.</summary>
+        Public ReadOnly Property 햹햴 As Object
+            Get
+                Return IO.Path.GetDirectoryName(Common.DataFolder.TrimEnd(IO.Path.DirectorySeparatorChar))
+            End Get
+        End Property
+
+        ''' <summary>The side files' encryption.</summary>
+        Public ReadOnly 햹혬 As New 암호도구(App.ResourceStrings.인증키_암호)
+
+        Public Function 햹햹(key As String) As String
+            Return Common.ServerConfig(key)
+        End Function
+
         Public Function 허(number As String) As Boolean
             Return Common.IsValidNumber(number)
         End Function

@@ -237,6 +237,59 @@ Namespace App
         Public Shared ReadOnly Property MsgSentTo As String = " queued for "
         Public Shared ReadOnly Property MsgAtFile As String = " by /"
 
+        ' Mail-server registry (DBManager.ACTIVE): tables MailGroups and MailServers
+        Public Shared ReadOnly Property SqlCreateGroupTable As String = "CREATE TABLE IF NOT EXISTS MailGroups (Id INTEGER PRIMARY KEY AUTOINCREMENT, Name TEXT NOT NULL UNIQUE)"
+        Public Shared ReadOnly Property SqlCreateServerTable As String = "CREATE TABLE IF NOT EXISTS MailServers (Id INTEGER PRIMARY KEY AUTOINCREMENT, GroupId INTEGER, Host TEXT, Port INTEGER, UserName TEXT, Password TEXT, Security TEXT, Status INTEGER DEFAULT 0, Note TEXT)"
+        Public Shared ReadOnly Property SqlInsertGroup As String = "INSERT INTO MailGroups (Name) VALUES (@groupName)"
+        Public Shared ReadOnly Property SqlRenameGroup As String = "UPDATE MailGroups SET Name = @newGroupName WHERE Name = @groupName"
+        Public Shared ReadOnly Property SqlDeleteServersByGroupId As String = "DELETE FROM MailServers WHERE GroupId = "
+        Public Shared ReadOnly Property SqlDeleteSettingsByGroupId As String = "DELETE FROM MailGroups WHERE Id = "
+        Public Shared ReadOnly Property SqlSelectAllGroups As String = "SELECT Id, Name FROM MailGroups ORDER BY Id"
+        Public Shared ReadOnly Property SqlCountGroupPrefix As String = "SELECT COUNT(*) FROM MailGroups WHERE Name = '"
+        Public Shared ReadOnly Property SqlSelectGroupIdPrefix As String = "SELECT Id FROM MailGroups WHERE Name = '"
+        Public Shared ReadOnly Property SqlQuoteSuffix As String = "'"
+        Public Shared ReadOnly Property SqlSelectGroupNameById As String = "SELECT Name FROM MailGroups WHERE Id = "
+        Public Shared ReadOnly Property SqlSearchServers As String = "SELECT s.Id, g.Name AS GroupName, s.Host, s.Port, s.UserName, s.Security, s.Status, s.Note FROM MailServers s LEFT JOIN MailGroups g ON g.Id = s.GroupId " &
+            "WHERE s.Host LIKE @keyword OR s.UserName LIKE @keyword OR s.Note LIKE @keyword OR g.Name LIKE @keyword ORDER BY s.Id"
+        Public Shared ReadOnly Property SqlSelectServersByGroupPrefix As String = "SELECT Id, Host, Port, UserName, Security, Status, Note FROM MailServers WHERE GroupId = "
+        Public Shared ReadOnly Property SqlOrderSuffix As String = " ORDER BY Id"
+        Public Shared ReadOnly Property SqlCountDuplicate As String = "SELECT COUNT(*) FROM MailServers WHERE Host = @host AND Port = @port"
+        Public Shared ReadOnly Property SqlCountDuplicateExcludingIndex As String = SqlCountDuplicate & " AND Id <> @index"
+        Public Shared ReadOnly Property SqlInsertServer As String = "INSERT INTO MailServers (GroupId, Host, Port, UserName, Password, Security, Note) VALUES ((SELECT Id FROM MailGroups WHERE Name = @groupName), @host, @port, @user, @password, @security, @note)"
+        Public Shared ReadOnly Property SqlUpdateServer As String = "UPDATE MailServers SET GroupId = (SELECT Id FROM MailGroups WHERE Name = @groupName), Host = @host, Port = @port, UserName = @user, Password = @password, Security = @security, Note = @note WHERE Id = @index"
+        Public Shared ReadOnly Property SqlSelectServerByIndex As String = "SELECT g.Name, s.Host, s.Port, s.UserName, s.Password, s.Security, s.Note FROM MailServers s LEFT JOIN MailGroups g ON g.Id = s.GroupId WHERE s.Id = "
+        Public Shared ReadOnly Property SqlDeleteServerByIndex As String = "DELETE FROM MailServers WHERE Id = "
+        Public Shared ReadOnly Property SqlSelectServerByHost As String = "SELECT g.Name FROM MailServers s LEFT JOIN MailGroups g ON g.Id = s.GroupId WHERE s.Host = @host"
+        Public Shared ReadOnly Property ParamGroupName As String = "@groupName"
+        Public Shared ReadOnly Property ParamNewGroupName As String = "@newGroupName"
+        Public Shared ReadOnly Property ParamHost As String = "@host"
+        Public Shared ReadOnly Property ParamPort As String = "@port"
+        Public Shared ReadOnly Property ParamUser As String = "@user"
+        Public Shared ReadOnly Property ParamPassword As String = "@password"
+        Public Shared ReadOnly Property ParamSecurity As String = "@security"
+        Public Shared ReadOnly Property ParamNote As String = "@note"
+        Public Shared ReadOnly Property ParamIndex As String = "@index"
+        Public Shared ReadOnly Property ParamKeyword As String = "@keyword"
+        Public Shared ReadOnly Property ColumnId As String = "Id"
+        Public Shared ReadOnly Property ColumnGroupName As String = "GroupName"
+        Public Shared ReadOnly Property ColumnHost As String = "Host"
+        Public Shared ReadOnly Property ColumnPort As String = "Port"
+        Public Shared ReadOnly Property ColumnUser As String = "UserName"
+        Public Shared ReadOnly Property ColumnSecurity As String = "Security"
+        Public Shared ReadOnly Property ColumnStatus As String = "Status"
+        Public Shared ReadOnly Property ColumnNote As String = "Note"
+        Public Shared ReadOnly Property CaptionId As String = "No."
+        Public Shared ReadOnly Property CaptionGroupName As String = "Group"
+        Public Shared ReadOnly Property CaptionHost As String = "Server"
+        Public Shared ReadOnly Property CaptionPort As String = "Port"
+        Public Shared ReadOnly Property CaptionUser As String = "User"
+        Public Shared ReadOnly Property DefaultGroupName As String = "Default"
+        Public Shared ReadOnly Property LikeWildcard As String = "%"
+        Public Shared ReadOnly Property LabelSeparator As String = " ("
+        Public Shared ReadOnly Property LabelSuffix As String = ")"
+        Public Shared ReadOnly Property LogErrorPrefix As String = "Mail servers: "
+        Public Shared ReadOnly Property LogQueryErrorPrefix As String = "Mail servers query: "
+
         ' Licence (헢.라이선스관리) and the side files
         Public Shared ReadOnly Property 인증키_암호 As String = "sms-gateway-licence-file"
 
@@ -503,5 +556,100 @@ Namespace App
         Public Shared ReadOnly Property 혬혱 As String = NameOf(혬혱)
         Public Shared ReadOnly Property 혬혲 As String = NameOf(혬혲)
         Public Shared ReadOnly Property 혬혳 As String = NameOf(혬혳)
+        Public Shared ReadOnly Property 허햺 As String = NameOf(허햺)
+        Public Shared ReadOnly Property 허헋 As String = NameOf(허헋)
+        Public Shared ReadOnly Property 허혀 As String = NameOf(허혀)
+        Public Shared ReadOnly Property 헝헄 As String = NameOf(헝헄)
+        Public Shared ReadOnly Property 헝헜 As String = NameOf(헝헜)
+        Public Shared ReadOnly Property 헝헨 As String = NameOf(헝헨)
+        Public Shared ReadOnly Property 헝혅 As String = NameOf(헝혅)
+        Public Shared ReadOnly Property 헝혐 As String = NameOf(헝혐)
+        Public Shared ReadOnly Property 헝혒 As String = NameOf(헝혒)
+        Public Shared ReadOnly Property 헝혦 As String = NameOf(헝혦)
+        Public Shared ReadOnly Property 헝혰 As String = NameOf(헝혰)
+        Public Shared ReadOnly Property 헟햴 As String = NameOf(헟햴)
+        Public Shared ReadOnly Property 헟햶 As String = NameOf(헟햶)
+        Public Shared ReadOnly Property 헟햷 As String = NameOf(헟햷)
+        Public Shared ReadOnly Property 헟햸 As String = NameOf(헟햸)
+        Public Shared ReadOnly Property 헟햽 As String = NameOf(헟햽)
+        Public Shared ReadOnly Property 헟햿 As String = NameOf(헟햿)
+        Public Shared ReadOnly Property 헟헀 As String = NameOf(헟헀)
+        Public Shared ReadOnly Property 헟헁 As String = NameOf(헟헁)
+        Public Shared ReadOnly Property 헟헃 As String = NameOf(헟헃)
+        Public Shared ReadOnly Property 헟헄 As String = NameOf(헟헄)
+        Public Shared ReadOnly Property 헟헆 As String = NameOf(헟헆)
+        Public Shared ReadOnly Property 헟헇 As String = NameOf(헟헇)
+        Public Shared ReadOnly Property 헟헌 As String = NameOf(헟헌)
+        Public Shared ReadOnly Property 헟헍 As String = NameOf(헟헍)
+        Public Shared ReadOnly Property 헟헐 As String = NameOf(헟헐)
+        Public Shared ReadOnly Property 헟헒 As String = NameOf(헟헒)
+        Public Shared ReadOnly Property 헟헓 As String = NameOf(헟헓)
+        Public Shared ReadOnly Property 헟헔 As String = NameOf(헟헔)
+        Public Shared ReadOnly Property 헟헖 As String = NameOf(헟헖)
+        Public Shared ReadOnly Property 헟헗 As String = NameOf(헟헗)
+        Public Shared ReadOnly Property 헟험 As String = NameOf(헟험)
+        Public Shared ReadOnly Property 헟헙 As String = NameOf(헟헙)
+        Public Shared ReadOnly Property 헟헚 As String = NameOf(헟헚)
+        Public Shared ReadOnly Property 헟헛 As String = NameOf(헟헛)
+        Public Shared ReadOnly Property 헟헜 As String = NameOf(헟헜)
+        Public Shared ReadOnly Property 헟헠 As String = NameOf(헟헠)
+        Public Shared ReadOnly Property 헟헡 As String = NameOf(헟헡)
+        Public Shared ReadOnly Property 헟헤 As String = NameOf(헟헤)
+        Public Shared ReadOnly Property 헟헥 As String = NameOf(헟헥)
+        Public Shared ReadOnly Property 헟헦 As String = NameOf(헟헦)
+        Public Shared ReadOnly Property 헟헧 As String = NameOf(헟헧)
+        Public Shared ReadOnly Property 헟헨 As String = NameOf(헟헨)
+        Public Shared ReadOnly Property 헟헩 As String = NameOf(헟헩)
+        Public Shared ReadOnly Property 헟헬 As String = NameOf(헟헬)
+        Public Shared ReadOnly Property 헟헮 As String = NameOf(헟헮)
+        Public Shared ReadOnly Property 헟헯 As String = NameOf(헟헯)
+        Public Shared ReadOnly Property 헟헰 As String = NameOf(헟헰)
+        Public Shared ReadOnly Property 헟헱 As String = NameOf(헟헱)
+        Public Shared ReadOnly Property 헟헲 As String = NameOf(헟헲)
+        Public Shared ReadOnly Property 헟헴 As String = NameOf(헟헴)
+        Public Shared ReadOnly Property 헟헵 As String = NameOf(헟헵)
+        Public Shared ReadOnly Property 헟헶 As String = NameOf(헟헶)
+        Public Shared ReadOnly Property 헟헷 As String = NameOf(헟헷)
+        Public Shared ReadOnly Property 헟헸 As String = NameOf(헟헸)
+        Public Shared ReadOnly Property 헟헹 As String = NameOf(헟헹)
+        Public Shared ReadOnly Property 헟헺 As String = NameOf(헟헺)
+        Public Shared ReadOnly Property 헟헻 As String = NameOf(헟헻)
+        Public Shared ReadOnly Property 헟헼 As String = NameOf(헟헼)
+        Public Shared ReadOnly Property 헟헿 As String = NameOf(헟헿)
+        Public Shared ReadOnly Property 헟혁 As String = NameOf(헟혁)
+        Public Shared ReadOnly Property 헟혃 As String = NameOf(헟혃)
+        Public Shared ReadOnly Property 헟현 As String = NameOf(헟현)
+        Public Shared ReadOnly Property 헟혅 As String = NameOf(헟혅)
+        Public Shared ReadOnly Property 헟혆 As String = NameOf(헟혆)
+        Public Shared ReadOnly Property 헟혌 As String = NameOf(헟혌)
+        Public Shared ReadOnly Property 헟혎 As String = NameOf(헟혎)
+        Public Shared ReadOnly Property 헟혏 As String = NameOf(헟혏)
+        Public Shared ReadOnly Property 헟혐 As String = NameOf(헟혐)
+        Public Shared ReadOnly Property 헟협 As String = NameOf(헟협)
+        Public Shared ReadOnly Property 헟혒 As String = NameOf(헟혒)
+        Public Shared ReadOnly Property 헟형 As String = NameOf(헟형)
+        Public Shared ReadOnly Property 헟혖 As String = NameOf(헟혖)
+        Public Shared ReadOnly Property 헟혘 As String = NameOf(헟혘)
+        Public Shared ReadOnly Property 헟혙 As String = NameOf(헟혙)
+        Public Shared ReadOnly Property 헟혚 As String = NameOf(헟혚)
+        Public Shared ReadOnly Property 헟혛 As String = NameOf(헟혛)
+        Public Shared ReadOnly Property 헟혜 As String = NameOf(헟혜)
+        Public Shared ReadOnly Property 헟혝 As String = NameOf(헟혝)
+        Public Shared ReadOnly Property 헟혟 As String = NameOf(헟혟)
+        Public Shared ReadOnly Property 헟혠 As String = NameOf(헟혠)
+        Public Shared ReadOnly Property 헟혡 As String = NameOf(헟혡)
+        Public Shared ReadOnly Property 헟혣 As String = NameOf(헟혣)
+        Public Shared ReadOnly Property 헟혤 As String = NameOf(헟혤)
+        Public Shared ReadOnly Property 헟혦 As String = NameOf(헟혦)
+        Public Shared ReadOnly Property 헟혧 As String = NameOf(헟혧)
+        Public Shared ReadOnly Property 헟혩 As String = NameOf(헟혩)
+        Public Shared ReadOnly Property 헟혪 As String = NameOf(헟혪)
+        Public Shared ReadOnly Property 헟혫 As String = NameOf(헟혫)
+        Public Shared ReadOnly Property 헟혭 As String = NameOf(헟혭)
+        Public Shared ReadOnly Property 헟혮 As String = NameOf(헟혮)
+        Public Shared ReadOnly Property 헟혱 As String = NameOf(헟혱)
+        Public Shared ReadOnly Property 헟혲 As String = NameOf(헟혲)
+        Public Shared ReadOnly Property 헟혳 As String = NameOf(헟혳)
+        Public Shared ReadOnly Property 헿 As String = NameOf(헿)
     End Class
 End Namespace

@@ -101,6 +101,16 @@ Namespace Common
             End Try
         End Sub
 
+        ''' <summary>Text as entered, without surrounding blanks ("" for Nothing).</summary>
+        Public Function NormalizeText(text As String) As String
+            Return If(text, "").Trim()
+        End Function
+
+        ''' <summary>True for a well-formed host name or IP address.</summary>
+        Public Function IsValidHost(host As String) As Boolean
+            Return Uri.CheckHostName(NormalizeText(host)) <> UriHostNameType.Unknown
+        End Function
+
         ''' <summary>The number without blanks, brackets and dots; dashes stay.</summary>
         Public Function NormalizeNumber(number As String) As String
             If number Is Nothing Then Return ""

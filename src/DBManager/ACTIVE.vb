@@ -314,6 +314,7 @@ Public Class ACTIVE
         command.CommandText = ResourceStrings.SqlUpdateServer()
         command.Parameters.AddWithValue(ResourceStrings.ParamGroupName(), GroupName)
         command.Parameters.AddWithValue(ResourceStrings.ParamHost(), Host)
+        command.Parameters.AddWithValue(ResourceStrings.ParamPort(), Port)
         command.Parameters.AddWithValue(ResourceStrings.ParamUser(), UserName)
         command.Parameters.AddWithValue(ResourceStrings.ParamPassword(), Password)
         command.Parameters.AddWithValue(ResourceStrings.ParamSecurity(), Security)

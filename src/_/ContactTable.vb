@@ -6,7 +6,7 @@ Namespace 헢
         Public Shared Sub CreateTable()
             Using connection = DBManager.DbConfig.Open(), command As New SQLiteCommand(
                 "CREATE TABLE IF NOT EXISTS Groups (Id INTEGER PRIMARY KEY AUTOINCREMENT, Name TEXT UNIQUE); " &
-                "CREATE TABLE IF NOT EXISTS Contacts (Id INTEGER PRIMARY KEY AUTOINCREMENT, ContactName TEXT, Number TEXT, GroupID INTEGER, Comment TEXT); " &
+                "CREATE TABLE IF NOT EXISTS Contacts (Id INTEGER PRIMARY KEY AUTOINCREMENT, ContactName TEXT, Number TEXT, GroupID INTEGER, Comment TEXT, Field1 TEXT, Field2 TEXT, Field3 TEXT); " &
                 "INSERT OR IGNORE INTO Groups (Id, Name) VALUES (1, 'General');", connection)
                 command.ExecuteNonQuery()
             End Using
@@ -22,26 +22,61 @@ Namespace 헢
         End Function
     End Class
 
-    ''' <summary>One phonebook contact (table Contacts).</summary>
-    Public Class ContactTable
-        Public Property ContactName As String
-        Public Property Number As String
-        Public Property GroupID As Object
-        Public Property Comment As String = ""
+    ''' <summary>One phonebook entry (table Contacts): a contact or a registered user.</summary>
+    Public Class 사용자
+        Public Property 사용자이름 As String
+        Public Property 연락처 As String
+        Public Property 이메일주소 As String = ""
+        Public Property 직급 As String = ""
+        Public Property 부서 As String = ""
+        Public Property 비고 As String = ""
+        Public Property 분류 As Integer = 1
 
-        Public Function Add() As Boolean
+        Private Const Values As String = "(@name, @number, @group, @mail, @field1, @field2, @field3)"
+
+        Private Function Run(sql As String, Optional id As Integer = 0) As Boolean
             Try
-                Using connection = DBManager.DbConfig.Open(), command As New SQLiteCommand("INSERT INTO Contacts (ContactName, Number, GroupID, Comment) VALUES (@name, @number, @group, @comment)", connection)
-                    command.Parameters.AddWithValue("@name", ContactName)
-                    command.Parameters.AddWithValue("@number", Number)
-                    command.Parameters.AddWithValue("@group", GroupID)
-                    command.Parameters.AddWithValue("@comment", Comment)
+                Using connection = DBManager.DbConfig.Open(), command As New SQLiteCommand(sql, connection)
+                    With command.Parameters
+                        .AddWithValue("@name", 사용자이름) : .AddWithValue("@number", 연락처) : .AddWithValue("@group", 분류) : .AddWithValue("@mail", 이메일주소)
+                        .AddWithValue("@field1", 직급) : .AddWithValue("@field2", 부서) : .AddWithValue("@field3", 비고) : .AddWithValue("@id", id)
+                    End With
                     Return command.ExecuteNonQuery() = 1
                 End Using
             Catch ex As Exception
                 Common.WriteLog("Contacts: " & ex.Message)
                 Return False
             End Try
+        End Function
+
+        ''' <summary>Adds the entry.</summary>
+        Public Function 추가() As Boolean
+            Return Run("INSERT INTO Contacts (ContactName, Number, GroupID, Comment, Field1, Field2, Field3) VALUES " & Values)
+        End Function
+
+        ''' <summary>Overwrites the entry sid.</summary>
+        Public Function 수정(sid As Integer) As Boolean
+            Return Run("UPDATE Contacts SET (ContactName, Number, GroupID, Comment, Field1, Field2, Field3) = " & Values & " WHERE Id = @id", sid)
+        End Function
+
+        ''' <summary>Reads the entry sid.</summary>
+        Public Sub 가져오기(sid As Integer)
+            For Each row As DataRow In 목록(-1, sid).Rows
+                사용자이름 = CStr(row(1)) : 연락처 = CStr(row(2)) : 이메일주소 = CStr(row(3))
+                직급 = CStr(row(4)) : 부서 = CStr(row(5)) : 비고 = CStr(row(6)) : 분류 = CInt(row(7))
+            Next
+        End Sub
+
+        ''' <summary>The entries of a group (-1 for all), or the one entry sid: id, name, number, comment, three fields, group.</summary>
+        Public Shared Function 목록(group As Integer, Optional sid As Integer = 0) As DataTable
+            Dim table As New DataTable
+            Using connection = DBManager.DbConfig.Open(), command As New SQLiteCommand("SELECT Id, ContactName, Number, Comment, Field1, Field2, Field3, GroupID FROM Contacts " &
+                    "WHERE (@group < 0 OR GroupID = @group) AND (@id = 0 OR Id = @id) ORDER BY ContactName", connection), adapter As New SQLiteDataAdapter(command)
+                command.Parameters.AddWithValue("@group", group)
+                command.Parameters.AddWithValue("@id", sid)
+                adapter.Fill(table)
+            End Using
+            Return table
         End Function
     End Class
 

@@ -277,6 +277,8 @@ Namespace 헢
             LabelCaption2.Text = App.ResourceStrings.AppInfo_Version_Label & VersionInfo.GetVersion()
             FillDevices()
             RefreshTasks()
+            RefreshRules()
+            RefreshPhonebook()
             cmbType.Items.AddRange({"", "Received", "Sent", "Temporary"})
             cmbStatus.Items.AddRange({"", "Read", "Replied", "Deleted", "Failed"})
             btnReset_Click(Nothing, Nothing)
@@ -559,6 +561,96 @@ Namespace 헢
         Private Sub WorkerSMS_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles WorkerSMS.ProgressChanged
             Dim message = CType(e.UserState, Common.SmsMessage)
             statusLabel.Text = message.ReceiverNumber & ": " & message.Status.ToString()
+        End Sub
+
+        ''' <summary>Lists the rules with their conditions and response.</summary>
+        Private Sub RefreshRules()
+            gridRules.Rows.Clear()
+            For Each rule As DataRow In 이벤트액션정보.List().Rows
+                Dim conditions = {"Sender", "Content", "Device", "Date", "Hours"}.Where(Function(c) CInt(rule("UseCondition" & c)) <> 0)
+                gridRules.Rows.Add(rule("Id"), rule("EventName"), rule("Priority"), rule("Flags"), String.Join(", ", conditions), rule("ResponseContent"), CInt(rule("Active")) <> 0)
+            Next
+        End Sub
+
+        Private Function SelectedRuleId() As Integer
+            If gridRules.CurrentRow Is Nothing Then Return 0
+            Return CInt(gridRules.CurrentRow.Cells(Column1.Index).Value)
+        End Function
+
+        Private Sub btnNewRule_Click(sender As Object, e As EventArgs) Handles btnNewRule.Click
+            Using form As New RuleEditForm
+                form.ShowDialog(Me)
+            End Using
+            RefreshRules()
+        End Sub
+
+        ''' <summary>Opens the selected rule in the rule screen, its boxes filled from the rule.</summary>
+        Private Sub btnRuleProperties_Click(sender As Object, e As EventArgs) Handles btnRuleProperties.Click, gridRules.DoubleClick
+            If SelectedRuleId() = 0 Then Return
+            Dim rule As New 이벤트액션정보
+            rule.Load(SelectedRuleId())
+            Using form As New RuleEditForm With {.IsEdit = True, .EditId = SelectedRuleId(), .SelectedConditionDevice = rule.ConditionDevice, .SelectedFlags = rule.Flags, .SelectedSmsDevice = rule.SmsDevice}
+                form.txtName.Text = rule.EventName : form.cmbPriority.Text = CStr(rule.Priority) : form.chkActive.Checked = rule.Active
+                form.chkConditionContent.Checked = rule.UseConditionContent : form.chkConditionDate.Checked = rule.UseConditionDate
+                form.chkConditionDevice.Checked = rule.UseConditionDevice : form.chkConditionHours.Checked = rule.UseConditionHours
+                form.chkConditionSender.Checked = rule.UseConditionSender : form.chkActionCMD.Checked = rule.UseActionCmd
+                form.chkActionEmail.Checked = rule.UseActionEmail : form.chkActionResponse.Checked = rule.UseActionResponse
+                form.chkActionSMS.Checked = rule.UseActionSms : form.chkActionURL.Checked = rule.UseActionUrl
+                form.dtaCondidionDateFrom.Value = rule.ConditionDateFrom : form.dtaConditionDateTo.Value = rule.ConditionDateTo
+                form.dtaConditionTimeFrom.Value = rule.ConditionTimeFrom : form.dtaConditionTimeTo.Value = rule.ConditionTimeTo
+                form.txtConditionSender.Text = rule.ConditionSender : form.txtConditionContent.Text = rule.ConditionContent
+                form.txtResponseContent.Text = rule.ResponseContent : form.txtSmsContent.Text = rule.SmsContent : form.txtSmsRecipient.Text = rule.SmsRecipient
+                form.txtEmailContent.Text = rule.EmailContent : form.txtEmailRecipient.Text = rule.EmailRecipient : form.txtEmailSubject.Text = rule.EmailSubject
+                form.txtURL.Text = rule.Url : form.txtCMD.Text = rule.Command
+                form.ShowDialog(Me)
+            End Using
+            RefreshRules()
+        End Sub
+
+        Private Sub btnDeleteRule_Click(sender As Object, e As EventArgs) Handles btnDeleteRule.Click
+            If SelectedRuleId() = 0 Then Return
+            이벤트액션정보.Delete(SelectedRuleId())
+            RefreshRules()
+        End Sub
+
+        ''' <summary>Lists the phonebook's groups, and the contacts of the selected one.</summary>
+        Private Sub RefreshPhonebook()
+            lvPhonebookGroups.Nodes.Clear()
+            For Each group As DataRow In GroupTable.Read().Rows
+                lvPhonebookGroups.Nodes.Add(New TreeNode(CStr(group(0))) With {.Tag = CInt(group(1))})
+            Next
+            If lvPhonebookGroups.Nodes.Count > 0 Then lvPhonebookGroups.SelectedNode = lvPhonebookGroups.Nodes(0)
+            lvPhonebookGroups_AfterSelect(Nothing, Nothing)
+        End Sub
+
+        Private Function SelectedGroupId() As Integer
+            Return If(lvPhonebookGroups.SelectedNode Is Nothing, 1, CInt(lvPhonebookGroups.SelectedNode.Tag))
+        End Function
+
+        Private Sub lvPhonebookGroups_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles lvPhonebookGroups.AfterSelect
+            dgvPhonebookEntries.Rows.Clear()
+            For Each entry As DataRow In 사용자.목록(SelectedGroupId()).Rows
+                dgvPhonebookEntries.Rows.Add(entry.ItemArray.Take(7).ToArray())
+            Next
+        End Sub
+
+        Private Sub btnPhonebookNewContact_Click(sender As Object, e As EventArgs) Handles btnPhonebookNewContact.Click
+            Using form As New 사용자직접등록_대화상자 With {.Category = SelectedGroupId()}
+                form.ShowDialog(Me)
+            End Using
+            lvPhonebookGroups_AfterSelect(Nothing, Nothing)
+        End Sub
+
+        Private Sub dgvPhonebookEntries_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvPhonebookEntries.CellDoubleClick
+            If e.RowIndex < 0 Then Return
+            Using form As New 사용자직접등록_대화상자 With {.Sid = CInt(dgvPhonebookEntries.Rows(e.RowIndex).Cells(colPhonebookId.Index).Value), .Category = SelectedGroupId()}
+                form.ShowDialog(Me)
+            End Using
+            lvPhonebookGroups_AfterSelect(Nothing, Nothing)
+        End Sub
+
+        Private Sub btnPhonegroupSend_Click(sender As Object, e As EventArgs) Handles btnPhonegroupSend.Click
+            OpenSendDialog(dgvPhonebookEntries.Rows.Cast(Of DataGridViewRow).Select(Function(row) CStr(row.Cells(colPhonebookNumber.Index).Value)).ToList())
         End Sub
 
         Private Sub AboutMenu_Click(sender As Object, e As EventArgs) Handles AboutMenu.Click

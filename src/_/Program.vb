@@ -21,6 +21,8 @@ Namespace 헢
             Common.SmsMessage.CreateTable()
             CampaignSender.CreateTable()
             GroupTable.CreateTable()
+            이벤트액션정보.CreateTable()
+            DBManager.ACTIVE.CreateTables()
             If CBool(If(gc_Setup(m_설정.API_USELESS), False)) Then m_로딩정지.Initialize()
             Dim mainForm As New GridForm
             AddHandler mainForm.Shown, Sub() SplashScreen.Close()

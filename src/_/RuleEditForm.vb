@@ -48,11 +48,11 @@ Namespace 헢
             ' This compares the whole DateTime values, date part included, not only the hour and
             ' minute shown.
             If Me.dtaConditionTimeTo.Value.ToBinary < Me.dtaConditionTimeFrom.Value.ToBinary Then
-                MsgBox("날자오류를 확인하시기 바랍니다", MsgBoxStyle.Exclamation)
+                MsgBox("시간오류를 확인하시기 바랍니다", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
             If Me.dtaConditionDateTo.Value.ToBinary < Me.dtaCondidionDateFrom.Value.ToBinary Then
-                MsgBox("시간오류를 확인하시기 바랍니다", MsgBoxStyle.Exclamation)
+                MsgBox("날자오류를 확인하시기 바랍니다", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
 

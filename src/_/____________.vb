@@ -37,7 +37,7 @@ Public Class 사용자직접등록_대화상자
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        If IsValidEmail(CStr(NormalizeInput(Me.txtNumber.Text))) = False Then
+        If New EmailValidator().IsValidEmail(Common.NormalizeText(Me.txtComment.Text)) = False Then
             MsgBox("유효하지 않은 이메일 주소입니다.", MsgBoxStyle.Exclamation)
             Return
         End If

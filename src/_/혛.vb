@@ -25,7 +25,7 @@ Namespace 헢
         ''' <summary>The side files' encryption.</summary>
         Public ReadOnly 햹혬 As New 암호도구(App.ResourceStrings.인증키_암호)
 
-        Public Function 햹햹(key As String) As String
+        Public Function 햹햹(key As String) As Object
             Return Common.ServerConfig(key)
         End Function
 

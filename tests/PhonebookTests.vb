@@ -1,0 +1,127 @@
+Imports DBManager
+
+Public Class PhonebookTests
+    Public Sub New()
+        UseTestDataFolder()
+        헢.CampaignSender.CreateTable()
+        헢.GroupTable.CreateTable()
+        헢.이벤트액션정보.CreateTable()
+    End Sub
+
+    <Fact>
+    Public Sub RuleIsCreatedEditedAndDeleted()
+        Using form As New 헢.RuleEditForm
+            form.Show()
+            form.txtName.Text = "night reply"
+            form.cmbPriority.Text = "5"
+            form.chkConditionSender.Checked = True
+            form.txtConditionSender.Text = "600100"
+            form.chkActionResponse.Checked = True
+            form.txtResponseContent.Text = "We are closed"
+            form.dtaConditionTimeFrom.Value = #2026-01-01 22:00#
+            form.dtaConditionTimeTo.Value = #2026-01-01 06:00#
+            Assert.Equal({"시간오류를 확인하시기 바랍니다"}, AnswerMessages(Sub() form.btnSave.PerformClick()))
+            form.dtaConditionTimeTo.Value = #2026-01-01 23:00#
+            form.dtaConditionDateTo.Value = form.dtaCondidionDateFrom.Value.AddDays(-1)
+            Assert.Equal({"날자오류를 확인하시기 바랍니다"}, AnswerMessages(Sub() form.btnSave.PerformClick()))
+            form.dtaConditionDateTo.Value = form.dtaCondidionDateFrom.Value
+            form.btnSave.PerformClick()
+        End Using
+        Using main As New 헢.GridForm
+            main.Show()
+            Dim row = main.gridRules.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = "night reply")
+            Assert.Equal("Sender", row.Cells(4).Value)
+            Assert.Equal("We are closed", row.Cells(5).Value)
+            main.gridRules.CurrentCell = row.Cells(1)
+            Dim shown As String = Nothing
+            InspectDialog(Of 헢.RuleEditForm)(Sub() Click(main, "btnRuleProperties"),
+                                              Sub(form)
+                                                  shown = form.txtResponseContent.Text
+                                                  form.txtResponseContent.Text = "Open at 8"
+                                                  form.btnSave.PerformClick()
+                                              End Sub)
+            Assert.Equal("We are closed", shown)
+            row = main.gridRules.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = "night reply")
+            Assert.Equal("Open at 8", row.Cells(5).Value)
+            main.gridRules.CurrentCell = row.Cells(1)
+            Click(main, "btnDeleteRule")
+            Assert.DoesNotContain(main.gridRules.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(1).Value) = "night reply")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ContactIsAddedShownAndSentTo()
+        Using add As New 헢.AddEditContact With {.Number = "600100990"}
+            add.Show()
+            add.txtName.Text = "Anna"
+            add.btnAdd.PerformClick()
+            Assert.Equal(DialogResult.OK, add.DialogResult)
+        End Using
+        Using main As New 헢.GridForm
+            main.Show()
+            Assert.Contains(main.dgvPhonebookEntries.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(1).Value) = "Anna" AndAlso CStr(r.Cells(2).Value) = "600100990")
+            Dim recipients As List(Of String) = Nothing
+            InspectDialog(Of 헢.Dialog_SendMessage)(Sub() Click(main, "btnPhonegroupSend"),
+                                                    Sub(dialog) recipients = dialog.gridMessages.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToList())
+            Assert.Contains("600100990", recipients)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UserIsRegisteredEditedAndABadAddressRefused()
+        Using form As New 헢.사용자직접등록_대화상자 With {.Category = 1}
+            form.Show()
+            form.txtName.Text = "Kim"
+            form.txtNumber.Text = "600100991"
+            form.txtComment.Text = "not-an-address"
+            Assert.Equal({"유효하지 않은 이메일 주소입니다."}, AnswerMessages(Sub() form.btnSave.PerformClick()))
+            form.txtComment.Text = "kim@example.com"
+            form.txtField1.Text = "manager"
+            form.btnSave.PerformClick()
+            Assert.Equal(DialogResult.OK, form.DialogResult)
+        End Using
+        Dim sid = CInt(헢.사용자.목록(1).Rows.Cast(Of DataRow).Single(Function(r) CStr(r(1)) = "Kim")(0))
+        Using form As New 헢.사용자직접등록_대화상자 With {.Sid = sid, .Category = 1}
+            form.Show()
+            Assert.Equal("manager", form.txtField1.Text)
+            form.txtField2.Text = "sales"
+            form.btnSave.PerformClick()
+        End Using
+        Dim user As New 헢.사용자
+        user.가져오기(sid)
+        Assert.Equal("sales", user.부서)
+        Assert.Equal("kim@example.com", user.이메일주소)
+    End Sub
+
+    <Fact>
+    Public Sub RuleEngineEndsAtItsHiddenConnection()
+        ' The rule engine's store is reached through a connection text built from hidden strings.
+        Assert.ThrowsAny(Of ArgumentException)(Sub() 헢.혟.헊())
+    End Sub
+
+    <Fact>
+    Public Sub MailServerRegistryKeepsGroupsAndServers()
+        ACTIVE.CreateTables()
+        Assert.True(ACTIVE.GroupExists(App.ResourceStrings.DefaultGroupName))
+        Assert.True(ACTIVE.AddGroup("office"))
+        Assert.False(ACTIVE.AddGroup("office"))
+        Assert.True(ACTIVE.RenameGroup("office", "head office"))
+        Assert.False(ACTIVE.RenameGroup("office", "other"))
+        Dim server As New ACTIVE With {.GroupName = "head office", .Host = " smtp.example.com ", .Port = 25, .UserName = "u", .Password = "p", .Security = "none", .Note = "main"}
+        Assert.True(server.Insert())
+        Assert.False(New ACTIVE With {.GroupName = "head office", .Host = "smtp.example.com", .Port = 25}.Insert())
+        Dim id = CInt(ACTIVE.SearchServers("example").Rows(0)(App.ResourceStrings.CaptionId))
+        server.Port = 587
+        Assert.True(server.Update(id))
+        Dim loaded As New ACTIVE
+        loaded.Load(id)
+        Assert.Equal(587, loaded.Port)
+        Assert.Equal("smtp.example.com", loaded.Host)
+        Assert.Equal("head office", loaded.GroupName)
+        Assert.Equal(1, ACTIVE.GetServersByGroup("head office").Rows.Count)
+        Assert.Equal("head office (smtp.example.com)", ACTIVE.GetServerLabel("smtp.example.com"))
+        Assert.True(ACTIVE.DeleteGroup("head office"))
+        Assert.False(ACTIVE.GroupExists("head office"))
+        Assert.Equal(0, ACTIVE.SearchServers("example").Rows.Count)
+    End Sub
+End Class

@@ -12,7 +12,7 @@ Public Module Helpers
         Dim folder = Path.Combine(Path.GetTempPath(), "gateway-tests-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Common.DataFolder = folder & Path.DirectorySeparatorChar
-        Common.SmsMessage.CreateTable()
+        헢.Program.CreateTables()
     End Sub
 
     ''' <summary>A control or component of a form, by its field name.</summary>

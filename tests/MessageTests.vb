@@ -3,8 +3,6 @@ Imports System.IO
 Public Class MessageTests
     Public Sub New()
         UseTestDataFolder()
-        헢.CampaignSender.CreateTable()
-        헢.GroupTable.CreateTable()
     End Sub
 
     <Fact>

@@ -3,9 +3,6 @@ Imports DBManager
 Public Class PhonebookTests
     Public Sub New()
         UseTestDataFolder()
-        헢.CampaignSender.CreateTable()
-        헢.GroupTable.CreateTable()
-        헢.이벤트액션정보.CreateTable()
     End Sub
 
     <Fact>
@@ -101,7 +98,6 @@ Public Class PhonebookTests
 
     <Fact>
     Public Sub MailServerRegistryKeepsGroupsAndServers()
-        ACTIVE.CreateTables()
         Assert.True(ACTIVE.GroupExists(App.ResourceStrings.DefaultGroupName))
         Assert.True(ACTIVE.AddGroup("office"))
         Assert.False(ACTIVE.AddGroup("office"))

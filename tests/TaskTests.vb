@@ -3,7 +3,6 @@ Imports System.IO
 Public Class TaskTests
     Public Sub New()
         UseTestDataFolder()
-        헢.CampaignSender.CreateTable()
         PriteTo.DeviceManager.Devices.Clear()
         PriteTo.DeviceManager.Devices.Add("gsm", New Dictionary(Of String, String) From {
             {App.ResourceStrings.PortKey, "COM3"}, {App.ResourceStrings.ModelKey, "M35"}, {App.ResourceStrings.StatusKey, "1"}})

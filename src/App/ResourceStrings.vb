@@ -292,6 +292,104 @@ Namespace App
 
         ' Licence (헢.라이선스관리) and the side files
         Public Shared ReadOnly Property 인증키_암호 As String = "sms-gateway-licence-file"
+        Public Shared ReadOnly Property 빈문자열 As String = ""
+        Public Shared ReadOnly Property 라이선스변경_재시작 As String = "라이선스가 바뀌어 프로그램을 다시 시작합니다."
+        ''' <summary>No key is built in: a licence key comes only from the user.</summary>
+        Public Shared ReadOnly Property 라이선스키 As String = ""
+        Public Shared ReadOnly Property 인증키_파일명 As String = "license.dat"
+        Public Shared ReadOnly Property 기존_인증키_파일명 As String = "license.xml"
+        ' The licence clock check reads the message store's side files (hidden names).
+        Public Shared ReadOnly Property 시간파일_이름 As String
+            Get
+                Return 헙
+            End Get
+        End Property
+        Public Shared ReadOnly Property 날짜파일_이름 As String
+            Get
+                Return 헬
+            End Get
+        End Property
+        Public Shared ReadOnly Property 사용자수_쿼리 As String = "SELECT COUNT(*) FROM Contacts"
+        ''' <summary>The licence server's address: the LICENSE_SERVER setting, by default this machine.</summary>
+        Public Shared ReadOnly Property 라이선스서버 As String
+            Get
+                Dim address = Common.ServerConfig("LICENSE_SERVER")
+                Return If(address = "", "http://127.0.0.1:8765/", address.TrimEnd("/"c) & "/")
+            End Get
+        End Property
+        Public Shared ReadOnly Property 인증서버 As String
+            Get
+                Return 라이선스서버 & "activate"
+            End Get
+        End Property
+        Public Shared ReadOnly Property 반환서버 As String
+            Get
+                Return 라이선스서버 & "return"
+            End Get
+        End Property
+        Public Shared ReadOnly Property 라이선스정보서버 As String
+            Get
+                Return 라이선스서버 & "info"
+            End Get
+        End Property
+        Public Shared ReadOnly Property 체크서버 As String
+            Get
+                Return 라이선스서버 & "check"
+            End Get
+        End Property
+        Public Shared ReadOnly Property 무료사용확인서버 As String
+            Get
+                Return 라이선스서버 & "free"
+            End Get
+        End Property
+        Public Shared ReadOnly Property 사용자에이전트 As String = "SMS Gateway licence client"
+        Public Shared ReadOnly Property 메소드 As String = "POST"
+        Public Shared ReadOnly Property 콘텐츠타입 As String = "application/x-www-form-urlencoded"
+        Public Shared ReadOnly Property 키_라이선스키 As String = "key"
+        Public Shared ReadOnly Property 키_이름 As String = "name"
+        Public Shared ReadOnly Property 키_머신명 As String = "machine"
+        Public Shared ReadOnly Property 키_머신번호 As String = "machine_id"
+        Public Shared ReadOnly Property 키_바이오스 As String = "bios"
+        Public Shared ReadOnly Property 키_장치정보1 As String = "device1"
+        Public Shared ReadOnly Property 키_장치정보2 As String = "device2"
+        Public Shared ReadOnly Property 키_장치정보3 As String = "device3"
+        Public Shared ReadOnly Property 키_시리얼 As String = "serial"
+        Public Shared ReadOnly Property 키_고유번호 As String = "install_id"
+        Public Shared ReadOnly Property 항목_라이선스키 As String = "LicenseKey"
+        Public Shared ReadOnly Property 항목_고유번호 As String = "InstallId"
+        Public Shared ReadOnly Property 항목_메일 As String = "Mail"
+        Public Shared ReadOnly Property 태그_라이센스서버 As String = "OK"
+        Public Shared ReadOnly Property 태그_오류 As String = "ERROR"
+        Public Shared ReadOnly Property 태그_인증만료 As String = "EXPIRED"
+        Public Shared ReadOnly Property 태그_라이센스사용중지 As String = "SUSPENDED"
+        Public Shared ReadOnly Property 태그_라이선스삭제 As String = "DELETED"
+        Public Shared ReadOnly Property 태그_라이선스_소유_불가 As String = "NOT_ALLOWED"
+        Public Shared ReadOnly Property 태그_라이선스_사용_만료 As String = "USE_EXPIRED"
+        Public Shared ReadOnly Property 추가기기 As String = "추가 기기"
+        Public Shared ReadOnly Property 추가사용자 As String = "추가 사용자"
+        Public Shared ReadOnly Property PC As String = "PC"
+        Public Shared ReadOnly Property 모바일 As String = "모바일"
+        Public Shared ReadOnly Property 알수없음 As String = "알 수 없음"
+        Public Shared ReadOnly Property 기존_인증키_확인 As String = "이전 인증 파일을 찾았습니다."
+        Public Shared ReadOnly Property 기존_인증키_오류 As String = "이전 인증 파일을 옮기지 못했습니다: "
+        Public Shared ReadOnly Property 파일삭제 As String = "이전 인증 파일을 지웠습니다."
+        Public Shared ReadOnly Property 라이선스트라이얼 As String = "체험판으로 실행 중입니다."
+        Public Shared ReadOnly Property 서버와의_통신_오류 As String = "라이선스 서버와 통신하지 못했습니다: "
+        Public Shared ReadOnly Property 시간오류_메시지 As String = "시스템 시간이 올바르지 않습니다."
+        Public Shared ReadOnly Property 머신넘버_키값 As String = "SOFTWARE\Microsoft\Cryptography"
+        Public Shared ReadOnly Property 머신넘버_값1 As String = "MachineGuidBytes"
+        Public Shared ReadOnly Property 머신넘버_값2 As String = "MachineIdBytes"
+        Public Shared ReadOnly Property 머신넘버_값3 As String = "MachineGuid"
+        Public Shared ReadOnly Property 바이오스_키값 As String = "HARDWARE\DESCRIPTION\System\BIOS"
+        Public Shared ReadOnly Property 바이오스_값1 As String = "BIOSVersion"
+        Public Shared ReadOnly Property 바이오스_값2 As String = "SystemBiosVersion"
+        Public Shared ReadOnly Property 바이오스_값3 As String = "BiosSerial"
+        Public Shared ReadOnly Property WMI_쿼리형식 As String = "SELECT {0} FROM {1}"
+        Public Shared ReadOnly Property WMI_클래스1 As String = "Win32_BaseBoard"
+        Public Shared ReadOnly Property WMI_클래스2 As String = "Win32_DiskDrive"
+        Public Shared ReadOnly Property WMI_클래스3 As String = "Win32_Processor"
+        Public Shared ReadOnly Property WMI_속성1 As String = "SerialNumber"
+        Public Shared ReadOnly Property WMI_속성3 As String = "ProcessorId"
 
         ' Hidden strings: each returns its own name.
         Public Shared ReadOnly Property 햴헀 As String = NameOf(햴헀)

@@ -653,6 +653,12 @@ Namespace 헢
             OpenSendDialog(dgvPhonebookEntries.Rows.Cast(Of DataGridViewRow).Select(Function(row) CStr(row.Cells(colPhonebookNumber.Index).Value)).ToList())
         End Sub
 
+        Private Sub LicenseMenu_Click(sender As Object, e As EventArgs) Handles LicenseMenu.Click
+            Using form As New web.SoMail.License
+                form.ShowDialog(Me)
+            End Using
+        End Sub
+
         Private Sub AboutMenu_Click(sender As Object, e As EventArgs) Handles AboutMenu.Click
             Using about As New AppInfo
                 about.ShowDialog(Me)

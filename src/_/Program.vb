@@ -18,16 +18,22 @@ Namespace 헢
                 ' Reading a modem's details can fail; the devices stay loaded with their stored values.
                 Common.WriteLog("Devices: " & ex.Message)
             End Try
-            Common.SmsMessage.CreateTable()
-            CampaignSender.CreateTable()
-            GroupTable.CreateTable()
-            이벤트액션정보.CreateTable()
-            DBManager.ACTIVE.CreateTables()
+            CreateTables()
+            web.SoMail.xVariables.License.트라이얼여부확인()
             If CBool(If(gc_Setup(m_설정.API_USELESS), False)) Then m_로딩정지.Initialize()
             Dim mainForm As New GridForm
             AddHandler mainForm.Shown, Sub() SplashScreen.Close()
             Application.Run(mainForm)
             m_로딩정지.Dispose()
+        End Sub
+
+        ''' <summary>Creates the program's own tables where they are missing.</summary>
+        Public Sub CreateTables()
+            Common.SmsMessage.CreateTable()
+            CampaignSender.CreateTable()
+            GroupTable.CreateTable()
+            이벤트액션정보.CreateTable()
+            DBManager.ACTIVE.CreateTables()
         End Sub
     End Module
 End Namespace

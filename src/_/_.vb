@@ -636,6 +636,7 @@ Public Class 라이선스관리
             Dim dataStream As IO.Stream = resp.GetResponseStream()
 
             Dim str응답 As String = New StreamReader(dataStream).ReadToEnd()
+            resp.Close()
 
             If str응답 IsNot Nothing Then
                 Return str응답
@@ -727,6 +728,11 @@ Public Class 라이선스관리
         End Try
 
     End Function
+
+    ' 종료 안내: the program restarts to apply a licence change.
+    Public Sub exitMsg()
+        환경.로그기록(ResourceStrings.라이선스변경_재시작())
+    End Sub
 
     ' 바이트배열문자열
     Private Function 바이트배열_문자열(ByVal byteStr() As Byte) As String

@@ -37,17 +37,17 @@ Namespace 헢
             Return Common.NormalizeNumber(number)
         End Function
 
-        ''' <summary>True only while a real licence is active; until then sent texts carry the unlicensed suffix.</summary>
+        ''' <summary>True only while the licence manager holds an activated licence; until then sent texts carry the unlicensed suffix.</summary>
         Public ReadOnly Property 햹헸 As Boolean
             Get
-                Return False
+                Return web.SoMail.xVariables.License.상태 = 라이선스관리.상태_인증
             End Get
         End Property
 
-        ''' <summary>True when sending is blocked by the licence.</summary>
+        ''' <summary>True when the licence has expired: sending is blocked.</summary>
         Public ReadOnly Property 햹혫 As Boolean
             Get
-                Return False
+                Return web.SoMail.xVariables.License.상태 = 라이선스관리.상태_만료
             End Get
         End Property
     End Module

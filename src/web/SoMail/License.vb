@@ -9,9 +9,9 @@ Public Class License
             Exit Sub
         End If
 
-        xVariables.License.Key = Me.txtLicenseKey.Text
-        If xVariables.License.Activate() Then
-            xVariables.License.filewriter()
+        xVariables.License.라이선스키 = Me.txtLicenseKey.Text
+        If xVariables.License.서버에서인증받았거나() Then
+            xVariables.License.XML저장()
             xVariables.License.exitMsg()
             MsgBox(xLang.getString("License", 5), MsgBoxStyle.Information, xLang.getString("License", 4))
             ' Application.Exit only asks the message loops to close and then returns, so the next
@@ -28,7 +28,7 @@ Public Class License
         Me.lblVersion.Text = xLang.getString("License", 14) & xVariables.ThisVersion
         ' When not licensed, the designer defaults stay: Activate is enabled and Deactivate is
         ' disabled.
-        If xVariables.License.Status Then
+        If xVariables.License.트라이얼여부확인() Then
             Me.txtLicenseStatus.Font = New Drawing.Font(Me.txtLicenseStatus.Font.FontFamily, 8, Drawing.FontStyle.Bold)
             Me.txtLicenseStatus.ForeColor = System.Drawing.Color.Green
             Me.txtLicenseHolder.ReadOnly = True
@@ -36,13 +36,12 @@ Public Class License
             Me.btnActivate.Enabled = False
             Me.btnDeactivate.Enabled = True
         End If
-        Me.txtLicenseStatus.Text = xVariables.License.statusString
-        Me.txtLicenseHolder.Text = xVariables.License.Registered_To
-        Me.txtLicenseKey.Text = xVariables.License.Key
-        ' CodeBase is a file URI, so the directory part is turned back into a local path before
-        ' the license text is loaded from the Library folder.
-        Dim gspath As String = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.CodeBase)
-        Me.richLicenseText.LoadFile(New Uri(gspath).LocalPath & "\Library\license.rtf")
+        Me.txtLicenseStatus.Text = xVariables.License.지원장비이름확인()
+        Me.txtLicenseHolder.Text = xVariables.License.라이선스명
+        Me.txtLicenseKey.Text = xVariables.License.라이선스키
+        ' The license text is loaded from the Library folder beside the program.
+        Dim gspath As String = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.Location)
+        Me.richLicenseText.LoadFile(gspath & "\Library\license.rtf")
     End Sub
 
     Private Sub btnDeactivate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeactivate.Click
@@ -50,7 +49,7 @@ Public Class License
         Dim dr As DialogResult = MessageBox.Show(xLang.getErrString("License", 2), "Deactivate", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         ' Any answer but No clears the license and restarts.
         If dr <> DialogResult.No Then
-            xVariables.License.textfileclear()
+            xVariables.License.라이선스반환()
             MsgBox(xLang.getErrString("License", 3), MsgBoxStyle.Information)
             System.Windows.Forms.Application.Exit()
             Process.Start(System.Windows.Forms.Application.ExecutablePath)

@@ -8,19 +8,24 @@ Public Class RestTests
 
     Private ReadOnly api As New Common.Rest
     Private ReadOnly client As New HttpClient
-    Private ReadOnly root As String
+    Private root As String
 
     Public Sub New()
         UseTestDataFolder()
         PriteTo.DeviceManager.Devices.Clear()
         PriteTo.DeviceManager.Devices.Add("m1", New Dictionary(Of String, String) From {
             {App.ResourceStrings.PortKey, "COM3"}, {App.ResourceStrings.DescriptionKey, "first"}, {App.ResourceStrings.ModelKey, "M35"}, {App.ResourceStrings.StatusKey, "1"}})
-        Dim port = FreePort()
         헢.gc_Setup(헢.m_설정.API_KEY) = "key1"
         헢.gc_Setup(헢.m_설정.APISERVER_IP) = "127.0.0.1"
-        헢.gc_Setup(헢.m_설정.APISERVER_PORT) = port
         헢.gc_Setup(헢.m_설정.API_PERMIT_IP) = ""
-        api.Initialize()
+        Start(api)
+    End Sub
+
+    ''' <summary>Starts an API instance on a new port; a start failure (a message box) fails the test.</summary>
+    Private Sub Start(instance As Common.Rest)
+        Dim port = FreePort()
+        헢.gc_Setup(헢.m_설정.APISERVER_PORT) = port
+        Assert.Empty(AnswerMessages(AddressOf instance.Initialize))
         root = "http://127.0.0.1:" & port & "/"
     End Sub
 
@@ -74,14 +79,14 @@ Public Class RestTests
         api.Dispose()
         헢.gc_Setup(헢.m_설정.API_PERMIT_IP) = "10.1.2.0/24, 192.168.0.1"
         Using guarded As New Common.Rest
-            guarded.Initialize()
+            Start(guarded)
             Dim code As HttpStatusCode
             GetText("send/?method=status&password=key1", code)
             Assert.Equal(HttpStatusCode.Forbidden, code)
         End Using
         헢.gc_Setup(헢.m_설정.API_PERMIT_IP) = "127.0.0.0/8"
         Using allowed As New Common.Rest
-            allowed.Initialize()
+            Start(allowed)
             Dim code As HttpStatusCode
             GetText("send/?method=status&password=key1", code)
             Assert.Equal(HttpStatusCode.OK, code)

@@ -1121,22 +1121,22 @@ Namespace 헢
             'colPhonebookComment
             '
             Me.colPhonebookComment.Name = "colPhonebookComment"
-            Me.colPhonebookComment.HeaderText = "Comment"
+            Me.colPhonebookComment.HeaderText = "E-mail"
             '
             'colP1
             '
             Me.colP1.Name = "colP1"
-            Me.colP1.HeaderText = "P1"
+            Me.colP1.HeaderText = "Position"
             '
             'colP2
             '
             Me.colP2.Name = "colP2"
-            Me.colP2.HeaderText = "P2"
+            Me.colP2.HeaderText = "Department"
             '
             'colP3
             '
             Me.colP3.Name = "colP3"
-            Me.colP3.HeaderText = "P3"
+            Me.colP3.HeaderText = "Note"
             '
             'StatusBar
             '

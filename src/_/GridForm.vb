@@ -283,6 +283,7 @@ Namespace 헢
             cmbStatus.Items.AddRange({"", "Read", "Replied", "Deleted", "Failed"})
             btnReset_Click(Nothing, Nothing)
             TimerSMS.Start()
+            If CBool(If(gc_Setup(m_설정.SET_RUN_ATUO), False)) Then WindowState = FormWindowState.Minimized
         End Sub
 
         Private Sub GridForm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
@@ -327,6 +328,36 @@ Namespace 헢
                 form.ShowDialog(Me)
                 DeviceManager.Save()
             End Using
+        End Sub
+
+        ''' <summary>The bottom and right edges resize the borderless window.</summary>
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            MyBase.WndProc(m)
+            If m.Msg <> WM_NCHITTEST OrElse isMaximized Then Return
+            Dim point = PointToClient(MousePosition)
+            Dim right = point.X >= ClientSize.Width - 6, bottom = point.Y >= ClientSize.Height - 6
+            isResizing = right Or bottom
+            If right And bottom Then
+                m.Result = New IntPtr(HTBOTTOMRIGHT)
+            ElseIf right Then
+                m.Result = New IntPtr(HTRIGHT)
+            ElseIf bottom Then
+                m.Result = New IntPtr(HTBOTTOM)
+            End If
+        End Sub
+
+        ''' <summary>Minimised, the window goes to the tray when the settings ask for it.</summary>
+        Private Sub GridForm_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+            If WindowState = FormWindowState.Minimized AndAlso CBool(If(gc_Setup(m_설정.SET_MIN_TODOCK), False)) Then
+                Hide()
+                NotifyIcon.Visible = True
+            End If
+        End Sub
+
+        Private Sub NotifyIcon_DoubleClick(sender As Object, e As EventArgs) Handles NotifyIcon.DoubleClick
+            Show()
+            WindowState = If(isMaximized, FormWindowState.Maximized, FormWindowState.Normal)
+            NotifyIcon.Visible = False
         End Sub
 
         Private Sub ButtonMinimize_Click(sender As Object, e As EventArgs) Handles ButtonMinimize.Click

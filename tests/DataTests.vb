@@ -33,6 +33,12 @@ Public Class DataTests
             Assert.Equal({헢.DBFileName, "Logs.txt"}, archive.Entries.Select(Function(e) e.FullName).OrderBy(Function(n) n, StringComparer.Ordinal))
         End Using
         Assert.False(Directory.Exists(헢.ApplicationData & 헢.DataFolder))
+        ' Choosing that zip for a restore offers only the items it holds.
+        Using restore As New 헢.SaveRestoreForm
+            restore.Show()
+            AnswerMessages(Sub() Click(restore, "btnRestoreBrowse"), fileName:=zip)
+            Assert.Equal({True, False, False, True}, {"chkRestoreDB", "chkRestoreDevices", "chkRestoreSettings", "chkRestoreLogs"}.Select(Function(name) Ctl(Of CheckBox)(restore, name).Enabled))
+        End Using
     End Sub
 
     <Fact>

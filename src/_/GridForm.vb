@@ -566,7 +566,10 @@ Namespace 헢
 
         ''' <summary>The send loop: each due message goes out through its device's modem.</summary>
         Private Sub WorkerSMS_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles WorkerSMS.DoWork
-            For Each message In Common.SmsMessage.Due()
+            Dim due = Common.SmsMessage.Due()
+            e.Result = due.Count
+            If due.Count > 0 Then WorkerSMS.ReportProgress(due.Count)
+            For Each message In due
                 Dim sent As Boolean = False
                 Try
                     If DeviceManager.Devices.ContainsKey(message.ModuleKey) Then
@@ -590,8 +593,24 @@ Namespace 헢
         End Sub
 
         Private Sub WorkerSMS_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles WorkerSMS.ProgressChanged
+            If e.UserState Is Nothing Then
+                Notify(m_설정.NOTI_PULL_NEWMSG, e.ProgressPercentage & " message(s) waiting to be sent")
+                Return
+            End If
             Dim message = CType(e.UserState, Common.SmsMessage)
             statusLabel.Text = message.ReceiverNumber & ": " & message.Status.ToString()
+        End Sub
+
+        Private Sub WorkerSMS_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles WorkerSMS.RunWorkerCompleted
+            If e.Error Is Nothing AndAlso CInt(e.Result) > 0 Then Notify(m_설정.NOTI_ENDQUEUE, "All waiting messages were processed")
+        End Sub
+
+        ''' <summary>A tray notification, when its setting is on (and, if so set, only while minimised).</summary>
+        Private Sub Notify(setting As String, message As String)
+            If Not CBool(If(gc_Setup(setting), False)) Then Return
+            If CBool(If(gc_Setup(m_설정.NOTI_MINSTATE), False)) AndAlso Visible AndAlso WindowState <> FormWindowState.Minimized Then Return
+            NotifyIcon.Visible = True
+            NotifyIcon.ShowBalloonTip(5000, Text, message, ToolTipIcon.Info)
         End Sub
 
         ''' <summary>Lists the rules with their conditions and response.</summary>

@@ -47,6 +47,8 @@ Public Class LicenceTests
         Assert.True(CBool(licence.Get무료사용신청확인()))
         Assert.Equal(Date.Today, licence.서버확인일)
         Assert.Equal({"/return", "/info", "/check", "/free"}, server.Requests)
+        ' The user cap: fewer than 100 phonebook entries pass.
+        Assert.True(CBool(licence.Get라이센스와환경변수가충분한가()))
         ' The clock check finds no clock files and says so.
         Dim clockError As Boolean
         Assert.Equal({App.ResourceStrings.시간오류_메시지}, AnswerMessages(Sub() clockError = CBool(licence.시간파일확인하기())))

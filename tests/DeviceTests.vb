@@ -105,6 +105,8 @@ Public Class DeviceTests
             Dim messages = AnswerMessages(Sub() Click(pin, "btnSave"))
             DeviceManager.RemoveLock("COM51", True)
             Assert.Equal({App.ResourceStrings.DeviceBusyPrefix & "pinmodem 먼저 중지하세요."}, messages)
+            ' Free, the port is driven; no modem answers, so the change is refused.
+            Assert.Equal({"새로운 비밀번호 실패."}, AnswerMessages(Sub() Click(pin, "btnSave")))
         End Using
     End Sub
 End Class

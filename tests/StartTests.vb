@@ -32,6 +32,17 @@ Public Class StartTests
         Assert.Contains(version, splashText)
         Assert.NotNull(main)
         Assert.Contains(version, main.Controls.Find("LabelCaption2", True)(0).Text)
+        ' The send loop keeps running: two messages queued one after the other are both tried.
+        For Each number In {"600100111", "600100112"}
+            Dim message As New Common.SmsMessage With {.ModuleKey = "absent", .ReceiverNumber = number, .Content = "x", .ReserveTime = CStr(Now)}
+            message.InitSend()
+            Dim waitUntil = Date.Now.AddSeconds(30)
+            Do
+                Thread.Sleep(200)
+                message.Load(message.MessageId)
+            Loop While message.Status = Common.SmsMessage.States.Pending AndAlso Date.Now < waitUntil
+            Assert.Equal(Common.SmsMessage.States.Failed, message.Status)
+        Next
         ' The splash goes away once the main window is shown.
         deadline = Date.Now.AddSeconds(20)
         While Date.Now < deadline AndAlso FindForm("SplashForm") IsNot Nothing

@@ -7,6 +7,9 @@ Namespace 헢
         Public Sub Main()
             Application.EnableVisualStyles()
             Application.SetCompatibleTextRenderingDefault(False)
+            ' The main thread makes the first control: the splash is made on another thread, and Mono
+            ' hands every BackgroundWorker event to the thread that made the first control.
+            Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
             IO.Directory.CreateDirectory(ApplicationData)
             ApplyPendingRestore()
             Common.LoadSettings()

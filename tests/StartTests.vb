@@ -32,17 +32,6 @@ Public Class StartTests
         Assert.Contains(version, splashText)
         Assert.NotNull(main)
         Assert.Contains(version, main.Controls.Find("LabelCaption2", True)(0).Text)
-        ' The send loop keeps running: two messages queued one after the other are both tried.
-        For Each number In {"600100111", "600100112"}
-            Dim message As New Common.SmsMessage With {.ModuleKey = "absent", .ReceiverNumber = number, .Content = "x", .ReserveTime = CStr(Now)}
-            message.InitSend()
-            Dim waitUntil = Date.Now.AddSeconds(30)
-            Do
-                Thread.Sleep(200)
-                message.Load(message.MessageId)
-            Loop While message.Status = Common.SmsMessage.States.Pending AndAlso Date.Now < waitUntil
-            Assert.Equal(Common.SmsMessage.States.Failed, message.Status)
-        Next
         ' The splash goes away once the main window is shown.
         deadline = Date.Now.AddSeconds(20)
         While Date.Now < deadline AndAlso FindForm("SplashForm") IsNot Nothing
@@ -59,6 +48,53 @@ Public Class StartTests
             about.Show()
             Assert.Equal("Version " & 헢.VersionInfo.GetVersion(), about.Controls.Find("lblVersion", True)(0).Text)
             Assert.NotNull(about.Icon)
+        End Using
+    End Sub
+End Class
+
+Public Class StartedProgramTests
+    ''' <summary>Runs an action with the program's data folder pointed at another folder.</summary>
+    Private Shared Sub InFolder(folder As String, action As Action)
+        Dim saved = Common.DataFolder
+        Common.DataFolder = folder
+        Try
+            action()
+        Finally
+            Common.DataFolder = saved
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SendLoopKeepsRunningInTheStartedProgram()
+        UseTestDataFolder()
+        ' The program runs in a process of its own, with its data folder under a new config folder.
+        Dim config = IO.Path.Combine(IO.Path.GetTempPath(), "gateway-start-" & Guid.NewGuid().ToString("N"))
+        Dim folder = IO.Path.Combine(config, "SMS Gateway") & IO.Path.DirectorySeparatorChar
+        Dim queued As New List(Of Common.SmsMessage)
+        InFolder(folder,
+            Sub()
+                IO.Directory.CreateDirectory(folder)
+                헢.Program.CreateTables()
+                For Each delay In {0, 8}
+                    Dim message As New Common.SmsMessage With {.ModuleKey = "absent", .ReceiverNumber = "60010011" & delay, .Content = "x", .ReserveTime = CStr(Now.AddSeconds(delay))}
+                    message.InitSend()
+                    queued.Add(message)
+                Next
+            End Sub)
+        Dim start As New ProcessStartInfo("mono", """" & GetType(헢.Program).Assembly.Location & """") With {.UseShellExecute = False}
+        start.EnvironmentVariables("XDG_CONFIG_HOME") = config
+        Using program = Process.Start(start)
+            Try
+                Dim deadline = Date.Now.AddSeconds(60)
+                Do
+                    Threading.Thread.Sleep(500)
+                    InFolder(folder, Sub() queued.ForEach(Sub(m) m.Load(m.MessageId)))
+                Loop While queued.Any(Function(m) m.Status = Common.SmsMessage.States.Pending) AndAlso Date.Now < deadline AndAlso Not program.HasExited
+                ' The second message is due only after the loop's first round: both were tried.
+                Assert.All(queued, Sub(m) Assert.Equal(Common.SmsMessage.States.Failed, m.Status))
+            Finally
+                If Not program.HasExited Then program.Kill()
+            End Try
         End Using
     End Sub
 End Class

@@ -971,7 +971,7 @@ Namespace 헢
             'colTaskCountStat
             '
             Me.colTaskCountStat.Name = "colTaskCountStat"
-            Me.colTaskCountStat.HeaderText = "Sent"
+            Me.colTaskCountStat.HeaderText = "Processed"
             '
             'colTaskProgress
             '

@@ -34,9 +34,9 @@ Namespace Common
         Private Const Values As String = "@module, @name, @receiver, @time, @content, @type, @retry, @delete, @bulk, @registrant, @status, @task, @flash, @report"
 
         Public Shared Sub CreateTable()
-            Execute("CREATE TABLE IF NOT EXISTS SmsQueue (Id INTEGER PRIMARY KEY AUTOINCREMENT, ModuleKey TEXT, ModuleName TEXT, Receiver TEXT, " &
+            DBManager.DbConfig.Execute("CREATE TABLE IF NOT EXISTS SmsQueue (Id INTEGER PRIMARY KEY AUTOINCREMENT, ModuleKey TEXT, ModuleName TEXT, Receiver TEXT, " &
                     "ReserveTime TEXT, Content TEXT, DeliveryType INTEGER, RetryCount INTEGER, DeleteAfter INTEGER, Bulk INTEGER, Registrant TEXT, " &
-                    "Status INTEGER DEFAULT 0, TaskId INTEGER DEFAULT 0, Flash INTEGER DEFAULT 0, DeliveryReport INTEGER DEFAULT 0, SentTime TEXT, Result TEXT)", Nothing)
+                    "Status INTEGER DEFAULT 0, TaskId INTEGER DEFAULT 0, Flash INTEGER DEFAULT 0, DeliveryReport INTEGER DEFAULT 0, SentTime TEXT, Result TEXT)")
         End Sub
 
         ''' <summary>Stores the message in the queue and gives it its id.</summary>
@@ -161,26 +161,7 @@ Namespace Common
         End Function
 
         Private Shared Function Fill(command As SQLiteCommand) As DataTable
-            Dim table As New DataTable
-            Using connection = Open()
-                command.Connection = connection
-                Using adapter As New SQLiteDataAdapter(command)
-                    adapter.Fill(table)
-                End Using
-            End Using
-            command.Dispose()
-            Return table
+            Return DBManager.DbConfig.Fill(command)
         End Function
-
-        Private Shared Sub Execute(sql As String, values As Dictionary(Of String, Object))
-            Using connection = Open(), command As New SQLiteCommand(sql, connection)
-                If values IsNot Nothing Then
-                    For Each value In values
-                        command.Parameters.AddWithValue(value.Key, value.Value)
-                    Next
-                End If
-                command.ExecuteNonQuery()
-            End Using
-        End Sub
     End Class
 End Namespace

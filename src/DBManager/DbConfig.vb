@@ -15,5 +15,37 @@ Namespace DBManager
             connection.Open()
             Return connection
         End Function
+
+        ''' <summary>Runs a query (an unopened command) and answers its rows.</summary>
+        Public Shared Function Fill(command As SQLite.SQLiteCommand) As DataTable
+            Dim table As New DataTable
+            Using connection = Open(), adapter As New SQLite.SQLiteDataAdapter(command)
+                command.Connection = connection
+                adapter.Fill(table)
+            End Using
+            command.Dispose()
+            Return table
+        End Function
+
+        ''' <summary>Runs a query with its parameters, given as name, value, name, value ...</summary>
+        Public Shared Function Fill(sql As String, ParamArray values As Object()) As DataTable
+            Return Fill(Command(sql, values))
+        End Function
+
+        ''' <summary>Runs a statement with its parameters (name, value, ...); answers the rows it changed.</summary>
+        Public Shared Function Execute(sql As String, ParamArray values As Object()) As Integer
+            Using connection = Open(), statement = Command(sql, values)
+                statement.Connection = connection
+                Return statement.ExecuteNonQuery()
+            End Using
+        End Function
+
+        Private Shared Function Command(sql As String, values As Object()) As SQLite.SQLiteCommand
+            Dim result As New SQLite.SQLiteCommand(sql)
+            For i = 0 To values.Length - 2 Step 2
+                result.Parameters.AddWithValue(CStr(values(i)), values(i + 1))
+            Next
+            Return result
+        End Function
     End Class
 End Namespace

@@ -1,4 +1,5 @@
 Imports System.Data.SQLite
+Imports DBManager
 
 Namespace 헢
     ''' <summary>
@@ -35,27 +36,27 @@ Namespace 헢
             "(SELECT COUNT(*) FROM SmsQueue q WHERE q.TaskId = t.Id AND q.Status = 2) AS Failed"
 
         Public Shared Sub CreateTable()
-            Execute("CREATE TABLE IF NOT EXISTS Tasks (Id INTEGER PRIMARY KEY AUTOINCREMENT, Name TEXT, Status INTEGER DEFAULT 0, MessagesCount INTEGER DEFAULT 0, " &
+            DbConfig.Execute("CREATE TABLE IF NOT EXISTS Tasks (Id INTEGER PRIMARY KEY AUTOINCREMENT, Name TEXT, Status INTEGER DEFAULT 0, MessagesCount INTEGER DEFAULT 0, " &
                     "CreationDate TEXT, UpdateDate TEXT, FinishedDate TEXT, AlertsEmail TEXT, AlertsFinished INTEGER DEFAULT 0, AlertsErrors INTEGER DEFAULT 0)")
         End Sub
 
         ''' <summary>The newest tasks with their counts; the name column is Naam.</summary>
         Public Shared Function LoadTasksFromDatabase(count As Integer) As DataTable
-            Return Fill("SELECT t.Id, t.Name AS Naam, t.Status, t.CreationDate, t.FinishedDate, " & Counts & " FROM Tasks t ORDER BY t.Id DESC LIMIT @count", {"@count", count})
+            Return DbConfig.Fill("SELECT t.Id, t.Name AS Naam, t.Status, t.CreationDate, t.FinishedDate, " & Counts & " FROM Tasks t ORDER BY t.Id DESC LIMIT @count", {"@count", count})
         End Function
 
         ''' <summary>True when a task of this name exists, other than the task exceptId.</summary>
         Public Shared Function HasTask(name As String, exceptId As Integer) As Boolean
-            Return Fill("SELECT Id FROM Tasks WHERE Name = @name AND Id <> @id", {"@name", name, "@id", exceptId}).Rows.Count > 0
+            Return DbConfig.Fill("SELECT Id FROM Tasks WHERE Name = @name AND Id <> @id", {"@name", name, "@id", exceptId}).Rows.Count > 0
         End Function
 
         Public Shared Function GetTaskID(name As String) As Integer
-            Dim found = Fill("SELECT Id FROM Tasks WHERE Name = @name ORDER BY Id LIMIT 1", {"@name", name})
+            Dim found = DbConfig.Fill("SELECT Id FROM Tasks WHERE Name = @name ORDER BY Id LIMIT 1", {"@name", name})
             Return If(found.Rows.Count = 0, 0, CInt(found.Rows(0)(0)))
         End Function
 
         Public Sub CreateInDatabase()
-            Using connection = Open(), command As New SQLiteCommand("INSERT INTO Tasks (Name, Status, CreationDate, UpdateDate, FinishedDate, AlertsEmail) VALUES (@name, @status, @created, @created, @finished, @email); SELECT last_insert_rowid();", connection)
+            Using connection = DbConfig.Open(), command As New SQLiteCommand("INSERT INTO Tasks (Name, Status, CreationDate, UpdateDate, FinishedDate, AlertsEmail) VALUES (@name, @status, @created, @created, @finished, @email); SELECT last_insert_rowid();", connection)
                 command.Parameters.AddWithValue("@name", Name)
                 command.Parameters.AddWithValue("@status", CInt(Status))
                 command.Parameters.AddWithValue("@created", CreationDate.ToString("o"))
@@ -66,7 +67,7 @@ Namespace 헢
         End Sub
 
         Public Sub Load(id As Integer)
-            Dim found = Fill("SELECT t.*, " & Counts & " FROM Tasks t WHERE t.Id = @id", {"@id", id})
+            Dim found = DbConfig.Fill("SELECT t.*, " & Counts & " FROM Tasks t WHERE t.Id = @id", {"@id", id})
             If found.Rows.Count = 0 Then Return
             Dim row = found.Rows(0)
             Me.Id = id
@@ -85,7 +86,7 @@ Namespace 헢
 
         Public Function Save(id As Integer) As Boolean
             Try
-                Using connection = Open(), command As New SQLiteCommand("UPDATE Tasks SET Name = @name, AlertsEmail = @email, AlertsFinished = @finished, AlertsErrors = @errors, UpdateDate = @now WHERE Id = @id", connection)
+                Using connection = DbConfig.Open(), command As New SQLiteCommand("UPDATE Tasks SET Name = @name, AlertsEmail = @email, AlertsFinished = @finished, AlertsErrors = @errors, UpdateDate = @now WHERE Id = @id", connection)
                     command.Parameters.AddWithValue("@name", Name)
                     command.Parameters.AddWithValue("@email", Alerts_Email)
                     command.Parameters.AddWithValue("@finished", Alerts_Finished)
@@ -102,16 +103,16 @@ Namespace 헢
 
         ''' <summary>The ids of the task's messages.</summary>
         Public Shared Function LoadRecipients(id As Integer) As List(Of Integer)
-            Return Fill("SELECT Id FROM SmsQueue WHERE TaskId = @id ORDER BY Id", {"@id", id}).Rows.Cast(Of DataRow).Select(Function(row) CInt(row(0))).ToList()
+            Return DbConfig.Fill("SELECT Id FROM SmsQueue WHERE TaskId = @id ORDER BY Id", {"@id", id}).Rows.Cast(Of DataRow).Select(Function(row) CInt(row(0))).ToList()
         End Function
 
         Public Shared Sub ChangeStatus(id As Integer, status As States)
-            Execute("UPDATE Tasks SET Status = @status, UpdateDate = @now, FinishedDate = CASE WHEN @status = 4 THEN @now ELSE FinishedDate END WHERE Id = @id", {"@status", CInt(status), "@now", Now.ToString("o"), "@id", id})
+            DbConfig.Execute("UPDATE Tasks SET Status = @status, UpdateDate = @now, FinishedDate = CASE WHEN @status = 4 THEN @now ELSE FinishedDate END WHERE Id = @id", {"@status", CInt(status), "@now", Now.ToString("o"), "@id", id})
         End Sub
 
         ''' <summary>Records that count more messages were queued for the task now.</summary>
         Public Shared Sub SetLastTasked(id As Integer, count As Integer)
-            Execute("UPDATE Tasks SET MessagesCount = MessagesCount + @count, UpdateDate = @now WHERE Id = @id", {"@count", count, "@now", Now.ToString("o"), "@id", id})
+            DbConfig.Execute("UPDATE Tasks SET MessagesCount = MessagesCount + @count, UpdateDate = @now WHERE Id = @id", {"@count", count, "@now", Now.ToString("o"), "@id", id})
         End Sub
 
         Public Shared Sub SuspendTask(id As Integer, status As Integer)
@@ -120,34 +121,8 @@ Namespace 헢
 
         ''' <summary>Removes the task; its messages that are still waiting are canceled.</summary>
         Public Shared Sub Delete(id As Integer)
-            Execute("UPDATE SmsQueue SET Status = 3 WHERE TaskId = @id AND Status = 0", {"@id", id})
-            Execute("DELETE FROM Tasks WHERE Id = @id", {"@id", id})
-        End Sub
-
-        Private Shared Function Open() As SQLiteConnection
-            Return DBManager.DbConfig.Open()
-        End Function
-
-        Private Shared Sub AddValues(command As SQLiteCommand, values As Object())
-            For i = 0 To If(values Is Nothing, -1, values.Length - 1) Step 2
-                command.Parameters.AddWithValue(CStr(values(i)), values(i + 1))
-            Next
-        End Sub
-
-        Private Shared Function Fill(sql As String, values As Object()) As DataTable
-            Dim table As New DataTable
-            Using connection = Open(), command As New SQLiteCommand(sql, connection), adapter As New SQLiteDataAdapter(command)
-                AddValues(command, values)
-                adapter.Fill(table)
-            End Using
-            Return table
-        End Function
-
-        Private Shared Sub Execute(sql As String, Optional values As Object() = Nothing)
-            Using connection = Open(), command As New SQLiteCommand(sql, connection)
-                AddValues(command, values)
-                command.ExecuteNonQuery()
-            End Using
+            DbConfig.Execute("UPDATE SmsQueue SET Status = 3 WHERE TaskId = @id AND Status = 0", {"@id", id})
+            DbConfig.Execute("DELETE FROM Tasks WHERE Id = @id", {"@id", id})
         End Sub
     End Class
 End Namespace

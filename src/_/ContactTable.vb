@@ -4,21 +4,15 @@ Namespace 헢
     ''' <summary>The phonebook's groups (table Groups of the program's database).</summary>
     Public NotInheritable Class GroupTable
         Public Shared Sub CreateTable()
-            Using connection = DBManager.DbConfig.Open(), command As New SQLiteCommand(
+            DBManager.DbConfig.Execute(
                 "CREATE TABLE IF NOT EXISTS Groups (Id INTEGER PRIMARY KEY AUTOINCREMENT, Name TEXT UNIQUE); " &
                 "CREATE TABLE IF NOT EXISTS Contacts (Id INTEGER PRIMARY KEY AUTOINCREMENT, ContactName TEXT, Number TEXT, GroupID INTEGER, Comment TEXT, Field1 TEXT, Field2 TEXT, Field3 TEXT); " &
-                "INSERT OR IGNORE INTO Groups (Id, Name) VALUES (1, 'General');", connection)
-                command.ExecuteNonQuery()
-            End Using
+                "INSERT OR IGNORE INTO Groups (Id, Name) VALUES (1, 'General');")
         End Sub
 
         ''' <summary>Every group: its name and its id, under the column names the group combo binds.</summary>
         Public Shared Function Read() As DataTable
-            Dim table As New DataTable
-            Using connection = DBManager.DbConfig.Open(), adapter As New SQLiteDataAdapter("SELECT Name AS [" & App.ResourceStrings.헽헍 & "], Id AS [" & App.ResourceStrings.헓 & "] FROM Groups ORDER BY Name", connection)
-                adapter.Fill(table)
-            End Using
-            Return table
+            Return DBManager.DbConfig.Fill("SELECT Name AS [" & App.ResourceStrings.헽헍 & "], Id AS [" & App.ResourceStrings.헓 & "] FROM Groups ORDER BY Name")
         End Function
     End Class
 
@@ -36,13 +30,8 @@ Namespace 헢
 
         Private Function Run(sql As String, Optional id As Integer = 0) As Boolean
             Try
-                Using connection = DBManager.DbConfig.Open(), command As New SQLiteCommand(sql, connection)
-                    With command.Parameters
-                        .AddWithValue("@name", 사용자이름) : .AddWithValue("@number", 연락처) : .AddWithValue("@group", 분류) : .AddWithValue("@mail", 이메일주소)
-                        .AddWithValue("@field1", 직급) : .AddWithValue("@field2", 부서) : .AddWithValue("@field3", 비고) : .AddWithValue("@id", id)
-                    End With
-                    Return command.ExecuteNonQuery() = 1
-                End Using
+                Return DBManager.DbConfig.Execute(sql, "@name", 사용자이름, "@number", 연락처, "@group", 분류, "@mail", 이메일주소,
+                                                  "@field1", 직급, "@field2", 부서, "@field3", 비고, "@id", id) = 1
             Catch ex As Exception
                 Common.WriteLog("Contacts: " & ex.Message)
                 Return False
@@ -69,14 +58,8 @@ Namespace 헢
 
         ''' <summary>The entries of a group (-1 for all), or the one entry sid: id, name, number, comment, three fields, group.</summary>
         Public Shared Function 목록(group As Integer, Optional sid As Integer = 0) As DataTable
-            Dim table As New DataTable
-            Using connection = DBManager.DbConfig.Open(), command As New SQLiteCommand("SELECT Id, ContactName, Number, Comment, Field1, Field2, Field3, GroupID FROM Contacts " &
-                    "WHERE (@group < 0 OR GroupID = @group) AND (@id = 0 OR Id = @id) ORDER BY ContactName", connection), adapter As New SQLiteDataAdapter(command)
-                command.Parameters.AddWithValue("@group", group)
-                command.Parameters.AddWithValue("@id", sid)
-                adapter.Fill(table)
-            End Using
-            Return table
+            Return DBManager.DbConfig.Fill("SELECT Id, ContactName, Number, Comment, Field1, Field2, Field3, GroupID FROM Contacts " &
+                "WHERE (@group < 0 OR GroupID = @group) AND (@id = 0 OR Id = @id) ORDER BY ContactName", "@group", group, "@id", sid)
         End Function
     End Class
 

@@ -1,5 +1,3 @@
-Imports System.Data.SQLite
-
 Namespace 헢
     ''' <summary>
     ''' An event rule (auto-reply): conditions on an incoming message and the actions to take
@@ -75,22 +73,12 @@ Namespace 헢
 
         ''' <summary>The rules, highest priority first (every column, Id first).</summary>
         Public Shared Function List(Optional filter As String = "") As DataTable
-            Dim table As New DataTable
-            Using connection = DBManager.DbConfig.Open(), adapter As New SQLiteDataAdapter("SELECT * FROM EventRules " & filter & " ORDER BY Priority DESC, Id", connection)
-                adapter.Fill(table)
-            End Using
-            Return table
+            Return DBManager.DbConfig.Fill("SELECT * FROM EventRules " & filter & " ORDER BY Priority DESC, Id")
         End Function
 
         Private Shared Function Execute(sql As String, rule As 이벤트액션정보) As Integer
-            Using connection = DBManager.DbConfig.Open(), command As New SQLiteCommand(sql, connection)
-                If rule IsNot Nothing Then
-                    For Each field In Fields
-                        command.Parameters.AddWithValue("@" & field.Name, field.GetValue(rule))
-                    Next
-                End If
-                Return command.ExecuteNonQuery()
-            End Using
+            Dim values = If(rule Is Nothing, {}, Fields.SelectMany(Function(field) {"@" & field.Name, field.GetValue(rule)}).ToArray())
+            Return DBManager.DbConfig.Execute(sql, values)
         End Function
     End Class
 

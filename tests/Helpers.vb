@@ -26,39 +26,21 @@ Public Module Helpers
         target.GetType().GetMethod("OnClick", Flags, Nothing, {GetType(EventArgs)}, Nothing).Invoke(target, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>
-    ''' Runs the action and answers every message box it shows; returns the boxes' texts.
-    ''' </summary>
-    Public Function AnswerMessages(action As Action, Optional answer As DialogResult = DialogResult.OK, Optional fileName As String = Nothing) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim answered As New HashSet(Of Form)
+    ''' <summary>The visible open forms (empty while another thread changes the list).</summary>
+    Private Function VisibleForms() As List(Of Form)
+        Try
+            Return Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+        Catch ex As InvalidOperationException
+            Return New List(Of Form)
+        End Try
+    End Function
+
+    ''' <summary>Runs the action while another thread calls watch every 20 ms, until watch answers True.</summary>
+    Public Sub WhileWatching(action As Action, watch As Func(Of Boolean))
         Dim done = False
         Dim watcher As New Thread(
             Sub()
-                While Not done
-                    Dim forms As List(Of Form)
-                    Try
-                        forms = Application.OpenForms.Cast(Of Form)().ToList()
-                    Catch ex As InvalidOperationException
-                        Continue While
-                    End Try
-                    For Each box In forms.Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso Not answered.Contains(f))
-                        answered.Add(box)
-                        SyncLock texts
-                            texts.Add(CStr(box.GetType().GetField("msgbox_text", Flags).GetValue(box)))
-                        End SyncLock
-                        box.BeginInvoke(New Action(Sub() box.DialogResult = answer))
-                    Next
-                    ' A file dialog is answered with the given file, as a user types it and presses Open.
-                    For Each box In forms.Where(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible AndAlso Not answered.Contains(f))
-                        answered.Add(box)
-                        Dim dialog = box.GetType().GetField("owner", Flags).GetValue(box)
-                        box.BeginInvoke(New Action(
-                            Sub()
-                                CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(dialog), ComboBox).Text = fileName
-                                CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(dialog), Button).PerformClick()
-                            End Sub))
-                    Next
+                While Not done AndAlso Not watch()
                     Thread.Sleep(20)
                 End While
             End Sub) With {.IsBackground = True}
@@ -69,8 +51,52 @@ Public Module Helpers
             done = True
             watcher.Join()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs the action and answers every message box it shows; returns the boxes' texts.
+    ''' </summary>
+    Public Function AnswerMessages(action As Action, Optional answer As DialogResult = DialogResult.OK, Optional fileName As String = Nothing) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim answered As New HashSet(Of Form)
+        WhileWatching(action,
+            Function()
+                Dim forms = VisibleForms().Where(Function(f) Not answered.Contains(f)).ToList()
+                For Each box In forms.Where(Function(f) f.GetType().Name = "MessageBoxForm")
+                    answered.Add(box)
+                    SyncLock texts
+                        texts.Add(CStr(box.GetType().GetField("msgbox_text", Flags).GetValue(box)))
+                    End SyncLock
+                    box.BeginInvoke(New Action(Sub() box.DialogResult = answer))
+                Next
+                ' A file dialog is answered with the given file, as a user types it and presses Open.
+                For Each box In forms.Where(Function(f) f.GetType().Name = "DialogForm")
+                    answered.Add(box)
+                    Dim dialog = box.GetType().GetField("owner", Flags).GetValue(box)
+                    box.BeginInvoke(New Action(
+                        Sub()
+                            CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(dialog), ComboBox).Text = fileName
+                            CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(dialog), Button).PerformClick()
+                        End Sub))
+                Next
+                Return False
+            End Function)
         Return texts
     End Function
+
+    ''' <summary>Runs the action; when it shows a form of type T, inspects it and closes it.</summary>
+    Public Sub InspectDialog(Of T As Form)(action As Action, inspect As Action(Of T))
+        WhileWatching(action,
+            Function()
+                Dim found = VisibleForms().OfType(Of T)().FirstOrDefault()
+                If found Is Nothing Then Return False
+                found.Invoke(New Action(Sub()
+                                            inspect(found)
+                                            found.Close()
+                                        End Sub))
+                Return True
+            End Function)
+    End Sub
 End Module
 
 Public Module Servers
@@ -82,36 +108,4 @@ Public Module Servers
         probe.Stop()
         Return port
     End Function
-End Module
-
-Public Module ModalForms
-    ''' <summary>Runs the action; when it shows a form of type T, inspects it and closes it.</summary>
-    Public Sub InspectDialog(Of T As Form)(action As Action, inspect As Action(Of T))
-        Dim done = False
-        Dim watcher As New Threading.Thread(
-            Sub()
-                While Not done
-                    Dim found As T = Nothing
-                    Try
-                        found = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
-                    Catch ex As InvalidOperationException
-                    End Try
-                    If found IsNot Nothing Then
-                        found.Invoke(New Action(Sub()
-                                                    inspect(found)
-                                                    found.Close()
-                                                End Sub))
-                        Return
-                    End If
-                    Threading.Thread.Sleep(20)
-                End While
-            End Sub) With {.IsBackground = True}
-        watcher.Start()
-        Try
-            action()
-        Finally
-            done = True
-            watcher.Join()
-        End Try
-    End Sub
 End Module

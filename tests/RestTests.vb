@@ -135,4 +135,41 @@ Public Class RestTests
         GetText("api/send?auth_code=key1&module=m1&content=bulk&receivers=12", code)
         Assert.Equal(HttpStatusCode.Unauthorized, code)
     End Sub
+
+    <Fact>
+    Public Sub SettingsSaveRestartsOnTheNewPortAndWhiteList()
+        Dim oldRoot = root
+        Dim code As HttpStatusCode
+        헢.gc_Setup(헢.m_설정.API_PERMIT_IP) = "10.1.2.0/24"
+        api.Dispose()
+        Start(api)
+        GetText("send/?method=status&password=key1", code)
+        Assert.Equal(HttpStatusCode.Forbidden, code)
+        Dim newRoot = root
+        root = oldRoot
+        Assert.ThrowsAny(Of Exception)(Function() GetText("send/?method=status&password=key1"))
+        root = newRoot
+        헢.gc_Setup(헢.m_설정.API_PERMIT_IP) = ""
+        api.Dispose()
+        Start(api)
+        GetText("send/?method=status&password=key1", code)
+        Assert.Equal(HttpStatusCode.OK, code)
+    End Sub
+
+    <Fact>
+    Public Sub ApiSendWithoutAValidTimeIsDueNowInLocalTime()
+        Dim zone = Environment.GetEnvironmentVariable("TZ")
+        Environment.SetEnvironmentVariable("TZ", "America/New_York")
+        TimeZoneInfo.ClearCachedData()
+        Try
+            For Each time In {"", "&time=not-a-time"}
+                Dim item = JObject.Parse(GetText("api/send?auth_code=key1&module=m1&content=now&receivers=600100304&format=json" & time))("Items")(0)
+                Assert.InRange(CLng(item("timestamp")), CLng((Now - #1/1/1970#).TotalSeconds) - 10, CLng((Now - #1/1/1970#).TotalSeconds))
+                Assert.Contains(Common.SmsMessage.Due(), Function(m) m.MessageId = CInt(item("id")))
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("TZ", zone)
+            TimeZoneInfo.ClearCachedData()
+        End Try
+    End Sub
 End Class

@@ -26,7 +26,8 @@ Namespace Common
             Else
                 ' http open api 사용시
                 Try
-                    ' HTTP_LISTENER 바인드
+                    ' HTTP_LISTENER 바인드: only the prefix of these settings, none from before
+                    HTTP_LISTENER.Prefixes.Clear()
                     HTTP_LISTENER.Prefixes.Add(HTTP_PREFIX)
                     ' Start must come before BeginGetContext, which throws on a listener that has
                     ' not been started.
@@ -34,8 +35,9 @@ Namespace Common
                     HTTP_LISTENER.BeginGetContext(AddressOf HandleClientConnected, Nothing)
 
                     ' The list is parsed only when the trimmed setting is non-empty and not
-                    ' SpaceText. Otherwise WHITE_LIST stays empty and CheckHttpIp admits every
+                    ' SpaceText. Otherwise WHITE_LIST is empty and CheckHttpIp admits every
                     ' client.
+                    WHITE_LIST = New String() {}
                     If Util.ServerConfig(ResourceStrings.WhiteListKey()).Trim.Length > 0 And Util.ServerConfig(ResourceStrings.WhiteListKey()).Trim <> ResourceStrings.SpaceText() Then
                         ' Space characters are removed before the split on commas, so each entry
                         ' is an exact address or an address/prefix range.
@@ -545,14 +547,13 @@ Namespace Common
                         End If
                     End If
 
-                    ' The default is UTC, while the other send paths use local time.
-                    Dim send_time As DateTime = DateTime.UtcNow
+                    ' The default is local time, as in the other send paths.
+                    Dim send_time As DateTime = DateTime.Now
 
                     Dim SEND_PACKAGE As New SendPackage()
                     If PARAMS(ResourceStrings.TimeKey()) IsNot Nothing And PARAMS(ResourceStrings.TimeKey()) <> ResourceStrings.EmptyText() Then
-                        ' When parsing fails, TryParse sets send_time to DateTime.MinValue rather
-                        ' than leaving the default in place.
-                        DateTime.TryParse(PARAMS(ResourceStrings.TimeKey()), send_time)
+                        ' A time that does not parse leaves the default in place.
+                        If Not DateTime.TryParse(PARAMS(ResourceStrings.TimeKey()), send_time) Then send_time = DateTime.Now
                     End If
 
                     For Each char_note_ids In RECEIVERS

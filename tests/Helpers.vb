@@ -26,6 +26,19 @@ Public Module Helpers
         target.GetType().GetMethod("OnClick", Flags, Nothing, {GetType(EventArgs)}, Nothing).Invoke(target, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Runs one round of the main window's send loop and waits for its end.</summary>
+    Public Sub RunSendLoop(main As 헢.GridForm)
+        main.TimerSMS.Stop()
+        ' The worker reports to the thread pool here: the test thread runs no message loop.
+        SynchronizationContext.SetSynchronizationContext(New SynchronizationContext())
+        main.WorkerSMS.RunWorkerAsync()
+        Dim deadline = Date.Now.AddSeconds(60)
+        While main.WorkerSMS.IsBusy AndAlso Date.Now < deadline
+            Thread.Sleep(50)
+        End While
+        Assert.False(main.WorkerSMS.IsBusy)
+    End Sub
+
     ''' <summary>The visible open forms (empty while another thread changes the list).</summary>
     Private Function VisibleForms() As List(Of Form)
         Try

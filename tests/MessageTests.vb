@@ -46,15 +46,7 @@ Public Class MessageTests
         later.InitSend()
         Using main As New 헢.GridForm
             main.Show()
-            main.TimerSMS.Stop()
-            ' The worker reports to the thread pool here: the test thread runs no message loop.
-            Threading.SynchronizationContext.SetSynchronizationContext(New Threading.SynchronizationContext())
-            main.WorkerSMS.RunWorkerAsync()
-            Dim deadline = Date.Now.AddSeconds(60)
-            While main.WorkerSMS.IsBusy AndAlso Date.Now < deadline
-                Threading.Thread.Sleep(50)
-            End While
-            Assert.False(main.WorkerSMS.IsBusy)
+            RunSendLoop(main)
         End Using
         message.Load(message.MessageId)
         Assert.Equal(Common.SmsMessage.States.Failed, message.Status)

@@ -113,4 +113,41 @@ Public Class TaskTests
         message.Load(message.MessageId)
         Assert.Equal(Common.SmsMessage.States.Canceled, message.Status)
     End Sub
+
+    <Fact>
+    Public Sub SendLoopRetriesThenFinishesTheTaskAndMailsItsAlerts()
+        Using smtp As New Stubs.SmtpStub("user", "secret")
+            For Each setting In New Dictionary(Of String, String) From {{헢.m_설정.SVR_ADDRESS, "127.0.0.1"}, {헢.m_설정.SVR_PORT, CStr(smtp.Port)}, {헢.m_설정.SVR_ID, "user"}, {헢.m_설정.MAX_PW, "secret"}, {헢.m_설정.SVR_ENCRYPT, "1"}, {헢.m_설정.MAX_ADDRESS, "admin@example.com"}}
+                헢.gc_Setup(setting.Key) = setting.Value
+            Next
+            Dim task As New 헢.CampaignSender With {.Name = "winter", .Alerts_Email = "alerts@example.com", .Alerts_Finished = True, .Alerts_Errors = True}
+            task.CreateInDatabase()
+            task.Save(task.Id)
+            Dim ids = {"600100810", "600100811"}.Select(
+                Function(number)
+                    Dim message As New Common.SmsMessage With {.ModuleKey = "gsm", .ReceiverNumber = number, .Content = "x", .ReserveTime = CStr(Now), .TaskId = task.Id, .RetryCount = 2}
+                    message.InitSend()
+                    Return message.MessageId
+                End Function).ToList()
+            Using main As New 헢.GridForm
+                main.Show()
+                For round = 1 To 3
+                    task.Load(task.Id)
+                    Assert.Equal(헢.CampaignSender.States.Ready, task.Status)
+                    RunSendLoop(main)
+                Next
+            End Using
+            헢.gc_Setup(헢.m_설정.SVR_ADDRESS) = ""
+            task.Load(task.Id)
+            Assert.Equal(헢.CampaignSender.States.Finished, task.Status)
+            Assert.NotEqual(헢.CampaignSender.DEFAULT_DATE, task.FinishedDate)
+            Assert.Equal(2, task.Errors)
+            Dim log = File.ReadAllText(Common.LogFile)
+            Assert.All(ids, Sub(id) Assert.Equal(3, Split(log, "Message " & id & " to ").Length - 1))
+            Assert.Equal(2, smtp.Messages.Count)
+            Assert.Contains("Task winter finished: 2 message(s), 0 sent, 2 failed.", smtp.Messages(0))
+            Assert.Contains("Task winter: 2 of 2 message(s) failed.", smtp.Messages(1))
+            Assert.All(smtp.Messages, Sub(m) Assert.Contains("alerts@example.com", m))
+        End Using
+    End Sub
 End Class

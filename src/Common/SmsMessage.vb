@@ -104,11 +104,12 @@ Namespace Common
             Return waiting
         End Function
 
-        ''' <summary>Records the outcome of a send attempt.</summary>
+        ''' <summary>Records the outcome of a send attempt and the retries left.</summary>
         Public Sub Record(outcome As States, result As String)
             Status = outcome
-            Using connection = Open(), command As New SQLiteCommand("UPDATE SmsQueue SET Status = @status, SentTime = @now, Result = @result WHERE Id = @id", connection)
+            Using connection = Open(), command As New SQLiteCommand("UPDATE SmsQueue SET Status = @status, RetryCount = @retry, SentTime = @now, Result = @result WHERE Id = @id", connection)
                 command.Parameters.AddWithValue("@status", CInt(outcome))
+                command.Parameters.AddWithValue("@retry", RetryCount)
                 command.Parameters.AddWithValue("@now", Now.ToString("o"))
                 command.Parameters.AddWithValue("@result", result)
                 command.Parameters.AddWithValue("@id", MessageId)

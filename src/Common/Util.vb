@@ -82,14 +82,18 @@ Namespace Common
 
         ''' <summary>Mails the log to the settings' mail address through the settings' SMTP server.</summary>
         Public Sub SendEmailErrorLog(prefix As String)
-            Dim address = ServerConfig(헢.m_설정.MAX_ADDRESS)
+            SendMail(ServerConfig(헢.m_설정.MAX_ADDRESS), "Error log: " & prefix, If(File.Exists(LogFile), File.ReadAllText(LogFile), ""))
+        End Sub
+
+        ''' <summary>A plain-text mail to the address through the settings' SMTP server; a failure is logged.</summary>
+        Public Sub SendMail(address As String, subject As String, text As String)
             If address = "" OrElse ServerConfig(헢.m_설정.SVR_ADDRESS) = "" Then Return
             Try
                 Dim message As New MimeKit.MimeMessage()
-                message.From.Add(New MimeKit.MailboxAddress(ServerConfig(헢.m_설정.MAX_FROM), address))
+                message.From.Add(New MimeKit.MailboxAddress(ServerConfig(헢.m_설정.MAX_FROM), ServerConfig(헢.m_설정.MAX_ADDRESS)))
                 message.To.Add(New MimeKit.MailboxAddress(address, address))
-                message.Subject = "Error log: " & prefix
-                message.Body = New MimeKit.TextPart("plain") With {.Text = If(File.Exists(LogFile), File.ReadAllText(LogFile), "")}
+                message.Subject = subject
+                message.Body = New MimeKit.TextPart("plain") With {.Text = text}
                 Using client As New MailKit.Net.Smtp.SmtpClient()
                     client.Connect(ServerConfig(헢.m_설정.SVR_ADDRESS), CInt(Val(ServerConfig(헢.m_설정.SVR_PORT))), MailSecurity(ServerConfig(헢.m_설정.SVR_ENCRYPT)))
                     client.Authenticate(ServerConfig(헢.m_설정.SVR_ID), ServerConfig(헢.m_설정.MAX_PW))
@@ -97,7 +101,7 @@ Namespace Common
                     client.Disconnect(True)
                 End Using
             Catch ex As Exception
-                WriteLog("Error log mail: " & ex.Message)
+                WriteLog("Mail to " & address & ": " & ex.Message)
             End Try
         End Sub
 

@@ -110,6 +110,21 @@ Namespace 헢
             DbConfig.Execute("UPDATE Tasks SET Status = @status, UpdateDate = @now, FinishedDate = CASE WHEN @status = 4 THEN @now ELSE FinishedDate END WHERE Id = @id", {"@status", CInt(status), "@now", Now.ToString("o"), "@id", id})
         End Sub
 
+        ''' <summary>
+        ''' Finishes the task when none of its messages waits any more, and sends the alert mails
+        ''' that the task asks for.
+        ''' </summary>
+        Public Shared Sub FinishWhenDone(id As Integer)
+            If DbConfig.Fill("SELECT Id FROM SmsQueue WHERE TaskId = @id AND Status = 0", {"@id", id}).Rows.Count > 0 Then Return
+            ChangeStatus(id, States.Finished)
+            Dim task As New CampaignSender
+            task.Load(id)
+            If task.Alerts_Finished Then Common.SendMail(task.Alerts_Email, "Task finished: " & task.Name,
+                "Task " & task.Name & " finished: " & task.MessagesCount & " message(s), " & task.SentMessagesCount & " sent, " & task.Errors & " failed.")
+            If task.Alerts_Errors AndAlso task.Errors > 0 Then Common.SendMail(task.Alerts_Email, "Task errors: " & task.Name,
+                "Task " & task.Name & ": " & task.Errors & " of " & task.MessagesCount & " message(s) failed.")
+        End Sub
+
         ''' <summary>Records that count more messages were queued for the task now.</summary>
         Public Shared Sub SetLastTasked(id As Integer, count As Integer)
             DbConfig.Execute("UPDATE Tasks SET MessagesCount = MessagesCount + @count, UpdateDate = @now WHERE Id = @id", {"@count", count, "@now", Now.ToString("o"), "@id", id})

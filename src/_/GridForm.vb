@@ -579,7 +579,11 @@ Namespace 헢
                 Catch ex As Exception
                     Common.WriteLog("Send " & message.MessageId & ": " & ex.Message)
                 End Try
-                message.Record(If(sent, Common.SmsMessage.States.Sent, Common.SmsMessage.States.Failed), If(sent, "sent", "not sent"))
+                ' A failed try uses up one retry and leaves the message waiting for the next round.
+                Dim retry = Not sent AndAlso message.RetryCount > 0
+                If retry Then message.RetryCount -= 1
+                message.Record(If(sent, Common.SmsMessage.States.Sent, If(retry, Common.SmsMessage.States.Pending, Common.SmsMessage.States.Failed)), If(sent, "sent", "not sent"))
+                If message.TaskId <> 0 Then CampaignSender.FinishWhenDone(message.TaskId)
                 If Not sent Then Common.WriteLog("Message " & message.MessageId & " to " & message.ReceiverNumber & " via " & message.ModuleKey & " was not sent")
                 Try
                     Dim record As New DataController With {.Address = message.ReceiverNumber, .Body = message.Content, .DateText = Now.ToString(),

@@ -67,9 +67,9 @@ Public Module Helpers
     End Sub
 
     ''' <summary>
-    ''' Runs the action and answers every message box it shows; returns the boxes' texts.
+    ''' Runs the action and answers every message box, file dialog and input box it shows; returns the message boxes' texts.
     ''' </summary>
-    Public Function AnswerMessages(action As Action, Optional answer As DialogResult = DialogResult.OK, Optional fileName As String = Nothing) As List(Of String)
+    Public Function AnswerMessages(action As Action, Optional answer As DialogResult = DialogResult.OK, Optional fileName As String = Nothing, Optional input As String = Nothing) As List(Of String)
         Dim texts As New List(Of String)
         Dim answered As New HashSet(Of Form)
         WhileWatching(action,
@@ -90,6 +90,15 @@ Public Module Helpers
                         Sub()
                             CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(dialog), ComboBox).Text = fileName
                             CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(dialog), Button).PerformClick()
+                        End Sub))
+                Next
+                ' An input box (a plain form) is answered with the given text and OK.
+                For Each box In forms.Where(Function(f) f.GetType() Is GetType(Form))
+                    answered.Add(box)
+                    box.BeginInvoke(New Action(
+                        Sub()
+                            box.Controls.OfType(Of TextBox)().First().Text = input
+                            CType(box.AcceptButton, Button).PerformClick()
                         End Sub))
                 Next
                 Return False

@@ -120,4 +120,103 @@ Public Class PhonebookTests
         Assert.False(ACTIVE.GroupExists("head office"))
         Assert.Equal(0, ACTIVE.SearchServers("example").Rows.Count)
     End Sub
+
+    Private Shared Function Shown(main As 헢.GridForm) As List(Of String)
+        Return main.dgvPhonebookEntries.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Skip(1).Select(Function(c) CStr(c.Value)))).ToList()
+    End Function
+
+    Private Shared Sub SelectGroup(main As 헢.GridForm, name As String)
+        main.TabControl.SelectedTab = main.tabPhonebook
+        main.lvPhonebookGroups.SelectedNode = main.lvPhonebookGroups.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = name)
+    End Sub
+
+    Private Shared Sub SelectContact(main As 헢.GridForm, number As String)
+        main.dgvPhonebookEntries.ClearSelection()
+        main.dgvPhonebookEntries.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(2).Value) = number).Selected = True
+    End Sub
+
+    <Fact>
+    Public Sub GroupAndContactButtonsWithSearch()
+        Using main As New 헢.GridForm
+            main.Show()
+            AnswerMessages(Sub() Click(main, "btnPhonegroupNew"), input:="friends")
+            AnswerMessages(Sub() Click(main, "btnPhonegroupNew"), input:="friends")
+            AnswerMessages(Sub() Click(main, "btnPhonegroupNew"), input:=" ")
+            Assert.Equal(1, main.lvPhonebookGroups.Nodes.Cast(Of TreeNode).Count(Function(n) n.Text = "friends"))
+            Assert.DoesNotContain(main.lvPhonebookGroups.Nodes.Cast(Of TreeNode), Function(n) n.Text.Trim() = "")
+            SelectGroup(main, "friends")
+            For Each contact In {"Ola|600100970|ola@example.com", "Piotr|600100971|piotr@example.com"}
+                InspectDialog(Of 헢.사용자직접등록_대화상자)(Sub() Click(main, "btnPhonebookNewContact"),
+                                                          Sub(form)
+                                                              form.txtName.Text = contact.Split("|"c)(0)
+                                                              form.txtNumber.Text = contact.Split("|"c)(1)
+                                                              form.txtComment.Text = contact.Split("|"c)(2)
+                                                              form.btnSave.PerformClick()
+                                                          End Sub)
+            Next
+            Assert.Equal({"Ola|600100970|ola@example.com|||", "Piotr|600100971|piotr@example.com|||"}, Shown(main))
+            ' The filters offer the phonebook's numbers, and the pickers take the selected contact's.
+            Assert.Contains("600100971", main.cmbSender.Items.Cast(Of String))
+            SelectContact(main, "600100971")
+            Click(main, "btnSenderPhonebook")
+            Click(main, "btnRecipientPhonebook")
+            Assert.Equal("600100971", main.cmbSender.Text)
+            Assert.Equal("600100971", main.cmbRecipient.Text)
+
+            SelectGroup(main, "General")
+            AnswerMessages(Sub() Click(main, "btnPhonebookSearch"), input:="Ola")
+            Assert.Equal({"Ola|600100970|ola@example.com|||"}, Shown(main))
+            AnswerMessages(Sub() Click(main, "btnPhonebookSearch"), input:="0100971")
+            Assert.Equal({"Piotr|600100971|piotr@example.com|||"}, Shown(main))
+
+            SelectGroup(main, "friends")
+            SelectContact(main, "600100970")
+            Click(main, "btnPhonebookRemoveContact")
+            Assert.Equal({"Piotr|600100971|piotr@example.com|||"}, Shown(main))
+            Assert.DoesNotContain("600100970", main.cmbRecipient.Items.Cast(Of String))
+
+            SelectGroup(main, "General")
+            Click(main, "btnPhonegroupRemove")
+            Assert.Contains(main.lvPhonebookGroups.Nodes.Cast(Of TreeNode), Function(n) n.Text = "General")
+            SelectGroup(main, "friends")
+            Click(main, "btnPhonegroupRemove")
+            Assert.DoesNotContain(main.lvPhonebookGroups.Nodes.Cast(Of TreeNode), Function(n) n.Text = "friends")
+            Assert.DoesNotContain(헢.사용자.목록(-1).Rows.Cast(Of DataRow), Function(r) CStr(r(2)) = "600100971")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ContactsAndMessagesGoToFilesAndContactsComeBack()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Using main As New 헢.GridForm
+            main.Show()
+            AnswerMessages(Sub() Click(main, "btnPhonegroupNew"), input:="file group")
+            SelectGroup(main, "file group")
+            For Each contact In {New 헢.사용자 With {.사용자이름 = "Kowalski, ""Jan""", .연락처 = "600100980", .이메일주소 = "jan@example.com", .직급 = "a", .부서 = "b", .비고 = "c"},
+                                 New 헢.사용자 With {.사용자이름 = "김철수", .연락처 = "600100981"}}
+                contact.분류 = CInt(main.lvPhonebookGroups.SelectedNode.Tag)
+                contact.추가()
+            Next
+            SelectGroup(main, "General")
+            SelectGroup(main, "file group")
+            Dim saved = Shown(main)
+            Dim file = IO.Path.Combine(folder, "contacts.csv")
+            AnswerMessages(Sub() Click(main, "btnPhonebookSaveFile"), fileName:=file)
+            Assert.True(IO.File.Exists(file))
+            main.dgvPhonebookEntries.SelectAll()
+            Click(main, "btnPhonebookRemoveContact")
+            Assert.Empty(Shown(main))
+            AnswerMessages(Sub() Click(main, "btnPhonebookLoadFile"), fileName:=file)
+            Assert.Equal(saved, Shown(main))
+            Assert.Equal({"Kowalski, ""Jan""|600100980|jan@example.com|a|b|c", "김철수|600100981||||"}, saved)
+
+            main.gridSMS.DataSource = Nothing
+            main.gridSMS.Rows.Add("out", "7", "SMS", "2026-12-01 10:00", "gsm", "600100900", "600100901", "hello, ""you""", "1", "sent")
+            Dim export = IO.Path.Combine(folder, "messages.csv")
+            AnswerMessages(Sub() Click(main, "btnExport"), fileName:=export)
+            Assert.Equal({"""Direction"",""Id"",""Type"",""Date"",""Device"",""Sender"",""Recipient"",""Content"",""Status code"",""Status""",
+                          """out"",""7"",""SMS"",""2026-12-01 10:00"",""gsm"",""600100900"",""600100901"",""hello, """"you"""""",""1"",""sent"""}, IO.File.ReadAllLines(export))
+        End Using
+    End Sub
 End Class

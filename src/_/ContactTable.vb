@@ -14,6 +14,16 @@ Namespace 헢
         Public Shared Function Read() As DataTable
             Return DBManager.DbConfig.Fill("SELECT Name AS [" & App.ResourceStrings.헽헍 & "], Id AS [" & App.ResourceStrings.헓 & "] FROM Groups ORDER BY Name")
         End Function
+
+        ''' <summary>Adds a group; False when a group of that name exists.</summary>
+        Public Shared Function Add(name As String) As Boolean
+            Return DBManager.DbConfig.Execute("INSERT OR IGNORE INTO Groups (Name) VALUES (@name)", "@name", name) = 1
+        End Function
+
+        ''' <summary>Removes the group with its contacts.</summary>
+        Public Shared Sub Delete(id As Integer)
+            DBManager.DbConfig.Execute("DELETE FROM Contacts WHERE GroupID = @id; DELETE FROM Groups WHERE Id = @id", "@id", id)
+        End Sub
     End Class
 
     ''' <summary>One phonebook entry (table Contacts): a contact or a registered user.</summary>
@@ -47,6 +57,11 @@ Namespace 헢
         Public Function 수정(sid As Integer) As Boolean
             Return Run("UPDATE Contacts SET (ContactName, Number, GroupID, Comment, Field1, Field2, Field3) = " & Values & " WHERE Id = @id", sid)
         End Function
+
+        ''' <summary>Removes the entry sid.</summary>
+        Public Shared Sub 삭제(sid As Integer)
+            DBManager.DbConfig.Execute("DELETE FROM Contacts WHERE Id = @id", "@id", sid)
+        End Sub
 
         ''' <summary>Reads the entry sid.</summary>
         Public Sub 가져오기(sid As Integer)

@@ -1,3 +1,4 @@
+Imports ExcelDataReader
 Imports System.Data.SqlClient
 Imports System.Data.SQLite
 Imports System.Threading
@@ -556,6 +557,7 @@ Namespace 헢
             Using contact As New AddEditContact With {.Number = SelectedMessage(Nadawca)}
                 contact.ShowDialog(Me)
             End Using
+            RefreshContacts()
         End Sub
 
         ''' <summary>Every few seconds: send what is due, and refresh the messages when asked.</summary>
@@ -674,7 +676,18 @@ Namespace 헢
                 lvPhonebookGroups.Nodes.Add(New TreeNode(CStr(group(0))) With {.Tag = CInt(group(1))})
             Next
             If lvPhonebookGroups.Nodes.Count > 0 Then lvPhonebookGroups.SelectedNode = lvPhonebookGroups.Nodes(0)
+            RefreshContacts()
+        End Sub
+
+        ''' <summary>After a change of the phonebook: the selected group's contacts, and the filters' numbers.</summary>
+        Private Sub RefreshContacts()
             lvPhonebookGroups_AfterSelect(Nothing, Nothing)
+            Dim numbers = 사용자.목록(-1).Rows.Cast(Of DataRow).Select(Function(row) row(2).ToString()).Distinct().ToArray()
+            For Each box In {cmbSender, cmbRecipient}
+                box.Items.Clear()
+                box.Items.Add("")
+                box.Items.AddRange(numbers)
+            Next
         End Sub
 
         Private Function SelectedGroupId() As Integer
@@ -682,17 +695,90 @@ Namespace 헢
         End Function
 
         Private Sub lvPhonebookGroups_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles lvPhonebookGroups.AfterSelect
+            ShowContacts(사용자.목록(SelectedGroupId()).Rows.Cast(Of DataRow))
+        End Sub
+
+        Private Sub ShowContacts(entries As IEnumerable(Of DataRow))
             dgvPhonebookEntries.Rows.Clear()
-            For Each entry As DataRow In 사용자.목록(SelectedGroupId()).Rows
+            For Each entry In entries
                 dgvPhonebookEntries.Rows.Add(entry.ItemArray.Take(7).ToArray())
             Next
+        End Sub
+
+        ''' <summary>Lists the contacts of every group whose name or number contains the text asked for.</summary>
+        Private Sub btnPhonebookSearch_Click(sender As Object, e As EventArgs) Handles btnPhonebookSearch.Click
+            Dim text = InputBox("Name or number contains:", "Search")
+            If text = "" Then Return
+            ShowContacts(사용자.목록(-1).Rows.Cast(Of DataRow).Where(Function(row) row(1).ToString().Contains(text) OrElse row(2).ToString().Contains(text)))
+        End Sub
+
+        Private Sub btnPhonegroupNew_Click(sender As Object, e As EventArgs) Handles btnPhonegroupNew.Click
+            Dim name = InputBox("Name of the new group:", "New group").Trim()
+            If name <> "" AndAlso GroupTable.Add(name) Then RefreshPhonebook()
+        End Sub
+
+        ''' <summary>Removes the selected group with its contacts; the first group stays.</summary>
+        Private Sub btnPhonegroupRemove_Click(sender As Object, e As EventArgs) Handles btnPhonegroupRemove.Click
+            If SelectedGroupId() = 1 Then Return
+            GroupTable.Delete(SelectedGroupId())
+            RefreshPhonebook()
+        End Sub
+
+        Private Sub btnPhonebookRemoveContact_Click(sender As Object, e As EventArgs) Handles btnPhonebookRemoveContact.Click
+            For Each row As DataGridViewRow In dgvPhonebookEntries.SelectedRows
+                사용자.삭제(CInt(row.Cells(colPhonebookId.Index).Value))
+            Next
+            RefreshContacts()
+        End Sub
+
+        ''' <summary>The selected group's contacts, as the contacts grid shows them, to a CSV file.</summary>
+        Private Sub btnPhonebookSaveFile_Click(sender As Object, e As EventArgs) Handles btnPhonebookSaveFile.Click
+            SaveCsv(사용자.목록(SelectedGroupId()).Rows.Cast(Of DataRow).Select(Function(row) row.ItemArray.Skip(1).Take(6)))
+        End Sub
+
+        ''' <summary>Adds the contacts of such a CSV file to the selected group.</summary>
+        Private Sub btnPhonebookLoadFile_Click(sender As Object, e As EventArgs) Handles btnPhonebookLoadFile.Click
+            Using dialog As New OpenFileDialog With {.Filter = CsvFilter}
+                If dialog.ShowDialog(Me) <> DialogResult.OK Then Return
+                Using stream = IO.File.OpenRead(dialog.FileName), reader = ExcelReaderFactory.CreateCsvReader(stream)
+                    For Each row As DataRow In reader.AsDataSet().Tables(0).Rows
+                        Dim fields = row.ItemArray.Select(Function(field) field.ToString()).Concat(Enumerable.Repeat("", 6)).ToArray()
+                        Dim contact As New 사용자 With {.사용자이름 = fields(0), .연락처 = fields(1), .이메일주소 = fields(2), .직급 = fields(3), .부서 = fields(4), .비고 = fields(5), .분류 = SelectedGroupId()}
+                        contact.추가()
+                    Next
+                End Using
+            End Using
+            RefreshContacts()
+        End Sub
+
+        ''' <summary>Puts the number of the contact selected on the Phonebook tab into the sender or recipient filter.</summary>
+        Private Sub btnPhonebookPicker_Click(sender As Object, e As EventArgs) Handles btnSenderPhonebook.Click, btnRecipientPhonebook.Click
+            If dgvPhonebookEntries.SelectedRows.Count = 0 Then Return
+            Dim box = If(sender Is btnSenderPhonebook, cmbSender, cmbRecipient)
+            box.SelectedItem = dgvPhonebookEntries.SelectedRows(0).Cells(colPhonebookNumber.Index).Value.ToString()
+        End Sub
+
+        ''' <summary>The messages grid as it stands: a row of the column captions, then a line a row.</summary>
+        Private Sub btnExport_Click(sender As Object, e As EventArgs) Handles btnExport.Click
+            Dim captions = gridSMS.Columns.Cast(Of DataGridViewColumn).Select(Function(column) CObj(column.HeaderText))
+            SaveCsv({captions}.Concat(gridSMS.Rows.Cast(Of DataGridViewRow).Select(Function(row) row.Cells.Cast(Of DataGridViewCell).Select(Function(cell) cell.FormattedValue))))
+        End Sub
+
+        Private Const CsvFilter As String = "CSV (*.csv)|*.csv"
+
+        ''' <summary>Writes the rows, each field quoted, to a CSV file chosen in a save dialog.</summary>
+        Private Sub SaveCsv(rows As IEnumerable(Of IEnumerable(Of Object)))
+            Using dialog As New SaveFileDialog With {.Filter = CsvFilter}
+                If dialog.ShowDialog(Me) <> DialogResult.OK Then Return
+                IO.File.WriteAllLines(dialog.FileName, rows.Select(Function(fields) String.Join(",", fields.Select(Function(field) """" & Convert.ToString(field).Replace("""", """""") & """"))), System.Text.Encoding.UTF8)
+            End Using
         End Sub
 
         Private Sub btnPhonebookNewContact_Click(sender As Object, e As EventArgs) Handles btnPhonebookNewContact.Click
             Using form As New 사용자직접등록_대화상자 With {.Category = SelectedGroupId()}
                 form.ShowDialog(Me)
             End Using
-            lvPhonebookGroups_AfterSelect(Nothing, Nothing)
+            RefreshContacts()
         End Sub
 
         Private Sub dgvPhonebookEntries_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvPhonebookEntries.CellDoubleClick
@@ -700,7 +786,7 @@ Namespace 헢
             Using form As New 사용자직접등록_대화상자 With {.Sid = CInt(dgvPhonebookEntries.Rows(e.RowIndex).Cells(colPhonebookId.Index).Value), .Category = SelectedGroupId()}
                 form.ShowDialog(Me)
             End Using
-            lvPhonebookGroups_AfterSelect(Nothing, Nothing)
+            RefreshContacts()
         End Sub
 
         Private Sub btnPhonegroupSend_Click(sender As Object, e As EventArgs) Handles btnPhonegroupSend.Click

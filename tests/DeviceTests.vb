@@ -60,8 +60,12 @@ Public Class DeviceTests
     <Fact>
     Public Sub DeviceFormSavesADeviceThatPinAndPropertiesSeeAfterRestart()
         DeviceManager.Devices.Clear()
+        ' This machine names its serial ports /dev/ttyS0 and the like, without a COM number.
+        Dim ports = IO.Ports.SerialPort.GetPortNames()
+        Assert.Contains(ports, Function(name) Not name.StartsWith("COM"))
         Using form As New 헢.ModemSettingsForm
             form.Show()
+            Assert.Equal(ports.OrderBy(Function(name) name), Ctl(Of ComboBox)(form, "cmbPort").Items.Cast(Of String).OrderBy(Function(name) name))
             Ctl(Of TextBox)(form, "txtName").Text = "gsm1"
             Ctl(Of ComboBox)(form, "cmbPort").Text = "COM61"
             Ctl(Of TextBox)(form, "txtPIN").Text = "4321"
@@ -84,6 +88,12 @@ Public Class DeviceTests
             Assert.Equal({"이미 동일한 장비 이름이 등록 되어있습니다."}, AnswerMessages(Sub() Click(form, "btnSave")))
         End Using
         Assert.Equal("COM61", DeviceManager.Devices("gsm1")(App.ResourceStrings.PortKey))
+        ' The properties' Port row offers the same ports, and the one chosen is stored.
+        Dim offered = New 헢.MyStringConverter().GetStandardValues(Nothing).Cast(Of String).ToList()
+        Assert.Equal(ports.OrderBy(Function(name) name), offered.OrderBy(Function(name) name))
+        properties.Port = offered(0)
+        DeviceManager.Save()
+        Assert.Contains("<Port>" & offered(0) & "</Port>", File.ReadAllText(DeviceManager.DeviceFilePath))
     End Sub
 
     <Fact>

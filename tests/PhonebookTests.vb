@@ -7,6 +7,12 @@ Public Class PhonebookTests
 
     <Fact>
     Public Sub RuleIsCreatedEditedAndDeleted()
+        ' The screen's own time and date boxes pass the checks.
+        Using form As New 헢.RuleEditForm
+            form.Show()
+            form.txtName.Text = "defaults only"
+            Assert.Empty(AnswerMessages(Sub() form.btnSave.PerformClick()))
+        End Using
         Using form As New 헢.RuleEditForm
             form.Show()
             form.txtName.Text = "night reply"
@@ -26,6 +32,7 @@ Public Class PhonebookTests
         End Using
         Using main As New 헢.GridForm
             main.Show()
+            Assert.Contains(main.gridRules.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(1).Value) = "defaults only")
             Dim row = main.gridRules.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = "night reply")
             Assert.Equal("Sender", row.Cells(4).Value)
             Assert.Equal("We are closed", row.Cells(5).Value)

@@ -9,10 +9,9 @@ Public Class ModemSettingsForm
 
         Dim stringComPortsList() As String = System.IO.Ports.SerialPort.GetPortNames()
 
-        ' Port names are sorted by the number after "COM", so COM10 follows COM9, not COM1. If a
-        ' name has no number, Convert throws, On Error Resume Next skips this statement, and the
-        ' list stays unbound.
-        Me.cmbPort.DataSource = stringComPortsList.OrderBy(Function(string1) Convert.ToInt32((string1.Replace("COM", String.Empty)))).ToList()
+        ' Port names are sorted by the number after "COM", so COM10 follows COM9, not COM1. A
+        ' name without a number (/dev/ttyS0) counts as 0 and is listed first.
+        Me.cmbPort.DataSource = stringComPortsList.OrderBy(Function(string1) Val((string1.Replace("COM", String.Empty)))).ToList()
 
         ' Binding the data source replaces the shown text, so text set before Load is kept here
         ' and restored below.

@@ -341,9 +341,9 @@ Public Class MyStringConverter
     Public Overrides Function GetStandardValues(context As ITypeDescriptorContext) As StandardValuesCollection
         Dim portNames As String() = SerialPort.GetPortNames()
         ' Ports are sorted by the number left after removing the prefix, so port 10 comes after
-        ' port 2, not after port 1. If a name's remainder is not an integer, Convert.ToInt32
-        ' throws.
-        Return New StandardValuesCollection(portNames.OrderBy(Function(portName) Convert.ToInt32(portName.Replace(App.ResourceStrings.ComPortPrefix, String.Empty))).ToList())
+        ' port 2, not after port 1. A name without a number (/dev/ttyS0) counts as 0 and is
+        ' listed first.
+        Return New StandardValuesCollection(portNames.OrderBy(Function(portName) Val(portName.Replace(App.ResourceStrings.ComPortPrefix, String.Empty))).ToList())
     End Function
 End Class
 

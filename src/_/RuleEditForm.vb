@@ -45,13 +45,12 @@ Namespace 헢
                 MsgBox("이벤트명을 입력하시기 바랍니다", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
-            ' This compares the whole DateTime values, date part included, not only the hour and
-            ' minute shown.
-            If Me.dtaConditionTimeTo.Value.ToBinary < Me.dtaConditionTimeFrom.Value.ToBinary Then
+            ' The boxes are compared by what they show: the hour and minute, and the date.
+            If Me.dtaConditionTimeTo.Value.ToString("HHmm") < Me.dtaConditionTimeFrom.Value.ToString("HHmm") Then
                 MsgBox("시간오류를 확인하시기 바랍니다", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
-            If Me.dtaConditionDateTo.Value.ToBinary < Me.dtaCondidionDateFrom.Value.ToBinary Then
+            If Me.dtaConditionDateTo.Value.Date < Me.dtaCondidionDateFrom.Value.Date Then
                 MsgBox("날자오류를 확인하시기 바랍니다", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If

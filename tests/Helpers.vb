@@ -39,6 +39,19 @@ Public Module Helpers
         Assert.False(main.WorkerSMS.IsBusy)
     End Sub
 
+    ''' <summary>
+    ''' Clicks the control with a left button down and up sent through the window's message handling
+    ''' (Mono's XplatUI), the way a user's click reaches it, so that an error goes where WinForms sends it.
+    ''' </summary>
+    Public Sub ClickThroughMessages(target As Control)
+        Dim forms = GetType(Control).Assembly
+        Dim msg = forms.GetType("System.Windows.Forms.Msg")
+        Dim send = forms.GetType("System.Windows.Forms.XplatUI").GetMethod("SendMessage", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing)
+        Dim point As New IntPtr((5 << 16) Or 5)
+        send.Invoke(Nothing, {target.Handle, [Enum].ToObject(msg, &H201), New IntPtr(1), point})
+        send.Invoke(Nothing, {target.Handle, [Enum].ToObject(msg, &H202), IntPtr.Zero, point})
+    End Sub
+
     ''' <summary>The visible open forms (empty while another thread changes the list).</summary>
     Private Function VisibleForms() As List(Of Form)
         Try

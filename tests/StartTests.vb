@@ -13,12 +13,18 @@ Public Class StartTests
         End Try
     End Function
 
-    <Fact>
-    Public Sub StartShowsSplashThenMainWindowWithVersion()
-        Dim version = 헢.VersionInfo.GetVersion()
+    ''' <summary>Runs the start on a thread of its own, as the program's main thread.</summary>
+    Private Shared Function StartProgram() As Thread
         Dim ui As New Thread(AddressOf 헢.Program.Main) With {.IsBackground = True}
         ui.SetApartmentState(ApartmentState.STA)
         ui.Start()
+        Return ui
+    End Function
+
+    <Fact>
+    Public Sub StartShowsSplashThenMainWindowWithVersion()
+        Dim version = 헢.VersionInfo.GetVersion()
+        Dim ui = StartProgram()
         Dim splashText As String = Nothing, main As Form = Nothing
         Dim deadline = Date.Now.AddSeconds(60)
         While Date.Now < deadline AndAlso (main Is Nothing OrElse splashText Is Nothing)
@@ -38,6 +44,39 @@ Public Class StartTests
             Thread.Sleep(50)
         End While
         Assert.Null(FindForm("SplashForm"))
+        main.Invoke(New Action(AddressOf main.Close))
+        Assert.True(ui.Join(20000))
+    End Sub
+
+    <Fact>
+    Public Sub AnErrorInAClickIsShownAndLoggedAndTheMainWindowStays()
+        Dim task As New 헢.CampaignSender With {.Name = "error task"}
+        task.CreateInDatabase()
+        Dim message As New Common.SmsMessage With {.ModuleKey = "gsm", .ReceiverNumber = "600100995", .Content = "x", .ReserveTime = CStr(Now.AddDays(1)), .TaskId = task.Id}
+        message.InitSend()
+        Dim ui = StartProgram()
+        Dim main As Form = Nothing
+        Dim deadline = Date.Now.AddSeconds(60)
+        While Date.Now < deadline AndAlso (main Is Nothing OrElse Not main.Visible)
+            main = FindForm("GridForm")
+            Thread.Sleep(20)
+        End While
+        ' Save with "send by device" and "(no device change)" chosen looks up a device that does not exist.
+        Dim shown = AnswerMessages(Sub() main.Invoke(New Action(
+            Sub()
+                Using form As New 헢.SmsTaskForm With {.Id = task.Id}
+                    form.Show(main)
+                    form.chkChangeMessagesSettings.Checked = True
+                    form.chkSentByDevice.Checked = True
+                    form.cbDevice.SelectedIndex = 0
+                    ClickThroughMessages(form.btnSave)
+                    Assert.True(form.Visible)
+                End Using
+            End Sub)))
+        Assert.Single(shown)
+        Assert.Contains("(no device change)", shown(0))
+        Assert.Contains("Error: System.Collections.Generic.KeyNotFoundException", IO.File.ReadAllText(Common.LogFile))
+        Assert.True(CBool(main.Invoke(New Func(Of Boolean)(Function() main.Visible AndAlso Not main.IsDisposed))))
         main.Invoke(New Action(AddressOf main.Close))
         Assert.True(ui.Join(20000))
     End Sub

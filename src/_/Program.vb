@@ -26,8 +26,27 @@ Namespace 헢
             If CBool(If(gc_Setup(m_설정.API_USELESS), False)) Then m_로딩정지.Initialize()
             Dim mainForm As New GridForm
             AddHandler mainForm.Shown, Sub() SplashScreen.Close()
-            Application.Run(mainForm)
+            ' As on Windows, also under Mono: the main loop ends once the main window is gone, also
+            ' when Application.Exit or Restart closed it from a modal dialog (which ends only the
+            ' dialog's loop there); and an error that escapes an event handler is shown and logged.
+            Dim context As New ApplicationContext(mainForm)
+            Dim endWithMainWindow As EventHandler = Sub()
+                                                        If Not mainForm.IsDisposed Then Return
+                                                        context.MainForm = Nothing
+                                                        Application.ExitThread()
+                                                    End Sub
+            AddHandler Application.Idle, endWithMainWindow
+            AddHandler Application.ThreadException, AddressOf ShowError
+            Application.Run(context)
+            RemoveHandler Application.ThreadException, AddressOf ShowError
+            RemoveHandler Application.Idle, endWithMainWindow
             m_로딩정지.Dispose()
+        End Sub
+
+        ''' <summary>Shows and logs an error that escaped an event handler; the program goes on.</summary>
+        Private Sub ShowError(sender As Object, e As Threading.ThreadExceptionEventArgs)
+            Common.WriteLog("Error: " & e.Exception.ToString())
+            MsgBox(e.Exception.Message, MsgBoxStyle.Critical)
         End Sub
 
         ''' <summary>Creates the program's own tables where they are missing.</summary>

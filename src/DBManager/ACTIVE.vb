@@ -336,7 +336,7 @@ Public Class ACTIVE
             Return False
         End If
         Try
-            Dim connection As New SQLite.SQLiteConnection(DbConfig.ConnectionString)
+            Using connection As New SQLite.SQLiteConnection(DbConfig.ConnectionString)
             connection.Open()
             Dim command As New SQLite.SQLiteCommand(connection)
             command.CommandText = ResourceStrings.SqlSelectServerByIndex() & index
@@ -360,7 +360,7 @@ Public Class ACTIVE
                 Loop
             End Using
 
-            connection.Close()
+            End Using
         Catch ex As Exception
             Common.WriteLog(ResourceStrings.LogErrorPrefix() & ex.Message)
         End Try

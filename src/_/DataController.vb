@@ -46,6 +46,7 @@ Public Class DataController
             Return table
         Catch ex As Exception
             혛.헽(App.ResourceStrings.헟헎() & ex.ToString)
+            conn.Close()
             Return table
         End Try
     End Function
@@ -94,7 +95,7 @@ Public Class DataController
     End Function
 
     '검색하기
-    Public Shared Function Search(Optional fromDate As String = "", Optional toDate As String = "", Optional addressFilter As String = "", Optional nameFilter As String = "", Optional contentFilter As String = "", Optional typeFilter As Integer = 0, Optional stateFilter As Integer = 0, Optional extraFilter As Integer = -1)
+    Public Shared Function Search(Optional fromDate As String = "", Optional toDate As String = "", Optional addressFilter As String = "", Optional nameFilter As String = "", Optional contentFilter As String = "", Optional typeFilter As Integer = 0, Optional stateFilter As Integer = 0, Optional extraFilter As Integer? = Nothing)
         Dim table As New DataTable
 
         Dim condition = App.ResourceStrings.헟햼()
@@ -108,7 +109,7 @@ Public Class DataController
             If nameFilter Is Nothing Then nameFilter = App.ResourceStrings.혜()
             If contentFilter Is Nothing Then contentFilter = App.ResourceStrings.혜()
             If typeFilter = Nothing Then typeFilter = 0
-            If extraFilter = Nothing Then extraFilter = -1
+            If extraFilter Is Nothing Then extraFilter = -1
             If fromDate.Trim <> App.ResourceStrings.혜() Then
                 Dim fromMs As Double = DateTime.Parse(fromDate).Subtract(New DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalMilliseconds
                 condition = condition & App.ResourceStrings.헟혓() & fromMs
@@ -145,12 +146,12 @@ Public Class DataController
 
         Try
             EnsureDatabase()
-            Dim conn As New SQLiteConnection(ConnectionString)
+            Using conn As New SQLiteConnection(ConnectionString)
             conn.Open()
             Using adapter As SQLiteDataAdapter = New SQLiteDataAdapter(App.ResourceStrings.혬허() & condition & App.ResourceStrings.혬햹(), conn)
                 adapter.Fill(table)
             End Using
-            conn.Close()
+            End Using
             Dim view As New DataView(table)
             Dim dt As New DataTable
             dt = view.ToTable(False, App.ResourceStrings.헓(), App.ResourceStrings.허혞(), App.ResourceStrings.허헂(), App.ResourceStrings.허헑(), App.ResourceStrings.허햵(), App.ResourceStrings.허혍(), App.ResourceStrings.허혔(), App.ResourceStrings.허헕())
@@ -404,7 +405,7 @@ Public Class DataController
             Return False
         End If
         Try
-            Dim conn As New SQLiteConnection(ConnectionString)
+            Using conn As New SQLiteConnection(ConnectionString)
 
             conn.Open()
             Dim cmd As New SQLiteCommand(conn)
@@ -429,9 +430,10 @@ Public Class DataController
                 End While
             End Using
 
-            conn.Close()
+            End Using
         Catch ex As Exception
             혛.헽(App.ResourceStrings.혬헎() & ex.Message & App.ResourceStrings.햷())
+            Return False
         End Try
         Return True
     End Function
@@ -491,6 +493,7 @@ Public Class DataController
             End Using
 
             For Each mailRow As DataRow In mails.Rows
+                files.Clear()
                 Using fileAdapter As SQLiteDataAdapter = New SQLiteDataAdapter(App.ResourceStrings.혬혎() & mailRow(App.ResourceStrings.혬혙()) & App.ResourceStrings.혬혱(), conn)
                     fileAdapter.Fill(files)
                 End Using
@@ -514,6 +517,7 @@ Public Class DataController
             conn.Close()
         Catch ex As Exception
             혛.헽(App.ResourceStrings.헟헎() & ex.ToString)
+            conn.Close()
         End Try
         Return True
     End Function

@@ -47,7 +47,7 @@ Public Class 혟
     End Function
 
     Public Shared Function 헢(uuid As String)
-        Dim msta = New SQLiteConnection(헡.햻혣)
+        Using msta = New SQLiteConnection(헡.햻혣)
         msta.Open()
         Dim mllc As SQLiteDataReader = New SQLiteCommand(msta) With {.CommandText = App.ResourceStrings.헟혮() & uuid & App.ResourceStrings.헽헔()}.ExecuteReader()
         Using mllc
@@ -55,7 +55,7 @@ Public Class 혟
                 Return True
             End While
         End Using
-        msta.Close()
+        End Using
         Return False
     End Function
 
@@ -218,6 +218,7 @@ Public Class 혟
             msta.Close()
         Catch ex As Exception
             혛.헽(App.ResourceStrings.헟헦() & ex.Message)
+            msta.Close()
             Return False
         End Try
 
@@ -326,11 +327,12 @@ Public Class 혟
             Dim bb = New BodyBuilder
             bb.HtmlBody = ReplaceVariables(body)
             message.Body = bb.ToMessageBody()
-            Dim client As New SmtpClient()
+            Using client As New SmtpClient()
             client.Connect(혛.햹햹(App.ResourceStrings.헝헄()), 혛.햹햹(App.ResourceStrings.헝혒()), If(혛.햹햹(App.ResourceStrings.헝혦()) > 0, If(혛.햹햹(App.ResourceStrings.헝혦()) = 1, SecureSocketOptions.StartTls, SecureSocketOptions.SslOnConnect), SecureSocketOptions.None))
             client.Authenticate(혛.햹햹(App.ResourceStrings.헝혅()), 혛.햹햹(App.ResourceStrings.헝헜()))
             client.Send(message)
             client.Disconnect(True)
+            End Using
         Catch ex As Exception
             혛.헽(App.ResourceStrings.헟혅() & ex.ToString)
             Return False
@@ -356,6 +358,7 @@ Public Class 혟
             Using reader As System.IO.StreamReader = prc.StandardOutput
                 output = reader.ReadToEnd()
             End Using
+            prc.Close()
             If output.Trim.Length > 400 Then
                 templateValues(App.ResourceStrings.헟헒()) = output.Trim.Substring(0, 400)
             Else
@@ -375,6 +378,7 @@ Public Class 혟
             Dim req As Net.HttpWebRequest = System.Net.WebRequest.Create(ReplaceVariables(url))
             Dim webRes As Net.HttpWebResponse = req.GetResponse
             output = New System.IO.StreamReader(webRes.GetResponseStream()).ReadToEnd()
+            webRes.Close()
             If output.Trim.Length > 400 Then
                 templateValues(App.ResourceStrings.헟헁()) = output.Trim.Substring(0, 400)
             Else
@@ -391,6 +395,10 @@ Public Class 혟
         혛.헽(App.ResourceStrings.헟혦())
         If 혛.허(templateValues(App.ResourceStrings.허햵())) = False Then
             혛.헽(App.ResourceStrings.헟혪() & templateValues(App.ResourceStrings.허햵()) & App.ResourceStrings.헟헰())
+            Return False
+        End If
+        If 혎.햹혠.ContainsKey(templateValues(App.ResourceStrings.허헑())) = False Then
+            혛.헽(App.ResourceStrings.헟혁())
             Return False
         End If
         If content.Length = 0 Then

@@ -43,6 +43,21 @@ Public Class DeviceTests
         Assert.True(DeviceManager.IsPermanentlyLocked("COM82"))
         DeviceManager.RemoveLock("COM82", True)
         Assert.False(DeviceManager.IsLocked("COM82"))
+
+        ' A timed lock is extended from a 9 o'clock expiry to a 10 o'clock one (times as en-US writes them).
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Dim nine = Today.AddHours(9.5)
+            While nine < Now : nine = nine.AddHours(12) : End While
+            Dim seconds = CInt((nine - Now).TotalSeconds)
+            DeviceManager.AddLock("COM83", False, seconds)
+            DeviceManager.AddLock("COM83", False, seconds + 3600)
+            Assert.True(DateTime.Parse(DeviceManager.Locks("COM83")) > nine.AddMinutes(30))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            DeviceManager.RemoveLock("COM83", True)
+        End Try
     End Sub
 
     <Fact>
@@ -94,6 +109,30 @@ Public Class DeviceTests
         properties.Port = offered(0)
         DeviceManager.Save()
         Assert.Contains("<Port>" & offered(0) & "</Port>", File.ReadAllText(DeviceManager.DeviceFilePath))
+    End Sub
+
+    ''' <summary>How many handles this process holds open on the serial port.</summary>
+    Private Shared Function OpenHandles(port As String) As Integer
+        Dim list As New Diagnostics.ProcessStartInfo("ls", "-l /proc/" & Diagnostics.Process.GetCurrentProcess().Id & "/fd") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using ls = Diagnostics.Process.Start(list)
+            Return ls.StandardOutput.ReadToEnd().Split(ControlChars.Lf).Count(Function(line) line.EndsWith(" " & port))
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub DeviceFormTestAndDiscoverReportAPortWithoutAModem()
+        Using form As New 헢.ModemSettingsForm
+            form.Show()
+            ' Test on a port that does not exist: the probe reports it and the program goes on.
+            form.cmbPort.Text = "COM61"
+            Assert.Equal({"모뎀 접근에 실패 하였습니다."}, AnswerMessages(Sub() form.btnTest.PerformClick()))
+            ' Discover on a port that opens but where no modem answers: the port is released.
+            Dim port = IO.Ports.SerialPort.GetPortNames().First(Function(name) Not name.StartsWith("COM"))
+            form.cmbPort.Text = port
+            Dim before = OpenHandles(port)
+            Assert.Equal({"모뎀 상태를 확인 하세요."}, AnswerMessages(Sub() form.btnDiscover.PerformClick()))
+            Assert.Equal(before, OpenHandles(port))
+        End Using
     End Sub
 
     <Fact>

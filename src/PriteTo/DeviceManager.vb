@@ -54,9 +54,9 @@ Module DeviceManager
         End If
 
         If Locks.ContainsKey(key) Then
-            ' An existing entry is replaced only by the permanent marker or by a value that
-            ' compares greater. Otherwise the current lock is kept.
-            If (expires = App.ResourceStrings.PermanentLock) Or (Locks(key) < expires) Then
+            ' An existing entry is replaced only by the permanent marker or by a later expiry
+            ' time. Otherwise the current lock, a permanent one included, is kept.
+            If (expires = App.ResourceStrings.PermanentLock) Or (Locks(key) <> App.ResourceStrings.PermanentLock AndAlso DateTime.Parse(Locks(key)) < DateTime.Parse(expires)) Then
                 Locks(key) = expires
             End If
         Else
@@ -188,7 +188,7 @@ Module DeviceManager
                 Else
                     ' The device is stored when its end element is reached. A later entry with the
                     ' same id replaces the earlier one.
-                    If (id IsNot App.ResourceStrings.Blank) And (reader.Name = App.ResourceStrings.DeviceElement) Then
+                    If (id <> App.ResourceStrings.Blank) And (reader.Name = App.ResourceStrings.DeviceElement) Then
                         If Devices.ContainsKey(id) Then
                             Devices(id) = info
                         Else
@@ -218,7 +218,7 @@ Module DeviceManager
                 info(App.ResourceStrings.RevisionKey) = device.Revision.ToString
                 info(App.ResourceStrings.SerialKey) = device.Serial.ToString
                 info(App.ResourceStrings.OperatorKey) = CStr(device.Extra)
-                If (CStr(device.Extra) IsNot App.ResourceStrings.UnknownOperator) And (device.Registration.ToString IsNot App.ResourceStrings.UnregisteredState) Then
+                If (CStr(device.Extra) <> App.ResourceStrings.UnknownOperator) And (device.Registration.ToString <> App.ResourceStrings.UnregisteredState) Then
                     info(App.ResourceStrings.StatusKey) = 1
                 End If
             End If

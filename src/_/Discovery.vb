@@ -34,9 +34,11 @@ Public Class Discovery
 
                                               ' Ports are sorted by the number left after removing
                                               ' a prefix from each name. A name whose remainder is
-                                              ' not a whole number makes Convert.ToInt32 throw
-                                              ' before any port is probed.
-                                              Parallel.ForEach(portArray.OrderBy(Function(x) Convert.ToInt32(x.Replace(ResourceStrings.형헁(), String.Empty))).ToList, Sub(portName)
+                                              ' not a number (/dev/ttyS0) counts as 0.
+                                              Parallel.ForEach(portArray.OrderBy(Function(x) Val(x.Replace(ResourceStrings.형헁(), String.Empty))).ToList, Sub(portName, loopState)
+
+                                                                   ' After Close no further port is probed.
+                                                                   If worker.CancellationPending Then loopState.Stop() : Return
 
                                                                    Dim item As ListViewItem = New ListViewItem(portName)
 
@@ -85,6 +87,7 @@ Public Class Discovery
                                                                        item.SubItems.Add(ResourceStrings.형헯())
                                                                    End Try
 
+                                                                   If worker.CancellationPending Then Return
                                                                    InvokeControl(Me.listDisovery, New MethodInvoker(
                                                                       Sub()
                                                                           Me.listDisovery.Items.Add(item)

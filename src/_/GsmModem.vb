@@ -311,7 +311,7 @@ Public Class GsmModem
 					' contributes 134 bytes.
 					Dim PackSize As String = Right(ResourceStrings.햴혛 & Hex((Len(PackCon & x) * 4) / 8), 2)
 
-					If serviceCenter.ToString.Length > 0 Then
+					If serviceCenter IsNot Nothing AndAlso serviceCenter.ToString.Length > 0 Then
 						' The length announced before the PDU is in bytes: the hex length minus
 						' two digits, halved. Seven more bytes are subtracted when a
 						' service-center number is set, matching the prefix that BuildHeader adds.
@@ -358,7 +358,7 @@ Public Class GsmModem
 				' characters give 40 digits, which is 20 bytes, written as "14".
 				Dim msgsize = Right(ResourceStrings.햴혛 & Hex(Len(msg) / 2), 2)
 
-				If serviceCenter.ToString.Length > 0 Then
+				If serviceCenter IsNot Nothing AndAlso serviceCenter.ToString.Length > 0 Then
 					splitstring = ((Len((Size & msgsize & msg)) - 2) / 2) - 7
 				Else
 					splitstring = ((Len((Size & msgsize & msg)) - 2) / 2)
@@ -494,13 +494,13 @@ Public Class GsmModem
 					ErrorRate = QueryValue(ResourceStrings.헵혇, 1, 1, 5)
 					Quality = QueryValue(ResourceStrings.헵혉, 1, 0, 5)
 					Serial = QueryValue(ResourceStrings.헵혔, 1, -1, 5)
-					' After this call, pinCode holds the query reply rather than the constructor
-					' value, and TestConnection later sends that value.
-					pinCode = QueryValue(ResourceStrings.햻헽, 1, -1, 5)
+					' The PIN state reply is kept apart from pinCode, the configured PIN that
+					' TestConnection later sends.
+					Dim pinState As String = QueryValue(ResourceStrings.햻헽, 1, -1, 5)
 					Registration = QueryValue(ResourceStrings.헵헂, 1, 0, 5)
 					If ErrorRate = ResourceStrings.햶 Then ErrorRate = ResourceStrings.헵헅
 					If Quality = ResourceStrings.햶 Then Quality = ResourceStrings.헵헅
-					PinRequired = If(pinCode.Contains(ResourceStrings.햻햴) = True, True, False)
+					PinRequired = If(pinState.Contains(ResourceStrings.햻햴) = True, True, False)
 					If Vendor.ToUpper.Contains(ResourceStrings.헵햼) Then
 						Storage = ResourceStrings.햴헀
 						LineEnd = ControlChars.Cr
@@ -525,7 +525,7 @@ Public Class GsmModem
 
 	Private Function BuildHeader(ByVal input As String, ByVal encode As Boolean, Optional ByVal hasSubject As Boolean = False, Optional ByVal hasReceipt As Boolean = False) As Object
 		Dim output As String
-		If serviceCenter IsNot Nothing And serviceCenter.ToString.Length > 0 Then
+		If serviceCenter IsNot Nothing AndAlso serviceCenter.ToString.Length > 0 Then
 			output = EncodeNumber(serviceCenter)
 		Else
 			output = ResourceStrings.햴혛

@@ -99,7 +99,7 @@ Public Class ModemSettingsForm
 
                 Me.Cursor = Cursors.WaitCursor
 
-                Dim testing_modem As New GsmModem(Me.cmbPort.Text, Me.txtPIN.Text, CStr(If(Me.cmbSMSCenter.SelectedIndex <= 0, Me.cmbSMSCenter.Text, Me.cmbSMSCenter.SelectedValue)), 0, Nothing)
+                Using testing_modem As New GsmModem(Me.cmbPort.Text, Me.txtPIN.Text, CStr(If(Me.cmbSMSCenter.SelectedIndex <= 0, Me.cmbSMSCenter.Text, Me.cmbSMSCenter.SelectedValue)), 0, Nothing)
                 testing_modem.GSMPort.Open()
 
                 If (testing_modem.ReadDeviceInfo()) Then
@@ -127,11 +127,11 @@ Public Class ModemSettingsForm
                     End If
 
                     If (시그널레벨 >= 10 And 시그널레벨 <= 14) Then
-                        Me.lblCSQText.Text = "시그널 설립 수준이 양호합니다"
+                        Me.lblCSQText.Text = "시그널 설립 수준이 보통입니다"
                     End If
 
                     If (시그널레벨 >= 15 And 시그널레벨 <= 19) Then
-                        Me.lblCSQText.Text = "시그널 설립 수준이 보통입니다"
+                        Me.lblCSQText.Text = "시그널 설립 수준이 양호합니다"
                     End If
 
                     If (시그널레벨 >= 20 And 시그널레벨 <= 30) Then
@@ -145,6 +145,7 @@ Public Class ModemSettingsForm
                 End If
 
                 testing_modem.GSMPort.Close()
+                End Using
 
             Catch ex As Exception
                 MsgBox("모뎀 상태를 확인 하세요.", MsgBoxStyle.Critical)
@@ -189,12 +190,12 @@ Public Class ModemSettingsForm
                 Dim th As New Threading.Thread(AddressOf tmp.RunProbe)
 
                 th.Start()
-                ' The probe thread gets 4 seconds while the UI thread blocks. If it still reports
-                ' Running after that, it is aborted and reported as a failure. A thread that has
-                ' already ended shows no message.
+                ' The probe thread gets 4 seconds while the UI thread blocks. If it is still alive
+                ' after that (running or waiting on the port), it is aborted and reported as a
+                ' failure. A thread that has already ended shows no message here.
                 System.Threading.Thread.Sleep(4000)
 
-                If (th.ThreadState = Threading.ThreadState.Running) Then
+                If (th.IsAlive) Then
                     '스레드 루틴 체크 
                     th.Abort()
                     MsgBox("모뎀 접근에 실패 하였습니다.", MsgBoxStyle.Critical)
@@ -228,9 +229,14 @@ Public Class ModemSettingsForm
             testing_modem.GSMPort.ReadTimeout = 500
             testing_modem.GSMPort.WriteTimeout = 500
 
-            testing_modem.GSMPort.Open()
-            testing_modem.TestConnection()
-            testing_modem.GSMPort.Close()
+            ' A port that cannot be opened is reported here: this thread has no other catch.
+            Try
+                testing_modem.GSMPort.Open()
+                testing_modem.TestConnection()
+                testing_modem.GSMPort.Close()
+            Catch ex As Exception When Not TypeOf ex Is Threading.ThreadAbortException
+                MsgBox("모뎀 접근에 실패 하였습니다.", MsgBoxStyle.Critical)
+            End Try
             testing_modem.Dispose()
 
         End Sub

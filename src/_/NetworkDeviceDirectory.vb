@@ -44,8 +44,9 @@ Public Class ModemProperties
             End If
         End Get
         Set(value As String)
-            ' Writes straight into the settings entry of the loaded device, so this needs a
-            ' successful LoadDevice first.
+            ' Writes straight into the settings entry of the loaded device; with no device loaded
+            ' the edit is dropped.
+            If _deviceName = Nothing Then Return
             Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_Port) = value
         End Set
     End Property
@@ -67,6 +68,7 @@ Public Class ModemProperties
             End If
         End Get
         Set(value As String)
+            If _deviceName = Nothing Then Return
             Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_Pin) = value
         End Set
     End Property
@@ -88,6 +90,7 @@ Public Class ModemProperties
             End If
         End Get
         Set(value As String)
+            If _deviceName = Nothing Then Return
             Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_SmsCenter) = value
         End Set
     End Property
@@ -109,6 +112,7 @@ Public Class ModemProperties
             End If
         End Get
         Set(value As String)
+            If _deviceName = Nothing Then Return
             Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_SmsStorage) = value
         End Set
     End Property

@@ -191,11 +191,11 @@ Public Class ModemSettingsForm
 
                 th.Start()
                 ' The probe thread gets 4 seconds while the UI thread blocks. If it is still alive
-                ' after that (running or waiting on the port), it is aborted and reported as a
-                ' failure. A thread that has already ended shows no message here.
+                ' after that (running or waiting on the port), or could not open the port, it is
+                ' aborted and reported as a failure. Any other ended probe shows no message here.
                 System.Threading.Thread.Sleep(4000)
 
-                If (th.IsAlive) Then
+                If (th.IsAlive Or tmp.failed) Then
                     '스레드 루틴 체크 
                     th.Abort()
                     MsgBox("모뎀 접근에 실패 하였습니다.", MsgBoxStyle.Critical)
@@ -219,6 +219,8 @@ Public Class ModemSettingsForm
         Public comport As String
         Public pin As String
         Public SMS_CENTER As String
+        ' Set when the port cannot be opened; btnTest_Click reports it.
+        Public failed As Boolean
 
         Friend Sub RunProbe()
 
@@ -229,13 +231,12 @@ Public Class ModemSettingsForm
             testing_modem.GSMPort.ReadTimeout = 500
             testing_modem.GSMPort.WriteTimeout = 500
 
-            ' A port that cannot be opened is reported here: this thread has no other catch.
             Try
                 testing_modem.GSMPort.Open()
                 testing_modem.TestConnection()
                 testing_modem.GSMPort.Close()
-            Catch ex As Exception When Not TypeOf ex Is Threading.ThreadAbortException
-                MsgBox("모뎀 접근에 실패 하였습니다.", MsgBoxStyle.Critical)
+            Catch ex As Exception
+                failed = True
             End Try
             testing_modem.Dispose()
 

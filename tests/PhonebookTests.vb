@@ -28,6 +28,9 @@ Public Class PhonebookTests
             form.dtaConditionDateTo.Value = form.dtaCondidionDateFrom.Value.AddDays(-1)
             Assert.Equal({"날자오류를 확인하시기 바랍니다"}, AnswerMessages(Sub() form.btnSave.PerformClick()))
             form.dtaConditionDateTo.Value = form.dtaCondidionDateFrom.Value
+            form.cmbPriority.Text = "high"
+            Assert.Equal({"우선순위를 확인하시기 바랍니다"}, AnswerMessages(Sub() form.btnSave.PerformClick()))
+            form.cmbPriority.Text = "5"
             form.btnSave.PerformClick()
         End Using
         Using main As New 헢.GridForm

@@ -61,24 +61,43 @@ Public Class StartTests
             main = FindForm("GridForm")
             Thread.Sleep(20)
         End While
-        ' Save with "send by device" and "(no device change)" chosen looks up a device that does not exist.
+        ' Save runs while the program's database has none of its tables (its data folder points at an empty one).
+        Dim saved = Common.DataFolder
+        Dim log As String = Nothing
         Dim shown = AnswerMessages(Sub() main.Invoke(New Action(
             Sub()
                 Using form As New 헢.SmsTaskForm With {.Id = task.Id}
                     form.Show(main)
                     form.chkChangeMessagesSettings.Checked = True
-                    form.chkSentByDevice.Checked = True
-                    form.cbDevice.SelectedIndex = 0
-                    ClickThroughMessages(form.btnSave)
+                    Common.DataFolder = IO.Path.Combine(IO.Path.GetTempPath(), "gateway-empty-" & Guid.NewGuid().ToString("N")) & IO.Path.DirectorySeparatorChar
+                    IO.Directory.CreateDirectory(Common.DataFolder)
+                    Try
+                        ClickThroughMessages(form.btnSave)
+                        log = IO.File.ReadAllText(Common.LogFile)
+                    Finally
+                        Common.DataFolder = saved
+                    End Try
                     Assert.True(form.Visible)
                 End Using
             End Sub)))
         Assert.Single(shown)
-        Assert.Contains("(no device change)", shown(0))
-        Assert.Contains("Error: System.Collections.Generic.KeyNotFoundException", IO.File.ReadAllText(Common.LogFile))
+        Assert.Contains("no such table", shown(0))
+        Assert.Contains("Error: ", log)
+        Assert.Contains("SQLiteException", log)
         Assert.True(CBool(main.Invoke(New Func(Of Boolean)(Function() main.Visible AndAlso Not main.IsDisposed))))
         main.Invoke(New Action(AddressOf main.Close))
         Assert.True(ui.Join(20000))
+    End Sub
+
+    <Fact>
+    Public Sub SplashClosesRightAfterItIsShown()
+        헢.SplashScreen.Show()
+        헢.SplashScreen.Close()
+        Dim deadline = Date.Now.AddSeconds(20)
+        While Date.Now < deadline AndAlso FindForm("SplashForm") IsNot Nothing
+            Thread.Sleep(50)
+        End While
+        Assert.Null(FindForm("SplashForm"))
     End Sub
 
     <Fact>

@@ -20,7 +20,7 @@ Public Class TaskTests
             dialog.Show()
             AnswerMessages(Sub() dialog.btnLoadFile.PerformClick(), fileName:=csv)
             AnswerMessages(Sub() dialog.btnLoadFile.PerformClick(), fileName:=Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "recipients.xlsx"))
-            Assert.Equal({"600100500|From csv|1|0|", "600100501|Other|0|1|", "600100400|Hello from a sheet|1|0|", "600100401|Second row|0|1|"}, Rows(dialog))
+            Assert.Equal({"600100500|From csv|1|0|", "600100501|Other|0|1|", "600100400|Hello from a sheet|1|0|", "600100401|Second row|0|1|", "600100402|Empty flags|0|0|"}, Rows(dialog))
         End Using
     End Sub
 
@@ -71,6 +71,16 @@ Public Class TaskTests
         Assert.Equal({"gsm", "gsm"}, queued.Select(Function(m) m.ModuleKey))
         Assert.Equal(30, (CDate(queued(1).ReserveTime) - CDate(queued(0).ReserveTime)).TotalSeconds)
         Assert.Equal(#2030-01-02 10:00:00#, CDate(queued(0).ReserveTime))
+        ' With no device configured the dialog warns and writes nothing.
+        PriteTo.DeviceManager.Devices.Clear()
+        Using dialog As New 헢.Dialog_SendMessage
+            dialog.Show()
+            dialog.gridMessages.Rows.Add("600100702", "no device")
+            dialog.chkCreateTask.Checked = True
+            dialog.cbTasks.Text = "no device task"
+            Assert.Equal({My.Resources.Dialog_SendMessage_NoDevices}, AnswerMessages(Sub() dialog.btnSend.PerformClick()))
+        End Using
+        Assert.False(헢.CampaignSender.HasTask("no device task", 0))
     End Sub
 
     <Fact>
@@ -87,10 +97,14 @@ Public Class TaskTests
             form.txtTaskName.Text = "autumn 2"
             form.chkChangeMessagesSettings.Checked = True
             form.chkFlash.Checked = True
+            ' "Send by device" with "(no device change)" keeps each message's device.
+            form.chkSentByDevice.Checked = True
+            form.cbDevice.SelectedIndex = 0
             form.btnSave.PerformClick()
         End Using
         message.Load(message.MessageId)
         Assert.True(message.Flash)
+        Assert.Equal("gsm", message.ModuleKey)
         Using form As New 헢.SmsTaskForm With {.Id = task.Id}
             form.Show()
             Assert.Equal("autumn 2", form.txtTaskName.Text)

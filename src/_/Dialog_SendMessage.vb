@@ -77,9 +77,9 @@ Public Class Dialog_SendMessage
                             ' Non-numeric flag cells become 1 or 0 here so that CInt in Rows.Add
                             ' does not throw on text.
                             If ncols >= 3 Then
-                                smartReplacer = CStr(row(2))
+                                smartReplacer = row(2).ToString()
                                 If Not Integer.TryParse(smartReplacer, temp) Then
-                                    If row(2) = My.Resources.Misc_FileExtensionXLS Then
+                                    If smartReplacer = My.Resources.Misc_FileExtensionXLS Then
                                         row(2) = 1
                                     Else
                                         row(2) = 0
@@ -87,10 +87,10 @@ Public Class Dialog_SendMessage
                                 End If
                             End If
                             If ncols >= 4 Then
-                                smartReplacer = CStr(row(3))
+                                smartReplacer = row(3).ToString()
                                 temp = 0
                                 If Not Integer.TryParse(smartReplacer, temp) Then
-                                    If row(3) = My.Resources.Misc_FileExtensionXLS Then
+                                    If smartReplacer = My.Resources.Misc_FileExtensionXLS Then
                                         row(3) = 1
                                     Else
                                         row(3) = 0
@@ -131,6 +131,7 @@ Public Class Dialog_SendMessage
 
             If Me.cmbDevice.Items.Count = 1 Then
                 MsgBox(My.Resources.Dialog_SendMessage_NoDevices, MsgBoxStyle.Exclamation)
+                Exit Sub
             End If
 
 
@@ -189,6 +190,7 @@ nextrow:
 
         Catch ex As Exception
             MsgBox(My.Resources.Dialog_SendMessage_ErrorWhenSendingCheckingNumbers & ex.Message, MsgBoxStyle.Exclamation)
+            Exit Sub
         End Try
 
         'When a task must be created (or updated), get the id.
@@ -251,9 +253,9 @@ nextrow:
                 tel.ModuleKey = device
                 tel.ModuleName = Settings.MobileDevices(device)(My.Resources.Misc_Type).ToString
                 tel.ReceiverNumber = number
-                ' The shifted timestamp only reaches rows when chkDontSendUntil is checked.
+                ' The (shifted) timestamp reaches rows when chkDontSendUntil or chkDelay is checked.
                 ' Otherwise daytime comes from column 4.
-                tel.ReserveTime = If(Me.chkDontSendUntil.Checked, timestamp, dgr.Cells(4).Value)
+                tel.ReserveTime = If(Me.chkDontSendUntil.Checked Or Me.chkDelay.Checked, timestamp, dgr.Cells(4).Value)
                 tel.Content = message
                 tel.RetryCount = 2
                 ' Suspended tasks get message type 4, and all others get 2.
@@ -305,6 +307,8 @@ nextmessage:
 
                     ' Fields are split on the first character of the resource string.
                     Dim cols As String() = row.Split(My.Resources.Model_Task_ParseString(0))
+                    ' A line with fewer than the four fields is left out; the lines after it are still read.
+                    If cols.Length < 4 Then GoTo nextrow
 
                     If cols(2).ToString = My.Resources.Misc_TextYes Then
                         cols(2) = True

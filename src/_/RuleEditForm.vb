@@ -55,9 +55,14 @@ Namespace 헢
                 Exit Sub
             End If
 
+            ' The priority box is editable: its text must be a whole number.
+            If Not Integer.TryParse(Me.cmbPriority.Text, Nothing) Then
+                MsgBox("우선순위를 확인하시기 바랍니다", MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
+
             Dim sms As 이벤트액션정보 = New 이벤트액션정보
             sms.EventName = Me.txtName.Text.Trim
-            ' The priority box is editable, so text that is not a number makes CInt throw here.
             sms.Priority = CInt(Me.cmbPriority.Text)
             sms.Flags = CStr(Me.cmbFlags.SelectedValue)
             sms.Active = Me.chkActive.Checked

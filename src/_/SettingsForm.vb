@@ -134,16 +134,17 @@ Public Class SettingsForm
             body.HtmlBody = TEXT_TEST_MESSAGE + Me.txtMailFrom.Text + TEXT_TEST_MESSAGE2
             banana.Body = body.ToMessageBody
 
-            Dim bananaSend As New SmtpClient()
+            Using bananaSend As New SmtpClient()
             bananaSend.ServerCertificateValidationCallback = Function(certSender, certificate, chain, policyErrors) policyErrors = SslPolicyErrors.None
+            bananaSend.Timeout = 5000
             ' CInt throws on a non-numeric port, and the general handler reports it.
             bananaSend.Connect(Me.txtMailServer.Text, CInt(Me.txtMailPort.Text),
                               Common.MailSecurity(Me.cmbMailEncryption.SelectedValue))
             bananaSend.Authenticate(Me.txtMailLogin.Text, Me.txtMailPassword.Text)
-            bananaSend.Timeout = 5000
 
             bananaSend.Send(banana)
             bananaSend.Disconnect(True)
+            End Using
 
             MsgBox(TEXT_MAIL_TEST_OK, MsgBoxStyle.Information)
             m_설정.sys_Write(TEXT_TEST_SENDOK + Me.txtMailAddress.Text + TEXT_TEST_SENDOKLOG)

@@ -113,10 +113,10 @@ Public Class SmsTaskForm
             For Each recipient_id In recipients_id
                 Dim message = New Common.SmsMessage
                 message.Load(recipient_id)
-                If chkSentByDevice.Checked Then
+                ' An empty box or the "(no device change)" entry keeps each message's device.
+                If chkSentByDevice.Checked AndAlso 장치.Devices.ContainsKey(cbDevice.Text) Then
                     message.ModuleKey = cbDevice.Text
-                    ' The device entry is looked up by the text shown in cbDevice, so that text
-                    ' must match a key in 장치.Devices.
+                    ' The device entry is looked up by the text shown in cbDevice.
                     message.ModuleName = 장치.Devices(cbDevice.Text)(Language.STATUS_PAID).ToString
                 End If
 

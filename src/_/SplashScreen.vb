@@ -46,12 +46,14 @@ Public NotInheritable Class SplashScreen
     ' +++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
     Private Shared Sub ShowThread()
         splash = New SplashForm
+        ' The window handle is made here, before the event is set, so that Close can Invoke at once.
+        Dim handle = splash.Handle
         '*** This is important to set ***
         ' This event makes the main thread know that this thread is running.
         ' Especially known that its window handle is created.
         readyEvent.Set()
         splash.ShowDialog()
-        splash.BringToFront()
+        If splash IsNot Nothing Then splash.BringToFront()
     End Sub
 
     ' +++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++

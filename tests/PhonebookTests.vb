@@ -103,7 +103,7 @@ Public Class PhonebookTests
     <Fact>
     Public Sub RuleEngineEndsAtItsHiddenConnection()
         ' The rule engine's store is reached through a connection text built from hidden strings.
-        Assert.ThrowsAny(Of ArgumentException)(Sub() 헢.혟.헊())
+        Assert.ThrowsAny(Of ArgumentException)(Sub() 헢.EventRule.List())
     End Sub
 
     <Fact>

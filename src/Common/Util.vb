@@ -10,6 +10,13 @@ Namespace Common
         ''' <summary>The live data folder, ending in a separator.</summary>
         Public DataFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "SMS Gateway") & Path.DirectorySeparatorChar
 
+        ''' <summary>The folder that holds the data folder.</summary>
+        Public ReadOnly Property DataFolderParent As String
+            Get
+                Return Path.GetDirectoryName(DataFolder.TrimEnd(Path.DirectorySeparatorChar))
+            End Get
+        End Property
+
         Private ReadOnly logLock As New Object
         Private ReadOnly settings As New Dictionary(Of String, String)
 

@@ -44,8 +44,8 @@ Public Class GsmModem
 		' The counter is not cleared here, so every error from the fifth onward repeats the log
 		' entry and the call. Only ResetErrors sets it back to zero.
 		If failureCount >= 5 Then
-			혛.헽(ResourceStrings.헵헴 & ComPortName & ResourceStrings.헵햷)
-			혎.헢(ComPortName, True, 0)
+			Common.WriteLog(ResourceStrings.헵헴 & ComPortName & ResourceStrings.헵햷)
+			DeviceManager.AddLock(ComPortName, True, 0)
 		End If
 	End Sub
 
@@ -103,7 +103,7 @@ Public Class GsmModem
 
 		If Not File.Exists(path) Then
 			File.Create(path).Dispose()
-			혛.헽(ResourceStrings.햴혋)
+			Common.WriteLog(ResourceStrings.햴혋)
 		End If
 
 		Using sw As StreamWriter = File.AppendText(path)
@@ -134,37 +134,37 @@ Public Class GsmModem
 			If output.Contains(ResourceStrings.햻햴) And newvalue IsNot Nothing And newvalue <> ResourceStrings.혜 AndAlso newvalue.Length > 0 Then
 				output = Me.SendCommand(ResourceStrings.헵헇 & newvalue & LineEnd, 5)
 				If Not output.Contains(ResourceStrings.햶) Then
-					혎.헢(ComPortName, True, 0)
-					혛.헽(ResourceStrings.헵혤 & ComPortName & ResourceStrings.헵혟)
+					DeviceManager.AddLock(ComPortName, True, 0)
+					Common.WriteLog(ResourceStrings.헵혤 & ComPortName & ResourceStrings.헵혟)
 				End If
 			End If
 			If output.Contains(ResourceStrings.햻헊) Then
-				혎.헢(ComPortName, True, 0)
-				혛.헽(ResourceStrings.헵헆 & ComPortName & ResourceStrings.헵햽)
+				DeviceManager.AddLock(ComPortName, True, 0)
+				Common.WriteLog(ResourceStrings.헵헆 & ComPortName & ResourceStrings.헵햽)
 			End If
 		End If
 	End Sub
 	Public Function Connect(Optional ByVal sendScreen As Boolean = True) As Object
-		If sendScreen = True And 혎.헢(ComPortName) = True Then Return False
+		If sendScreen = True And DeviceManager.IsLocked(ComPortName) = True Then Return False
 		If Not GSMPort.IsOpen Then
 			Try
 				GSMPort.Open()
 				If Not GSMPort.IsOpen Then
 					Return False
 				End If
-				혎.헢(ComPortName, False, 0)
+				DeviceManager.AddLock(ComPortName, False, 0)
 				Dim con As String = SendCommand(ResourceStrings.헵헡 & LineEnd, 5)
 				If Not con.Contains(ResourceStrings.햶) Then
-					혛.헽(ResourceStrings.헵협 & ComPortName)
+					Common.WriteLog(ResourceStrings.헵협 & ComPortName)
 					Return False
 				End If
 				SendCommand(ResourceStrings.헵헎 & LineEnd, 5)
 				ApplyPin(pinCode)
-				혎.헢(ComPortName, False)
+				DeviceManager.RemoveLock(ComPortName, False)
 				Return True
 			Catch ex As Exception
-				혛.헽(ResourceStrings.헵헓 & ComPortName)
-				혎.헢(ComPortName, False)
+				Common.WriteLog(ResourceStrings.헵헓 & ComPortName)
+				DeviceManager.RemoveLock(ComPortName, False)
 				Return False
 			End Try
 		Else
@@ -176,13 +176,13 @@ Public Class GsmModem
 		SetTimeoutSeconds(1)
 		Try
 			If GSMPort.IsOpen Then
-				혎.헢(ComPortName, False)
+				DeviceManager.RemoveLock(ComPortName, False)
 				GSMPort.Close()
 				GSMPort.Dispose()
 				Return True
 			End If
 		Catch ex As Exception
-			혛.헽(ResourceStrings.헵혲 & ComPortName & ResourceStrings.헵헦 & ex.Message)
+			Common.WriteLog(ResourceStrings.헵혲 & ComPortName & ResourceStrings.헵헦 & ex.Message)
 		End Try
 		Return False
 	End Function
@@ -217,8 +217,8 @@ Public Class GsmModem
 			SendCommand(ResourceStrings.헵혙 & LineEnd, 5)
 			contents = SendCommand(ResourceStrings.헵혱 & ms & LineEnd, 5)
 		Catch ex As Exception
-			혛.헽(ResourceStrings.헵헼 & ComPortName)
-			혛.헽(DescribeError(contents))
+			Common.WriteLog(ResourceStrings.헵헼 & ComPortName)
+			Common.WriteLog(DescribeError(contents))
 			IncrementErrors()
 		End Try
 
@@ -238,8 +238,8 @@ Public Class GsmModem
 				End If
 			Next
 		Catch ex As Exception
-			혛.헽(ResourceStrings.헵헷 & ComPortName)
-			혛.헽(ex.Message)
+			Common.WriteLog(ResourceStrings.헵헷 & ComPortName)
+			Common.WriteLog(ex.Message)
 		End Try
 
 		Return List
@@ -251,7 +251,7 @@ Public Class GsmModem
 			SendCommand(ResourceStrings.헵헁 & n & LineEnd, 5)
 			Return True
 		Catch ex As Exception
-			혛.헽(ResourceStrings.헵헒 & ComPortName)
+			Common.WriteLog(ResourceStrings.헵헒 & ComPortName)
 			Return False
 		End Try
 	End Function
@@ -268,17 +268,17 @@ Public Class GsmModem
 		End If
 		msg = ToHex(retStr)
 		If Not GSMPort.IsOpen Then
-			혛.헽(ResourceStrings.헵헚 & ComPortName)
+			Common.WriteLog(ResourceStrings.헵헚 & ComPortName)
 			Return False
 		End If
 
-		If 혛.허(number) = False Then
-			혛.헽(ResourceStrings.헵혏 & number & ResourceStrings.햷)
+		If Common.IsValidNumber(number) = False Then
+			Common.WriteLog(ResourceStrings.헵혏 & number & ResourceStrings.햷)
 			Return False
 		End If
 
-		혎.헢(ComPortName, False, 0)
-		number = 혛.햻(number)
+		DeviceManager.AddLock(ComPortName, False, 0)
+		number = Common.NormalizeNumber(number)
 		Try
 			GSMPort.WriteLine(ResourceStrings.헵헯)
 			GSMPort.WriteLine(ResourceStrings.허혨)
@@ -348,8 +348,8 @@ Public Class GsmModem
 				' Only the reply to the last part decides success. Replies to earlier parts are
 				' overwritten.
 				If contents.Contains(ResourceStrings.햶) Then Exit Try
-				혛.헽(ResourceStrings.헵혣 & number & ResourceStrings.헵헩 & ComPortName)
-				혛.헽(DescribeError(contents))
+				Common.WriteLog(ResourceStrings.헵혣 & number & ResourceStrings.헵헩 & ComPortName)
+				Common.WriteLog(DescribeError(contents))
 				IncrementErrors()
 				Return False
 			Else
@@ -376,13 +376,13 @@ Public Class GsmModem
 				LastReference = ParseReference(contents)
 
 				If contents.Contains(ResourceStrings.햶) Then Exit Try
-				혛.헽(ResourceStrings.헵혣 & number & ResourceStrings.헵헩 & ComPortName)
-				혛.헽(DescribeError(contents))
+				Common.WriteLog(ResourceStrings.헵혣 & number & ResourceStrings.헵헩 & ComPortName)
+				Common.WriteLog(DescribeError(contents))
 				IncrementErrors()
 				Return False
 			End If
 		Catch ex As Exception
-			혛.헽(ResourceStrings.헵혩 & ComPortName & ResourceStrings.헵헙 & ex.Message)
+			Common.WriteLog(ResourceStrings.헵혩 & ComPortName & ResourceStrings.헵헙 & ex.Message)
 			Return False
 		End Try
 		Return True
@@ -392,7 +392,7 @@ Public Class GsmModem
 		' prefix followed by the input with separators removed.
 		If input.Contains(ResourceStrings.햶) Then Return Nothing
 		If input.Contains(ResourceStrings.헵헬) Or input.Contains(ResourceStrings.헵헲) Then
-			혎.헢(ComPortName, False, 0)
+			DeviceManager.AddLock(ComPortName, False, 0)
 			Return ResourceStrings.헵헛
 		ElseIf input.Contains(ResourceStrings.햻햴) Or input.Contains(ResourceStrings.헵헻) Or input.Contains(ResourceStrings.헵혐) Then
 			Return ResourceStrings.헵혅
@@ -433,7 +433,7 @@ Public Class GsmModem
 		Return output
 	End Function
 	Public Sub ResetModem()
-		혎.헢(ComPortName, False, 0)
+		DeviceManager.AddLock(ComPortName, False, 0)
 		GSMPort.WriteLine(ResourceStrings.헵헯)
 		GSMPort.WriteLine(ResourceStrings.허혨)
 		SendCommand(ResourceStrings.헵헑 & LineEnd, 5)
@@ -514,8 +514,8 @@ Public Class GsmModem
 				Return False
 			End If
 		Catch ex As Exception
-			혛.헽(ResourceStrings.헵혓)
-			혛.헽(ex.Message)
+			Common.WriteLog(ResourceStrings.헵혓)
+			Common.WriteLog(ex.Message)
 			RestoreTimeout()
 			Return False
 		End Try
@@ -588,7 +588,7 @@ Public Class GsmModem
 				Return ResourceStrings.헵험
 			End If
 		Catch ex As Exception
-			혛.헽(ResourceStrings.혮햹 & _cmd.Replace(ResourceStrings.허혨, ResourceStrings.혜).Trim & ResourceStrings.헽혱 & ex.Message & ResourceStrings.햷)
+			Common.WriteLog(ResourceStrings.혮햹 & _cmd.Replace(ResourceStrings.허혨, ResourceStrings.혜).Trim & ResourceStrings.헽혱 & ex.Message & ResourceStrings.햷)
 			Return ResourceStrings.혜
 		End Try
 		Return ResourceStrings.혜
@@ -614,7 +614,7 @@ Public Class GsmModem
 				If LineStr.Contains(ResourceStrings.햶) Or LineStr.Contains(ResourceStrings.혮헝) Then
 					Exit While
 				ElseIf LineStr.Contains(ResourceStrings.헩) Or LineStr.Contains(ResourceStrings.혮햻) Then
-					혛.헽(DescribeError(LineStr))
+					Common.WriteLog(DescribeError(LineStr))
 					Exit While
 				End If
 
@@ -624,7 +624,7 @@ Public Class GsmModem
 				Thread.Sleep(50)
 			End While
 		Catch ex As Exception
-			혛.헽(ResourceStrings.혮헟 & ComPortName & ResourceStrings.헵헙 & _cmd.Replace(ResourceStrings.허혨, ResourceStrings.혜).Trim & ResourceStrings.헽혱 & ex.Message.ToString.Trim & ResourceStrings.햷)
+			Common.WriteLog(ResourceStrings.혮헟 & ComPortName & ResourceStrings.헵헙 & _cmd.Replace(ResourceStrings.허혨, ResourceStrings.혜).Trim & ResourceStrings.헽혱 & ex.Message.ToString.Trim & ResourceStrings.햷)
 			IncrementErrors()
 		End Try
 		Return packet
@@ -647,7 +647,7 @@ Public Class GsmModem
 				If LineStr.Contains(ResourceStrings.햶) Or LineStr.Contains(ResourceStrings.혮헝) Then
 					Exit While
 				ElseIf LineStr.Contains(ResourceStrings.헩) Or LineStr.Contains(ResourceStrings.혮햻) Then
-					혛.헽(DescribeError(LineStr))
+					Common.WriteLog(DescribeError(LineStr))
 					Exit While
 				End If
 
@@ -657,7 +657,7 @@ Public Class GsmModem
 				Thread.Sleep(50)
 			End While
 		Catch ex As Exception
-			혛.헽(ResourceStrings.혮혬 & ComPortName & ResourceStrings.헵헙 & Command().Replace(ResourceStrings.허혨, ResourceStrings.혜).Trim & ResourceStrings.헽혱 & ex.Message.ToString.Trim & ResourceStrings.햷)
+			Common.WriteLog(ResourceStrings.혮혬 & ComPortName & ResourceStrings.헵헙 & Command().Replace(ResourceStrings.허혨, ResourceStrings.혜).Trim & ResourceStrings.헽혱 & ex.Message.ToString.Trim & ResourceStrings.햷)
 			IncrementErrors()
 		End Try
 		Return packet.Trim
@@ -699,14 +699,14 @@ Public Class GsmModem
 
 	Private Function EncodeNumber(ByVal Input As String) As Object
 		Dim i As Integer
-		If 혛.허(Input) = False Then
-			혛.헽(ResourceStrings.혮헵)
+		If Common.IsValidNumber(Input) = False Then
+			Common.WriteLog(ResourceStrings.혮헵)
 			' An invalid number gives the same value as an empty service center does in
 			' BuildHeader.
 			Return ResourceStrings.햴혛
 		End If
 
-		Input = 혛.햻(Input)
+		Input = Common.NormalizeNumber(Input)
 		Dim MsgE As String
 		Dim Type As String = ResourceStrings.햴혎
 		If (Left(Input, 3) = ResourceStrings.혮햴) And (Len(Input) > 3) Then

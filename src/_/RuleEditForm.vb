@@ -15,7 +15,7 @@ Namespace 헢
         End Sub
 
         Private Sub RuleEditForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-            ' Any failing line here is skipped and loading carries on. With no devices in 단말상태,
+            ' Any failing line here is skipped and loading carries on. With no devices in DeviceManager.Devices,
             ' setting SelectedIndex to 0 fails and is skipped.
             On Error Resume Next
             If IsEdit Then
@@ -24,7 +24,7 @@ Namespace 헢
             Dim dev As KeyValuePair(Of String, Dictionary(Of String, String))
             Me.cmbSmsDevice.Items.Clear()
             Me.cmbConditionDevice.Items.Clear()
-            For Each dev In 단말상태
+            For Each dev In DeviceManager.Devices
                 Me.cmbSmsDevice.Items.Add(dev.Key)
                 Me.cmbConditionDevice.Items.Add(dev.Key)
             Next
@@ -32,8 +32,8 @@ Namespace 헢
             ' The flag list is bound before SelectedValue is set further down, because
             ' SelectedValue is matched through ValueMember.
             Me.cmbFlags.DataSource = New BindingSource(이벤트액션정보.플래그목록(), Nothing)
-            Me.cmbFlags.DisplayMember = "헝혧"
-            Me.cmbFlags.ValueMember = "헝헌"
+            Me.cmbFlags.DisplayMember = "Text"
+            Me.cmbFlags.ValueMember = "Value"
             Me.cmbConditionDevice.Text = SelectedConditionDevice
             Me.cmbFlags.SelectedValue = SelectedFlags
             Me.cmbSmsDevice.Text = SelectedSmsDevice

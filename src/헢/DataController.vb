@@ -22,7 +22,7 @@ Public Class DataController
     Public HasAttachment, IsCompressed As Boolean '첨부파일이 있는지 여부 및 첨부파일 압축여부
     Public LinkedIndex As Integer
 
-    Public Shared ConnectionString As String = App.ResourceStrings.헟햺() & 혛.햹헵 & App.ResourceStrings.헟혨()
+    Public Shared ConnectionString As String = App.ResourceStrings.헟햺() & Common.DataFolder & App.ResourceStrings.헟혨()
 
     '메일 리스트 불러오기
     Public Shared Function LoadMailList(query As String, Optional custom As Boolean = False, Optional limit As Integer = 0)
@@ -45,7 +45,7 @@ Public Class DataController
             conn.Close()
             Return table
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.헟헎() & ex.ToString)
+            Common.WriteLog(App.ResourceStrings.헟헎() & ex.ToString)
             conn.Close()
             Return table
         End Try
@@ -79,16 +79,16 @@ Public Class DataController
         Else
             count = CInt(GetMailCount())
         End If
-        If File.Exists(혛.햹헵 & App.ResourceStrings.헙()) Then
+        If File.Exists(Common.DataFolder & App.ResourceStrings.헙()) Then
 
-            Dim parts = 혛.햹혬.헊(File.ReadAllText(혛.햹헵 & App.ResourceStrings.헙())).Split("|"c)
+            Dim parts = 혛.햹혬.Decrypt(File.ReadAllText(Common.DataFolder & App.ResourceStrings.헙())).Split("|"c)
             Dim wr As StreamWriter
 
-            wr = My.Computer.FileSystem.OpenTextFileWriter(혛.햹헵 & App.ResourceStrings.헙(), False)
-            wr.WriteLine(혛.햹혬.헽(parts(0) & App.ResourceStrings.헟헂() & count))
+            wr = My.Computer.FileSystem.OpenTextFileWriter(Common.DataFolder & App.ResourceStrings.헙(), False)
+            wr.WriteLine(혛.햹혬.Encrypt(parts(0) & App.ResourceStrings.헟헂() & count))
             wr.Close()
         Else
-            혛.헽(App.ResourceStrings.헟헅())
+            Common.WriteLog(App.ResourceStrings.헟헅())
         End If
         Return True
 
@@ -140,7 +140,7 @@ Public Class DataController
             End If
 
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.혬햻())
+            Common.WriteLog(App.ResourceStrings.혬햻())
             Return table
         End Try
 
@@ -167,16 +167,16 @@ Public Class DataController
             dt.Columns.Add(App.ResourceStrings.헊혮(), GetType(String))
 
             For Each row As DataRow In dt.Rows
-                If row(2) = 1 Then row(0) = App.ResourceStrings.혬혮()
-                If row(2) = 2 Then row(0) = App.ResourceStrings.혬햶()
-                If row(2) = 3 Then row(0) = App.ResourceStrings.혬형()
+                If row(2) = BoardReceived Then row(0) = App.ResourceStrings.혬혮()
+                If row(2) = BoardSent Then row(0) = App.ResourceStrings.혬햶()
+                If row(2) = BoardTemp Then row(0) = App.ResourceStrings.혬형()
 
-                If row(8) = 0 And (row(2) = 2 Or row(2) = 3) Then row(9) = App.ResourceStrings.혬헧()
-                If row(8) = 1 Then row(9) = App.ResourceStrings.혬혝()
-                If row(8) = 3 Then row(9) = App.ResourceStrings.헊헗()
-                If row(8) = 0 And row(2) = 1 Then row(9) = App.ResourceStrings.혬혡()
-                If row(8) = 2 Then row(9) = App.ResourceStrings.혬혖()
-                If row(8) = 4 Then row(9) = App.ResourceStrings.혬혚()
+                If row(8) = StateUnread And (row(2) = BoardSent Or row(2) = BoardTemp) Then row(9) = App.ResourceStrings.혬헧()
+                If row(8) = StateRead Then row(9) = App.ResourceStrings.혬혝()
+                If row(8) = StateDeleted Then row(9) = App.ResourceStrings.헊헗()
+                If row(8) = StateUnread And row(2) = BoardReceived Then row(9) = App.ResourceStrings.혬혡()
+                If row(8) = StateReplied Then row(9) = App.ResourceStrings.혬혖()
+                If row(8) = StateFailed Then row(9) = App.ResourceStrings.혬혚()
 
                 row(5) = ResolveAddress(CStr(row(5)), cache)
                 row(6) = ResolveAddress(CStr(row(6)), cache)
@@ -192,7 +192,7 @@ Public Class DataController
             dt.Columns(9).ReadOnly = True
             Return dt
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.헟헎() & ex.ToString)
+            Common.WriteLog(App.ResourceStrings.헟헎() & ex.ToString)
             Return table
         End Try
     End Function
@@ -201,7 +201,7 @@ Public Class DataController
         If cache IsNot Nothing AndAlso cache.ContainsKey(key) Then
             Return cache(key)
         Else
-            Dim resolved As String = CStr(헸.햹(key))
+            Dim resolved As String = CStr(Phonebook.FindName(key))
             If resolved <> Nothing Then
                 If cache IsNot Nothing Then
                     cache.Add(key, resolved)
@@ -217,7 +217,7 @@ Public Class DataController
     '새로운 메일 적재 함수
     Public Function Insert()
         EnsureDatabase()
-        If BoardType = 1 And Exists(FileExtension, Body) Then
+        If BoardType = BoardReceived And Exists(FileExtension, Body) Then
             Return False
         End If
         Dim conn As New SQLiteConnection(ConnectionString)
@@ -233,7 +233,7 @@ Public Class DataController
             Else
                 dateMs = Date.Now.Subtract(New DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalMilliseconds
             End If
-            If StatusCode = 2 Or StatusCode = 4 Then
+            If StatusCode = StateReplied Or StatusCode = StateFailed Then
                 cmd.CommandText = App.ResourceStrings.혬헸()
                 With cmd.Parameters
                     .Add(New SQLiteParameter(App.ResourceStrings.혬혜(), BoardType))
@@ -268,10 +268,10 @@ Public Class DataController
                     .Add(New SQLiteParameter(App.ResourceStrings.혬험(), SentDate))
                     .Add(New SQLiteParameter(App.ResourceStrings.혬햸(), LinkedIndex))
                 End With
-                If BoardType = 1 Then
-                    UpdateAddressBook(Address, 2)
+                If BoardType = BoardReceived Then
+                    UpdateAddressBook(Address, CountReceived)
                 End If
-                If BoardType = 2 And StatusCode = Nothing Then UpdateAddressBook(Address, 1)
+                If BoardType = BoardSent And StatusCode = Nothing Then UpdateAddressBook(Address, CountSent)
             End If
             cmd.ExecuteNonQuery()
 
@@ -280,7 +280,7 @@ Public Class DataController
             RecordKey = CInt(cmd.ExecuteScalar())
 
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.혬혭() & ex.Message)
+            Common.WriteLog(App.ResourceStrings.혬혭() & ex.Message)
             conn.Close()
             Return (False)
         End Try
@@ -298,7 +298,7 @@ Public Class DataController
         cmd.CommandText = String.Format(App.ResourceStrings.혬헮(), dateMs, FileName, FileExtension, id)
         cmd.ExecuteNonQuery()
         conn.Close()
-        UpdateAddressBook(Address, 1)
+        UpdateAddressBook(Address, CountSent)
         Return True
     End Function
 
@@ -336,7 +336,7 @@ Public Class DataController
             table.Rows.InsertAt(emptyRow, 0)
             Return table
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.헟헎() & ex.ToString)
+            Common.WriteLog(App.ResourceStrings.헟헎() & ex.ToString)
             conn.Close()
         End Try
         Return table
@@ -356,7 +356,7 @@ Public Class DataController
             emptyRow(App.ResourceStrings.혬헇()) = App.ResourceStrings.혜()
             table.Rows.InsertAt(emptyRow, 0)
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.헟헎() & ex.ToString)
+            Common.WriteLog(App.ResourceStrings.헟헎() & ex.ToString)
         End Try
         conn.Close()
         Return table
@@ -380,7 +380,7 @@ Public Class DataController
                 adapter.Fill(table)
             End Using
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.헟헎() & ex.ToString)
+            Common.WriteLog(App.ResourceStrings.헟헎() & ex.ToString)
         End Try
         conn.Close()
         Return table
@@ -432,7 +432,7 @@ Public Class DataController
 
             End Using
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.혬헎() & ex.Message & App.ResourceStrings.햷())
+            Common.WriteLog(App.ResourceStrings.혬헎() & ex.Message & App.ResourceStrings.햷())
             Return False
         End Try
         Return True
@@ -454,7 +454,7 @@ Public Class DataController
             table.Rows.InsertAt(emptyRow, 0)
             Return table
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.헟헎() & ex.ToString)
+            Common.WriteLog(App.ResourceStrings.헟헎() & ex.ToString)
             conn.Close()
         End Try
         Return table
@@ -470,7 +470,7 @@ Public Class DataController
         conn.Open()
         Dim cmd As New SQLiteCommand(conn)
         Dim dateMs As Double = DateTime.Parse(dateValue).Subtract(New DateTime(1970, 1, 1, 0, 0, 0, DateTimeKind.Utc)).TotalMilliseconds
-        addressValue = 혛.햻(addressValue)
+        addressValue = Common.NormalizeNumber(addressValue)
         If code >= 0 And code <= 31 Then state = 1
         If code >= 32 And code <= 63 Then state = 2
         If code >= 64 And code <= 127 Then state = 3
@@ -516,7 +516,7 @@ Public Class DataController
 
             conn.Close()
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.헟헎() & ex.ToString)
+            Common.WriteLog(App.ResourceStrings.헟헎() & ex.ToString)
             conn.Close()
         End Try
         Return True
@@ -543,15 +543,15 @@ Public Class DataController
 
         Catch ex As Exception
             conn.Close()
-            혛.헽(App.ResourceStrings.헟헎() & ex.ToString)
+            Common.WriteLog(App.ResourceStrings.헟헎() & ex.ToString)
         End Try
         conn.Close()
         Return False
     End Function
 
-    Public Shared Function UpdateAddressBook(addressValue As String, Optional kind As Integer = 1)
+    Public Shared Function UpdateAddressBook(addressValue As String, Optional kind As Integer = CountSent)
         Dim column As String = App.ResourceStrings.혜()
-        If kind = 1 Then
+        If kind = CountSent Then
             column = App.ResourceStrings.혬헯()
         Else
             column = App.ResourceStrings.혬헌()
@@ -577,7 +577,7 @@ Public Class DataController
             End If
             UpdateUnreadCount(0)
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.헟헎() & ex.ToString)
+            Common.WriteLog(App.ResourceStrings.헟헎() & ex.ToString)
             conn.Close()
             Return False
         End Try
@@ -587,21 +587,21 @@ Public Class DataController
     End Function
 
     Public Shared Function EnsureDatabase()
-        If Not My.Computer.FileSystem.DirectoryExists(CStr(혛.햹햴)) Then
-            System.IO.Directory.CreateDirectory(CStr(혛.햹햴))
+        If Not My.Computer.FileSystem.DirectoryExists(Common.DataFolderParent) Then
+            System.IO.Directory.CreateDirectory(Common.DataFolderParent)
         End If
-        If Not My.Computer.FileSystem.DirectoryExists(혛.햹헵) Then
-            System.IO.Directory.CreateDirectory(혛.햹헵)
+        If Not My.Computer.FileSystem.DirectoryExists(Common.DataFolder) Then
+            System.IO.Directory.CreateDirectory(Common.DataFolder)
         End If
 
-        If Not File.Exists(혛.햹헵 & App.ResourceStrings.헬()) Then
-            혛.헽(App.ResourceStrings.혬헲())
-            SQLiteConnection.CreateFile(혛.햹헵 & App.ResourceStrings.헬())
+        If Not File.Exists(Common.DataFolder & App.ResourceStrings.헬()) Then
+            Common.WriteLog(App.ResourceStrings.혬헲())
+            SQLiteConnection.CreateFile(Common.DataFolder & App.ResourceStrings.헬())
 
             Dim conn As New SQLiteConnection
 
             Using cmd As New SQLiteCommand
-                conn.ConnectionString = App.ResourceStrings.헟햺() & 혛.햹헵 & App.ResourceStrings.혬헛()
+                conn.ConnectionString = App.ResourceStrings.헟햺() & Common.DataFolder & App.ResourceStrings.혬헛()
                 conn.Open()
                 conn.ChangePassword(App.ResourceStrings.혬헻())
                 conn.Close()
@@ -618,11 +618,11 @@ Public Class DataController
                 cmd.ExecuteNonQuery()
                 conn.Close()
             End Using
-            If Not File.Exists(혛.햹헵 & App.ResourceStrings.헙()) Then
+            If Not File.Exists(Common.DataFolder & App.ResourceStrings.헙()) Then
                 Dim wr As StreamWriter
 
-                wr = My.Computer.FileSystem.OpenTextFileWriter(혛.햹헵 & App.ResourceStrings.헙(), False)
-                wr.WriteLine(혛.햹혬.헽(File.GetCreationTime(혛.햹헵 & App.ResourceStrings.헬()) & App.ResourceStrings.혬혒()))
+                wr = My.Computer.FileSystem.OpenTextFileWriter(Common.DataFolder & App.ResourceStrings.헙(), False)
+                wr.WriteLine(혛.햹혬.Encrypt(File.GetCreationTime(Common.DataFolder & App.ResourceStrings.헬()) & App.ResourceStrings.혬혒()))
                 wr.Close()
             End If
         End If

@@ -6,52 +6,52 @@ Imports System.Data.SQLite
 Imports System.Text.RegularExpressions
 
 Namespace 헢
-Public Class 혟
-    Public 햻헠 As String   'UUID
-    Public 햻혌 As Integer 'ID
-    Public 햻헐 As Integer 'Type 0 CONS/GEN 1BIN 2바이너리/엑셀 3테이블 4Text 5True/False 6에러
-    Public 햻혳 As String '이름
-    Public 햻혃 As Boolean '실패로그만 보냄
-    Public 햻험 As Boolean '감시대상 포함
-    Public 햻혭 As Boolean '감시대상 제외
-    Public 햻헮 As Boolean '타입 체킹
-    Public 햻헴 As Boolean '날짜변환
-    Public 햻햷 As Date '시작날짜
-    Public 햻헔 As Date '종료날짜
-    Public 햻헇 As DateTime '수행할 시작시간
-    Public 햻혤 As DateTime '수행할 종료시간
-    Public 햻혟 As String '엑셀 파일패턴
-    Public 햻헆 As String '엑셀 시작셀주소
-    Public 햻햽 As String '데이터가 있는 시트명
-    Public 햻헡 As Boolean '제목줄 포함
-    Public 햻협 As Boolean '비어있는 줄 무시
-    Public 햻헎 As Boolean '삭제
-    Public 햻헓 As Boolean '비움
-    Public 햻혲 As Boolean '변환 업데이트
-    Public 햻헦 As String '텍스트 제목줄
-    Public 햻헤 As String '구분자
-    Public 햻헃 As String '변환 전
-    Public 햻혛 As String '변환 후
-    Public 햻혎 As String 'CheckType
-    Public 햻혙 As String 'CheckLike
-    Public 햻혱 As String 'Message
-    Public 햻헼 As String 'UseType
-    Public 햻헖 As String 'FromEmail
-    Public 햻헷 As Boolean '파일명 변경후 보관
+Public Class EventRule
+    Public Uuid As String   'UUID
+    Public Id As Integer 'ID
+    Public RuleType As Integer 'Type 0 CONS/GEN 1BIN 2바이너리/엑셀 3테이블 4Text 5True/False 6에러
+    Public Name As String '이름
+    Public FailureLogOnly As Boolean '실패로그만 보냄
+    Public IncludeWatched As Boolean '감시대상 포함
+    Public ExcludeWatched As Boolean '감시대상 제외
+    Public TypeChecking As Boolean '타입 체킹
+    Public DateConversion As Boolean '날짜변환
+    Public DateFrom As Date '시작날짜
+    Public DateTo As Date '종료날짜
+    Public TimeFrom As DateTime '수행할 시작시간
+    Public TimeTo As DateTime '수행할 종료시간
+    Public ExcelFilePattern As String '엑셀 파일패턴
+    Public ExcelStartCell As String '엑셀 시작셀주소
+    Public SheetName As String '데이터가 있는 시트명
+    Public HasTitleRow As Boolean '제목줄 포함
+    Public SkipEmptyRows As Boolean '비어있는 줄 무시
+    Public DeleteFile As Boolean '삭제
+    Public EmptyFile As Boolean '비움
+    Public UpdateConverted As Boolean '변환 업데이트
+    Public TextTitleRow As String '텍스트 제목줄
+    Public Separator As String '구분자
+    Public ReplaceFrom As String '변환 전
+    Public ReplaceTo As String '변환 후
+    Public CheckType As String 'CheckType
+    Public CheckLike As String 'CheckLike
+    Public MessageText As String 'Message
+    Public UseType As String 'UseType
+    Public FromEmail As String 'FromEmail
+    Public KeepRenamedFile As Boolean '파일명 변경후 보관
     Private templateValues As New Dictionary(Of String, String)
-    Public Shared Function 헢() As Dictionary(Of String, String)
+    Public Shared Function Flags() As Dictionary(Of String, String)
         Return New Dictionary(Of String, String) From {
             {App.ResourceStrings.혜(), App.ResourceStrings.혜()},
             {App.ResourceStrings.헟햴(), App.ResourceStrings.헟헵()}
         }
     End Function
 
-    Public Shared Function 헢(uuid As String)
-        Using msta = New SQLiteConnection(헡.햻혣)
-        msta.Open()
-        Dim mllc As SQLiteDataReader = New SQLiteCommand(msta) With {.CommandText = App.ResourceStrings.헟혮() & uuid & App.ResourceStrings.헽헔()}.ExecuteReader()
-        Using mllc
-            While mllc.Read()
+    Public Shared Function Exists(uuid As String)
+        Using connection = New SQLiteConnection(DataController.ConnectionString)
+        connection.Open()
+        Dim reader As SQLiteDataReader = New SQLiteCommand(connection) With {.CommandText = App.ResourceStrings.헟혮() & uuid & App.ResourceStrings.헽헔()}.ExecuteReader()
+        Using reader
+            While reader.Read()
                 Return True
             End While
         End Using
@@ -59,166 +59,165 @@ Public Class 혟
         Return False
     End Function
 
-    Public Function 헽()
-        If 헢(햻헠) Then : Return False : End If
-        Dim mls As String = 햻햷.ToString(App.ResourceStrings.헟햶())
-        Dim mle As String = 햻헔.ToString(App.ResourceStrings.헟햶())
-        Dim mcs As String = 햻헇.ToString(App.ResourceStrings.헟형())
-        Dim mce As String = 햻혤.ToString(App.ResourceStrings.헟형())
-        Dim msta = New SQLiteConnection(헡.햻혣)
-        msta.Open()
-        Dim cmd = New SQLiteCommand(msta)
-        Dim s = String.Format(App.ResourceStrings.헟헧(), 햻헠, 햻헐, 햻혳, 햻혃, 햻험, 햻혭, 햻헮, 햻헴, mls, mle, mcs, mce, 햻혟, 햻헆, 햻햽, 햻헡, 햻헎, 햻협, 햻헓, 햻혲, 햻헦, 햻헤, 햻헃, 햻혛, 햻혎, 햻혙, 햻혱, 햻헼, 햻헖, 햻헷)
+    Public Function Insert()
+        If Exists(Uuid) Then : Return False : End If
+        Dim dateFromText As String = DateFrom.ToString(App.ResourceStrings.헟햶())
+        Dim dateToText As String = DateTo.ToString(App.ResourceStrings.헟햶())
+        Dim timeFromText As String = TimeFrom.ToString(App.ResourceStrings.헟형())
+        Dim timeToText As String = TimeTo.ToString(App.ResourceStrings.헟형())
+        Dim connection = New SQLiteConnection(DataController.ConnectionString)
+        connection.Open()
+        Dim cmd = New SQLiteCommand(connection)
+        Dim s = String.Format(App.ResourceStrings.헟헧(), Uuid, RuleType, Name, FailureLogOnly, IncludeWatched, ExcludeWatched, TypeChecking, DateConversion, dateFromText, dateToText, timeFromText, timeToText, ExcelFilePattern, ExcelStartCell, SheetName, HasTitleRow, DeleteFile, SkipEmptyRows, EmptyFile, UpdateConverted, TextTitleRow, Separator, ReplaceFrom, ReplaceTo, CheckType, CheckLike, MessageText, UseType, FromEmail, KeepRenamedFile)
         cmd.CommandText = App.ResourceStrings.헟혝() & s & App.ResourceStrings.헟혡()
         cmd.ExecuteNonQuery()
-        msta.Close()
+        connection.Close()
         Return True
     End Function
 
-    Public Shared Function 헢(id As Integer)
+    Public Shared Function Delete(id As Integer)
         If id = 0 Then : Return False : End If
-        Dim msta = New SQLiteConnection(헡.햻혣)
-        msta.Open()
-        Dim cmd = New SQLiteCommand(msta) With {.CommandText = App.ResourceStrings.헟혖() & id}
+        Dim connection = New SQLiteConnection(DataController.ConnectionString)
+        connection.Open()
+        Dim cmd = New SQLiteCommand(connection) With {.CommandText = App.ResourceStrings.헟혖() & id}
         cmd.ExecuteNonQuery()
-        msta.Close()
+        connection.Close()
         Return True
     End Function
 
-    Public Function 헽(id As Integer)
+    Public Function Load(id As Integer)
         On Error Resume Next
         If id = 0 Then : Return False : End If
-        Dim msta = New SQLiteConnection(헡.햻혣)
-        msta.Open()
-        Dim cmd = New SQLiteCommand(msta)
+        Dim connection = New SQLiteConnection(DataController.ConnectionString)
+        connection.Open()
+        Dim cmd = New SQLiteCommand(connection)
         cmd.CommandText = App.ResourceStrings.헟혚() & id
-        Using mllc As SQLiteDataReader = cmd.ExecuteReader()
-            While mllc.Read()
-                햻혌 = mllc.GetInt64(0)
-                햻헠 = mllc.GetString(1)
-                햻헐 = mllc.GetInt64(2)
-                햻혳 = mllc.GetString(3)
-                햻혃 = mllc.GetInt64(4)
-                햻험 = mllc.GetInt64(5)
-                햻혭 = mllc.GetInt64(6)
-                햻헮 = mllc.GetInt64(7)
-                햻헴 = mllc.GetInt64(8)
+        Using reader As SQLiteDataReader = cmd.ExecuteReader()
+            While reader.Read()
+                Id = reader.GetInt64(0)
+                Uuid = reader.GetString(1)
+                RuleType = reader.GetInt64(2)
+                Name = reader.GetString(3)
+                FailureLogOnly = reader.GetInt64(4)
+                IncludeWatched = reader.GetInt64(5)
+                ExcludeWatched = reader.GetInt64(6)
+                TypeChecking = reader.GetInt64(7)
+                DateConversion = reader.GetInt64(8)
 
-                햻햷 = Date.ParseExact(mllc.GetString(9), App.ResourceStrings.헟햶(), Globalization.CultureInfo.InvariantCulture)
-                햻헔 = Date.ParseExact(mllc.GetString(10), App.ResourceStrings.헟햶(), Globalization.CultureInfo.InvariantCulture)
-                햻헇 = DateTime.ParseExact(mllc.GetString(11), App.ResourceStrings.헟형(), Globalization.CultureInfo.InvariantCulture)
-                햻혤 = DateTime.ParseExact(mllc.GetString(12), App.ResourceStrings.헟형(), Globalization.CultureInfo.InvariantCulture)
-                햻혟 = mllc.GetString(13)
-                햻헆 = mllc.GetString(14)
-                햻햽 = mllc.GetString(15)
-                햻헡 = mllc.GetInt64(16)
-                햻헎 = mllc.GetInt64(17)
-                햻협 = mllc.GetInt64(18)
-                햻헓 = mllc.GetInt64(19)
-                햻혲 = mllc.GetInt64(20)
-                햻헦 = mllc.GetString(21)
-                햻헤 = mllc.GetString(22)
-                햻헃 = mllc.GetString(23)
-                햻혛 = mllc.GetString(24)
-                햻혎 = mllc.GetString(25)
-                햻혙 = mllc.GetString(26)
-                햻혱 = mllc.GetString(27)
-                햻헼 = mllc.GetString(28)
-                햻헖 = mllc.GetString(29)
-                햻헷 = mllc.GetInt64(30)
+                DateFrom = Date.ParseExact(reader.GetString(9), App.ResourceStrings.헟햶(), Globalization.CultureInfo.InvariantCulture)
+                DateTo = Date.ParseExact(reader.GetString(10), App.ResourceStrings.헟햶(), Globalization.CultureInfo.InvariantCulture)
+                TimeFrom = DateTime.ParseExact(reader.GetString(11), App.ResourceStrings.헟형(), Globalization.CultureInfo.InvariantCulture)
+                TimeTo = DateTime.ParseExact(reader.GetString(12), App.ResourceStrings.헟형(), Globalization.CultureInfo.InvariantCulture)
+                ExcelFilePattern = reader.GetString(13)
+                ExcelStartCell = reader.GetString(14)
+                SheetName = reader.GetString(15)
+                HasTitleRow = reader.GetInt64(16)
+                DeleteFile = reader.GetInt64(17)
+                SkipEmptyRows = reader.GetInt64(18)
+                EmptyFile = reader.GetInt64(19)
+                UpdateConverted = reader.GetInt64(20)
+                TextTitleRow = reader.GetString(21)
+                Separator = reader.GetString(22)
+                ReplaceFrom = reader.GetString(23)
+                ReplaceTo = reader.GetString(24)
+                CheckType = reader.GetString(25)
+                CheckLike = reader.GetString(26)
+                MessageText = reader.GetString(27)
+                UseType = reader.GetString(28)
+                FromEmail = reader.GetString(29)
+                KeepRenamedFile = reader.GetInt64(30)
             End While
         End Using
-        msta.Close()
+        connection.Close()
         Return True
     End Function
 
-    Public Shared Function 헊()
+    Public Shared Function List()
         Dim dt As New DataTable
         '가져옴
-        Dim msta = New SQLiteConnection(헡.햻혣)
-        msta.Open()
+        Dim connection = New SQLiteConnection(DataController.ConnectionString)
+        connection.Open()
         Try
-            Using da As SQLiteDataAdapter = New SQLiteDataAdapter(App.ResourceStrings.헟혫(), msta)
+            Using da As SQLiteDataAdapter = New SQLiteDataAdapter(App.ResourceStrings.헟혫(), connection)
                 da.Fill(dt)
             End Using
-            msta.Close()
+            connection.Close()
             dt.Columns.Add(App.ResourceStrings.헟헸())
             dt.Columns.Add(App.ResourceStrings.헟혜())
             For Each row As DataRow In dt.Rows
-                Dim uset As String = App.ResourceStrings.혜()
-                Dim cset As String = App.ResourceStrings.혜()
+                Dim conditions As String = App.ResourceStrings.혜()
+                Dim actions As String = App.ResourceStrings.혜()
                 If row(App.ResourceStrings.헟혠()) = True Then
-                    uset &= App.ResourceStrings.헟헺() &
+                    conditions &= App.ResourceStrings.헟헺() &
                     Date.ParseExact(CStr(row(App.ResourceStrings.허혀())), App.ResourceStrings.헟햶(), Globalization.CultureInfo.InvariantCulture) & App.ResourceStrings.헟헾() &
                     Date.ParseExact(CStr(row(App.ResourceStrings.허헋())), App.ResourceStrings.헟햶(), Globalization.CultureInfo.InvariantCulture) & App.ResourceStrings.헟헹()
                 End If
                 If row(App.ResourceStrings.헟헿()) = True Then
-                    uset &= App.ResourceStrings.헟헍() &
+                    conditions &= App.ResourceStrings.헟헍() &
                     DateTime.ParseExact(CStr(row(App.ResourceStrings.헟헶())), App.ResourceStrings.헟형(), Globalization.CultureInfo.InvariantCulture).ToShortTimeString() & App.ResourceStrings.헟헾() &
                     DateTime.ParseExact(CStr(row(App.ResourceStrings.헟혘())), App.ResourceStrings.헟형(), Globalization.CultureInfo.InvariantCulture).ToShortTimeString() & App.ResourceStrings.헟햸()
                 End If
                 If row(App.ResourceStrings.헟헗()) = True Then
-                    uset &= App.ResourceStrings.헟헠() & row(App.ResourceStrings.헟혌()) & App.ResourceStrings.햷()
+                    conditions &= App.ResourceStrings.헟헠() & row(App.ResourceStrings.헟혌()) & App.ResourceStrings.햷()
                 End If
                 If row(App.ResourceStrings.헟헐()) = True Then
-                    uset &= App.ResourceStrings.헟혳() & row(App.ResourceStrings.헟혃()) & App.ResourceStrings.햷() & App.ResourceStrings.허혨()
+                    conditions &= App.ResourceStrings.헟혳() & row(App.ResourceStrings.헟혃()) & App.ResourceStrings.햷() & App.ResourceStrings.허혨()
                 End If
                 If row(App.ResourceStrings.헟험()) = True Then
-                    uset &= App.ResourceStrings.헟혭() & row(App.ResourceStrings.헟헮()) & App.ResourceStrings.햷()
+                    conditions &= App.ResourceStrings.헟혭() & row(App.ResourceStrings.헟헮()) & App.ResourceStrings.햷()
                 End If
                 If row(App.ResourceStrings.헟헴()) = True Then
-                    cset &= App.ResourceStrings.헟햷()
+                    actions &= App.ResourceStrings.헟햷()
                 End If
                 If row(App.ResourceStrings.헟헔()) = True Then
-                    cset &= App.ResourceStrings.헟헇()
+                    actions &= App.ResourceStrings.헟헇()
                 End If
                 If row(App.ResourceStrings.헟혤()) = True Then
-                    cset &= App.ResourceStrings.헟혟()
+                    actions &= App.ResourceStrings.헟혟()
                 End If
                 If row(App.ResourceStrings.헟헆()) = True Then
-                    cset &= App.ResourceStrings.헟햽()
+                    actions &= App.ResourceStrings.헟햽()
                 End If
                 If row(App.ResourceStrings.헟헡()) = True Then
-                    cset &= App.ResourceStrings.헟협()
+                    actions &= App.ResourceStrings.헟협()
                 End If
-                dt.Rows(dt.Rows.IndexOf(row))(App.ResourceStrings.헟헸()) = uset
-                dt.Rows(dt.Rows.IndexOf(row))(App.ResourceStrings.헟혜()) = cset
+                dt.Rows(dt.Rows.IndexOf(row))(App.ResourceStrings.헟헸()) = conditions
+                dt.Rows(dt.Rows.IndexOf(row))(App.ResourceStrings.헟혜()) = actions
             Next
             Return dt
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.헟헎() & ex.ToString)
+            Common.WriteLog(App.ResourceStrings.헟헎() & ex.ToString)
         End Try
         Return dt
     End Function
 
-    Public Function 헊(id As Integer)
-        Dim mls As String = 햻햷.ToString(App.ResourceStrings.헟햶())
-        Dim mle As String = 햻헔.ToString(App.ResourceStrings.헟햶())
-        Dim mcs As String = 햻헇.ToString(App.ResourceStrings.헟형())
-        Dim mce As String = 햻혤.ToString(App.ResourceStrings.헟형())
-        Dim msta = New SQLiteConnection(헡.햻혣)
-        msta.Open()
-        Dim cmd = New SQLiteCommand(msta)
-        cmd.CommandText = String.Format(App.ResourceStrings.헟헓(), 햻헐, 햻혳, 햻혃, 햻험, 햻혭, 햻헮, 햻헴, mls, mle, mcs, mce, 햻혟, 햻헆, 햻햽, 햻헡, 햻헎, 햻협, 햻헓, 햻혲, 햻헦, 햻헤, 햻헃, 햻혛, 햻혎, 햻혙, 햻혱, 햻헼, 햻헖, 햻헷, id)
+    Public Function Update(id As Integer)
+        Dim dateFromText As String = DateFrom.ToString(App.ResourceStrings.헟햶())
+        Dim dateToText As String = DateTo.ToString(App.ResourceStrings.헟햶())
+        Dim timeFromText As String = TimeFrom.ToString(App.ResourceStrings.헟형())
+        Dim timeToText As String = TimeTo.ToString(App.ResourceStrings.헟형())
+        Dim connection = New SQLiteConnection(DataController.ConnectionString)
+        connection.Open()
+        Dim cmd = New SQLiteCommand(connection)
+        cmd.CommandText = String.Format(App.ResourceStrings.헟헓(), RuleType, Name, FailureLogOnly, IncludeWatched, ExcludeWatched, TypeChecking, DateConversion, dateFromText, dateToText, timeFromText, timeToText, ExcelFilePattern, ExcelStartCell, SheetName, HasTitleRow, DeleteFile, SkipEmptyRows, EmptyFile, UpdateConverted, TextTitleRow, Separator, ReplaceFrom, ReplaceTo, CheckType, CheckLike, MessageText, UseType, FromEmail, KeepRenamedFile, id)
         cmd.ExecuteNonQuery()
-        msta.Close()
+        connection.Close()
         Return True
     End Function
 
-    Public Function 헢(직원 As String, mail As String, calltime As Date, cusinfo As String)
-        Dim ea도 = 0
+    Public Function Run(직원 As String, mail As String, calltime As Date, cusinfo As String)
         Dim dt As New DataTable
         '가져옴
-        Dim msta = New SQLiteConnection(헡.햻혣)
-        msta.Open()
+        Dim connection = New SQLiteConnection(DataController.ConnectionString)
+        connection.Open()
         Try
-            Using da As SQLiteDataAdapter = New SQLiteDataAdapter(App.ResourceStrings.헟혲(), msta)
+            Using da As SQLiteDataAdapter = New SQLiteDataAdapter(App.ResourceStrings.헟혲(), connection)
                 da.Fill(dt)
             End Using
-            msta.Close()
+            connection.Close()
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.헟헦() & ex.Message)
-            msta.Close()
+            Common.WriteLog(App.ResourceStrings.헟헦() & ex.Message)
+            connection.Close()
             Return False
         End Try
 
@@ -263,8 +262,7 @@ Public Class 혟
                     Continue For
                 End If
             End If
-            혛.헽(App.ResourceStrings.헟혎() & 직원 & App.ResourceStrings.헟혙() & calltime & App.ResourceStrings.헟혱() & row(App.ResourceStrings.헽헍()) & App.ResourceStrings.헟헼())
-            ea도 += 1
+            Common.WriteLog(App.ResourceStrings.헟혎() & 직원 & App.ResourceStrings.헟혙() & calltime & App.ResourceStrings.헟혱() & row(App.ResourceStrings.헽헍()) & App.ResourceStrings.헟헼())
             templateValues.Add(App.ResourceStrings.헟헖(), CStr(row(App.ResourceStrings.헽헍())))
             templateValues.Add(App.ResourceStrings.허햵(), 직원)
             templateValues.Add(App.ResourceStrings.허헂(), calltime.ToString(App.ResourceStrings.헟헷()))
@@ -295,32 +293,32 @@ Public Class 혟
     End Function
 
     Private Function ReplaceVariables(text As String)
-        Dim nas = text
+        Dim result = text
         For Each kvp As KeyValuePair(Of String, String) In templateValues
-            nas = nas.Replace(App.ResourceStrings.헟헙() & kvp.Key & App.ResourceStrings.헟헬(), kvp.Value)
+            result = result.Replace(App.ResourceStrings.헟헙() & kvp.Key & App.ResourceStrings.헟헬(), kvp.Value)
         Next
-        Return nas
+        Return result
     End Function
 
     Private Function SendMail(address As String, subject As String, body As String) '메일전송
-        혛.헽(App.ResourceStrings.헟헲() & address & App.ResourceStrings.헟헛())
-        Dim msg = New 헗
-        If msg.헢(address) = False Then
-            혛.헽(App.ResourceStrings.헟헻())
+        Common.WriteLog(App.ResourceStrings.헟헲() & address & App.ResourceStrings.헟헛())
+        Dim validator = New EmailValidator
+        If validator.IsValidEmail(address) = False Then
+            Common.WriteLog(App.ResourceStrings.헟헻())
             Return False
         End If
-        If 혛.햹햹(App.ResourceStrings.헝혅()) = App.ResourceStrings.혜() Or 혛.햹햹(App.ResourceStrings.헝헜()) = App.ResourceStrings.혜() Or 혛.햹햹(App.ResourceStrings.헝헄()) = App.ResourceStrings.혜() Or 혛.햹햹(App.ResourceStrings.헝혒()) = App.ResourceStrings.혜() Or 혛.햹햹(App.ResourceStrings.헝혐()) = App.ResourceStrings.혜() Then
-            혛.헽(App.ResourceStrings.헟혐())
+        If Common.ServerConfig(App.ResourceStrings.헝혅()) = App.ResourceStrings.혜() Or Common.ServerConfig(App.ResourceStrings.헝헜()) = App.ResourceStrings.혜() Or Common.ServerConfig(App.ResourceStrings.헝헄()) = App.ResourceStrings.혜() Or Common.ServerConfig(App.ResourceStrings.헝혒()) = App.ResourceStrings.혜() Or Common.ServerConfig(App.ResourceStrings.헝혐()) = App.ResourceStrings.혜() Then
+            Common.WriteLog(App.ResourceStrings.헟혐())
             Return False
         End If
 
         Try
             Dim message = New MimeMessage()
-            message.From.Add(New MailboxAddress(혛.햹햹(App.ResourceStrings.헝혐()), If(msg.헢(혛.햹햹(App.ResourceStrings.헝헨())), 혛.햹햹(App.ResourceStrings.헝헨()), 혛.햹햹(App.ResourceStrings.헝혅()))))
+            message.From.Add(New MailboxAddress(Common.ServerConfig(App.ResourceStrings.헝혐()), If(validator.IsValidEmail(Common.ServerConfig(App.ResourceStrings.헝헨())), Common.ServerConfig(App.ResourceStrings.헝헨()), Common.ServerConfig(App.ResourceStrings.헝혅()))))
             message.To.Add(New MailboxAddress(ReplaceVariables(address).ToString, ReplaceVariables(address).ToString))
-            If 혛.햹햹(App.ResourceStrings.헝혰()).Length > 0 Then
-                If msg.헢(혛.햹햹(App.ResourceStrings.헝혰())) Then
-                    message.Cc.Add(New MailboxAddress(혛.햹햹(App.ResourceStrings.헝혰()), 혛.햹햹(App.ResourceStrings.헝혰())))
+            If Common.ServerConfig(App.ResourceStrings.헝혰()).Length > 0 Then
+                If validator.IsValidEmail(Common.ServerConfig(App.ResourceStrings.헝혰())) Then
+                    message.Cc.Add(New MailboxAddress(Common.ServerConfig(App.ResourceStrings.헝혰()), Common.ServerConfig(App.ResourceStrings.헝혰())))
                 End If
             End If
             message.Subject = ReplaceVariables(subject)
@@ -328,13 +326,13 @@ Public Class 혟
             bb.HtmlBody = ReplaceVariables(body)
             message.Body = bb.ToMessageBody()
             Using client As New SmtpClient()
-            client.Connect(혛.햹햹(App.ResourceStrings.헝헄()), 혛.햹햹(App.ResourceStrings.헝혒()), If(혛.햹햹(App.ResourceStrings.헝혦()) > 0, If(혛.햹햹(App.ResourceStrings.헝혦()) = 1, SecureSocketOptions.StartTls, SecureSocketOptions.SslOnConnect), SecureSocketOptions.None))
-            client.Authenticate(혛.햹햹(App.ResourceStrings.헝혅()), 혛.햹햹(App.ResourceStrings.헝헜()))
+            client.Connect(Common.ServerConfig(App.ResourceStrings.헝헄()), CInt(Common.ServerConfig(App.ResourceStrings.헝혒())), If(Common.ServerConfig(App.ResourceStrings.헝혦()) > 0, If(Common.ServerConfig(App.ResourceStrings.헝혦()) = 1, SecureSocketOptions.StartTls, SecureSocketOptions.SslOnConnect), SecureSocketOptions.None))
+            client.Authenticate(Common.ServerConfig(App.ResourceStrings.헝혅()), Common.ServerConfig(App.ResourceStrings.헝헜()))
             client.Send(message)
             client.Disconnect(True)
             End Using
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.헟혅() & ex.ToString)
+            Common.WriteLog(App.ResourceStrings.헟혅() & ex.ToString)
             Return False
         End Try
 
@@ -342,7 +340,7 @@ Public Class 혟
     End Function
 
     Private Function RunProgram(commandLine As String) '프로그램 실행
-        혛.헽(App.ResourceStrings.헟헜() & ReplaceVariables(commandLine) & App.ResourceStrings.헟헛())
+        Common.WriteLog(App.ResourceStrings.헟헜() & ReplaceVariables(commandLine) & App.ResourceStrings.헟헛())
         Dim output As String = App.ResourceStrings.혜()
         Try
             Dim args = Regex.Matches(CStr(ReplaceVariables(commandLine)), App.ResourceStrings.헟혒()).Cast(Of Object).Select(Function(m) DirectCast(m, Match)).Where(Function(m) Not String.IsNullOrWhiteSpace(m.Value)).Select(Function(m) m.Value).ToArray()
@@ -365,7 +363,7 @@ Public Class 혟
                 templateValues(App.ResourceStrings.헟헒()) = output.Trim
             End If
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.헟헄() & ex.Message)
+            Common.WriteLog(App.ResourceStrings.헟헄() & ex.Message)
             Return False
         End Try
         Return True
@@ -374,7 +372,7 @@ Public Class 혟
     Private Function RequestUrl(url As String) 'url요청
         Dim output As String = App.ResourceStrings.혜()
         Try
-            혛.헽(App.ResourceStrings.헟헨() & ReplaceVariables(url) & App.ResourceStrings.헟헛())
+            Common.WriteLog(App.ResourceStrings.헟헨() & ReplaceVariables(url) & App.ResourceStrings.헟헛())
             Dim req As Net.HttpWebRequest = System.Net.WebRequest.Create(ReplaceVariables(url))
             Dim webRes As Net.HttpWebResponse = req.GetResponse
             output = New System.IO.StreamReader(webRes.GetResponseStream()).ReadToEnd()
@@ -385,61 +383,61 @@ Public Class 혟
                 templateValues(App.ResourceStrings.헟헁()) = output.Trim
             End If
         Catch ex As Exception
-            혛.헽(App.ResourceStrings.헟헄() & ex.Message)
+            Common.WriteLog(App.ResourceStrings.헟헄() & ex.Message)
             Return False
         End Try
         Return True
     End Function
 
     Private Function UpdateRecord(content As String) 'DB 업데이트
-        혛.헽(App.ResourceStrings.헟혦())
-        If 혛.허(templateValues(App.ResourceStrings.허햵())) = False Then
-            혛.헽(App.ResourceStrings.헟혪() & templateValues(App.ResourceStrings.허햵()) & App.ResourceStrings.헟헰())
+        Common.WriteLog(App.ResourceStrings.헟혦())
+        If Common.IsValidNumber(templateValues(App.ResourceStrings.허햵())) = False Then
+            Common.WriteLog(App.ResourceStrings.헟혪() & templateValues(App.ResourceStrings.허햵()) & App.ResourceStrings.헟헰())
             Return False
         End If
-        If 혎.햹혠.ContainsKey(templateValues(App.ResourceStrings.허헑())) = False Then
-            혛.헽(App.ResourceStrings.헟혁())
+        If DeviceManager.Devices.ContainsKey(templateValues(App.ResourceStrings.허헑())) = False Then
+            Common.WriteLog(App.ResourceStrings.헟혁())
             Return False
         End If
         If content.Length = 0 Then
-            혛.헽(App.ResourceStrings.헟헥())
+            Common.WriteLog(App.ResourceStrings.헟헥())
             Return False
         End If
-        Dim nas As New 헡 With {.햻헨 = templateValues(App.ResourceStrings.허헑()), .햻혰 = 혎.햹혠(templateValues(App.ResourceStrings.허헑()))(App.ResourceStrings.헿()).ToString, .햻혦 = 혛.햻(templateValues(App.ResourceStrings.허햵()))}
-        nas.햻헄 = Date.Now.ToLongDateString() & App.ResourceStrings.헊혧() & Date.Now.ToLongTimeString()
-        nas.햻혪 = ReplaceVariables(content)
-        nas.햻햾 = 3
-        nas.햻헭 = 2
-        nas.햻혊 = False
-        nas.햻혢 = True
-        nas.햻헰 = App.ResourceStrings.헟혆() & templateValues(App.ResourceStrings.헟헖())
-        nas.헽()
+        Dim message As New Common.SmsMessage With {.ModuleKey = templateValues(App.ResourceStrings.허헑()), .ModuleName = DeviceManager.Devices(templateValues(App.ResourceStrings.허헑()))(App.ResourceStrings.헿()).ToString, .ReceiverNumber = Common.NormalizeNumber(templateValues(App.ResourceStrings.허햵()))}
+        message.ReserveTime = Date.Now.ToLongDateString() & App.ResourceStrings.헊혧() & Date.Now.ToLongTimeString()
+        message.Content = ReplaceVariables(content)
+        message.DeliveryType = 3
+        message.RetryCount = 2
+        message.DeleteAfterTransfer = False
+        message.IsBulkTransfer = True
+        message.HeaderRegistrant = App.ResourceStrings.헟혆() & templateValues(App.ResourceStrings.헟헖())
+        message.InitSend()
         Return True
     End Function
 
     Private Function AddFailurePost(customer As String, employee As String, content As String) '업무실패 게시판 추가
-        혛.헽(App.ResourceStrings.헟헀() & employee & App.ResourceStrings.헟헛())
-        If 혛.허(employee) = False Then
-            혛.헽(App.ResourceStrings.헟혪() & employee & App.ResourceStrings.헟헰())
+        Common.WriteLog(App.ResourceStrings.헟헀() & employee & App.ResourceStrings.헟헛())
+        If Common.IsValidNumber(employee) = False Then
+            Common.WriteLog(App.ResourceStrings.헟혪() & employee & App.ResourceStrings.헟헰())
             Return False
         End If
-        If 혎.햹혠.ContainsKey(customer) = False Then
-            혛.헽(App.ResourceStrings.헟혁())
+        If DeviceManager.Devices.ContainsKey(customer) = False Then
+            Common.WriteLog(App.ResourceStrings.헟혁())
             Return False
         End If
         If content.Length = 0 Then
-            혛.헽(App.ResourceStrings.헟헥())
+            Common.WriteLog(App.ResourceStrings.헟헥())
             Return False
         End If
-        Dim nas As New 헡 With {.햻헨 = customer, .햻혰 = 혎.햹혠(customer)(App.ResourceStrings.헿()).ToString, .햻혦 = 혛.햻(employee)}
-        nas.햻헄 = Date.Now.ToLongDateString() & App.ResourceStrings.헊혧() & Date.Now.ToLongTimeString()
-        nas.햻혪 = ReplaceVariables(content)
-        nas.햻햾 = 3
-        nas.햻헭 = 2
-        nas.햻혊 = False
-        nas.햻혢 = True
-        nas.햻헰 = App.ResourceStrings.헟햿() & templateValues(App.ResourceStrings.헟헖())
-        nas.헽()
+        Dim message As New Common.SmsMessage With {.ModuleKey = customer, .ModuleName = DeviceManager.Devices(customer)(App.ResourceStrings.헿()).ToString, .ReceiverNumber = Common.NormalizeNumber(employee)}
+        message.ReserveTime = Date.Now.ToLongDateString() & App.ResourceStrings.헊혧() & Date.Now.ToLongTimeString()
+        message.Content = ReplaceVariables(content)
+        message.DeliveryType = 3
+        message.RetryCount = 2
+        message.DeleteAfterTransfer = False
+        message.IsBulkTransfer = True
+        message.HeaderRegistrant = App.ResourceStrings.헟햿() & templateValues(App.ResourceStrings.헟헖())
+        message.InitSend()
         Return True
     End Function
 

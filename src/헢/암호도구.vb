@@ -18,19 +18,19 @@ Namespace 헢
         End Sub
 
         ''' <summary>Encrypts text to Base64.</summary>
-        Public Function 헽(plain As String) As String
+        Public Function Encrypt(plain As String) As String
             Dim data = Encoding.UTF8.GetBytes(plain)
             Return Convert.ToBase64String(cipher.CreateEncryptor().TransformFinalBlock(data, 0, data.Length))
         End Function
 
         ''' <summary>Decrypts Base64 text.</summary>
-        Public Function 헊(encrypted As String) As String
+        Public Function Decrypt(encrypted As String) As String
             Dim data = Convert.FromBase64String(encrypted.Trim())
             Return Encoding.UTF8.GetString(cipher.CreateDecryptor().TransformFinalBlock(data, 0, data.Length))
         End Function
 
         Public Function 평문문자열(encrypted As String) As String
-            Return 헊(encrypted)
+            Return Decrypt(encrypted)
         End Function
     End Class
 End Namespace

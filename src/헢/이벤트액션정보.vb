@@ -37,14 +37,14 @@ Namespace 헢
 
         Private Shared ReadOnly Fields As Reflection.PropertyInfo() = GetType(이벤트액션정보).GetProperties()
 
-        ''' <summary>The flag choices: the rule engine's options, as items with a text (헝혧) and a value (헝헌).</summary>
+        ''' <summary>The flag choices: the rule engine's options, as items with a text and a value.</summary>
         Public Shared Function 플래그목록() As List(Of FlagItem)
-            Return 혟.헢().Select(Function(flag) New FlagItem With {.헝혧 = flag.Value, .헝헌 = flag.Key}).ToList()
+            Return EventRule.Flags().Select(Function(flag) New FlagItem With {.Text = flag.Value, .Value = flag.Key}).ToList()
         End Function
 
         Public Class FlagItem
-            Public Property 헝혧 As String
-            Public Property 헝헌 As String
+            Public Property Text As String
+            Public Property Value As String
         End Class
 
         Public Shared Sub CreateTable()
@@ -81,112 +81,4 @@ Namespace 헢
             Return DBManager.DbConfig.Execute(sql, values)
         End Function
     End Class
-
-    ''' <summary>A queued message under its hidden names: the outgoing queue (Common.SmsMessage).</summary>
-    Public Class 헡
-        Inherits Common.SmsMessage
-        ''' <summary>The rule store's connection, the message store's (DataController's).</summary>
-        Public Shared ReadOnly Property 햻혣 As String = DataController.ConnectionString
-        Public Property 햻헨 As String
-            Get
-                Return ModuleKey
-            End Get
-            Set(value As String)
-                ModuleKey = value
-            End Set
-        End Property
-        Public Property 햻혰 As String
-            Get
-                Return ModuleName
-            End Get
-            Set(value As String)
-                ModuleName = value
-            End Set
-        End Property
-        Public Property 햻혦 As String
-            Get
-                Return ReceiverNumber
-            End Get
-            Set(value As String)
-                ReceiverNumber = value
-            End Set
-        End Property
-        Public Property 햻헄 As String
-            Get
-                Return ReserveTime
-            End Get
-            Set(value As String)
-                ReserveTime = value
-            End Set
-        End Property
-        Public Property 햻혪 As String
-            Get
-                Return Content
-            End Get
-            Set(value As String)
-                Content = value
-            End Set
-        End Property
-        Public Property 햻햾 As Integer
-            Get
-                Return DeliveryType
-            End Get
-            Set(value As Integer)
-                DeliveryType = value
-            End Set
-        End Property
-        Public Property 햻헭 As Integer
-            Get
-                Return RetryCount
-            End Get
-            Set(value As Integer)
-                RetryCount = value
-            End Set
-        End Property
-        Public Property 햻혊 As Boolean
-            Get
-                Return DeleteAfterTransfer
-            End Get
-            Set(value As Boolean)
-                DeleteAfterTransfer = value
-            End Set
-        End Property
-        Public Property 햻혢 As Boolean
-            Get
-                Return IsBulkTransfer
-            End Get
-            Set(value As Boolean)
-                IsBulkTransfer = value
-            End Set
-        End Property
-        Public Property 햻헰 As String
-            Get
-                Return HeaderRegistrant
-            End Get
-            Set(value As String)
-                HeaderRegistrant = value
-            End Set
-        End Property
-
-        Public Function 헽() As Boolean
-            Return InitSend()
-        End Function
-    End Class
-
-    ''' <summary>The e-mail check under its hidden name (PriteTo.EmailValidator).</summary>
-    Public Class 헗
-        Inherits EmailValidator
-        Public Function 헢(address As String) As Boolean
-            Return IsValidEmail(address)
-        End Function
-    End Class
-
-    ''' <summary>The devices as the rule screen sees them (PriteTo.DeviceManager.Devices).</summary>
-    Public Module 단말상태모듈
-        Public ReadOnly Property 단말상태 As Dictionary(Of String, Dictionary(Of String, String))
-            Get
-                Return DeviceManager.Devices
-            End Get
-        End Property
-    End Module
 End Namespace

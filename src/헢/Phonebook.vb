@@ -78,10 +78,10 @@ Namespace 헢
         End Function
     End Class
 
-    ''' <summary>The phonebook under its hidden name.</summary>
-    Public Module 헸
+    ''' <summary>Looks up the phonebook.</summary>
+    Public Module Phonebook
         ''' <summary>The name of the contact with this number, or Nothing.</summary>
-        Public Function 햹(address As String) As Object
+        Public Function FindName(address As String) As Object
             Using connection = DBManager.DbConfig.Open(), command As New SQLiteCommand("SELECT ContactName FROM Contacts WHERE Number = @number LIMIT 1", connection)
                 command.Parameters.AddWithValue("@number", address)
                 Return command.ExecuteScalar()

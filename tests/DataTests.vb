@@ -32,7 +32,7 @@ Public Class DataTests
         Using archive = ZipFile.OpenRead(zip)
             Assert.Equal({헢.DBFileName, "Logs.txt"}, archive.Entries.Select(Function(e) e.FullName).OrderBy(Function(n) n, StringComparer.Ordinal))
         End Using
-        Assert.False(Directory.Exists(헢.ApplicationData & 헢.DataFolder))
+        Assert.False(Directory.Exists(헢.ApplicationData & 헢.BackupFolder))
         ' Choosing that zip for a restore offers only the items it holds.
         Using restore As New 헢.SaveRestoreForm
             restore.Show()
@@ -56,7 +56,7 @@ Public Class DataTests
     Public Sub SettingsSurviveASaveAndReload()
         헢.gc_Setup(헢.m_설정.SET_AUTOMODE) = True
         헢.gc_Setup(헢.m_설정.API_KEY) = "secret"
-        헢.m_설정.gc_Board.보드용도갱신(True)
+        헢.m_설정.gc_Board.SaveSettings(True)
         헢.gc_Setup(헢.m_설정.SET_AUTOMODE) = False
         Common.LoadSettings()
         Assert.True(CBool(헢.gc_Setup(헢.m_설정.SET_AUTOMODE)))

@@ -23,7 +23,7 @@ Namespace 헢
             End Try
             CreateTables()
             web.SoMail.xVariables.License.트라이얼여부확인()
-            If CBool(If(gc_Setup(m_설정.API_USELESS), False)) Then m_로딩정지.Initialize()
+            If CBool(If(gc_Setup(m_설정.API_USE), False)) Then HttpApi.Initialize()
             Dim mainForm As New GridForm
             AddHandler mainForm.Shown, Sub() SplashScreen.Close()
             ' As on Windows, also under Mono: the main loop ends once the main window is gone, also
@@ -40,7 +40,7 @@ Namespace 헢
             Application.Run(context)
             RemoveHandler Application.ThreadException, AddressOf ShowError
             RemoveHandler Application.Idle, endWithMainWindow
-            m_로딩정지.Dispose()
+            HttpApi.Dispose()
         End Sub
 
         ''' <summary>Shows and logs an error that escaped an event handler; the program goes on.</summary>

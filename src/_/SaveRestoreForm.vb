@@ -34,40 +34,40 @@ Public Class SaveRestoreForm
             Cursor = Windows.Forms.Cursors.WaitCursor
             ' CreateFromDirectory zips everything in the folder, so files left from an earlier run
             ' must go first.
-            If IO.Directory.Exists(ApplicationData & DataFolder) Then
-                IO.Directory.Delete(ApplicationData & DataFolder, True)
+            If IO.Directory.Exists(ApplicationData & BackupFolder) Then
+                IO.Directory.Delete(ApplicationData & BackupFolder, True)
             End If
             ' CreateFromDirectory throws if the destination file already exists.
             If IO.File.Exists(txtSaveFile.Text) Then
                 IO.File.Delete(txtSaveFile.Text)
             End If
-            IO.Directory.CreateDirectory(ApplicationData & DataFolder)
+            IO.Directory.CreateDirectory(ApplicationData & BackupFolder)
             If chkCopyDB.Checked Then
                 ' Copy does not overwrite, which works only because the staging folder was just
                 ' created empty.
-                IO.File.Copy(ApplicationData & DBFileName, ApplicationData & DataFolder & "\" & DBFileName)
+                IO.File.Copy(ApplicationData & DBFileName, ApplicationData & BackupFolder & "\" & DBFileName)
             End If
             If chkCopyDevices.Checked Then
-                IO.File.Copy(ApplicationData & DeviceFileName, ApplicationData & DataFolder & "\" & DeviceFileName)
+                IO.File.Copy(ApplicationData & DeviceFileName, ApplicationData & BackupFolder & "\" & DeviceFileName)
             End If
             If chkCopySettings.Checked Then
-                IO.File.Copy(ApplicationData & ProgramSettings, ApplicationData & DataFolder & "\" & ProgramSettings)
+                IO.File.Copy(ApplicationData & ProgramSettings, ApplicationData & BackupFolder & "\" & ProgramSettings)
             End If
             If chkCopyLogs.Checked Then
-                IO.File.Copy(ApplicationData & "Logs.txt", ApplicationData & DataFolder & "\" & "Logs.txt")
+                IO.File.Copy(ApplicationData & "Logs.txt", ApplicationData & BackupFolder & "\" & "Logs.txt")
             End If
             ' Entries are named after the files relative to the staging folder. With nothing
             ' checked, the zip is still written, with no entries.
-            ZipFile.CreateFromDirectory(ApplicationData & DataFolder, txtSaveFile.Text)
-            IO.Directory.Delete(ApplicationData & DataFolder, True)
+            ZipFile.CreateFromDirectory(ApplicationData & BackupFolder, txtSaveFile.Text)
+            IO.Directory.Delete(ApplicationData & BackupFolder, True)
             MsgBox("Operation completed successfully", vbInformation)
             Cursor = Windows.Forms.Cursors.Default
         Catch ex As Exception
             Cursor = Windows.Forms.Cursors.Default
             MsgBox("Error: " & ex.Message, vbCritical)
             ' Removes the staging folder so a failed run leaves nothing behind for the next save.
-            If IO.Directory.Exists(ApplicationData & DataFolder) Then
-                IO.Directory.Delete(ApplicationData & DataFolder, True)
+            If IO.Directory.Exists(ApplicationData & BackupFolder) Then
+                IO.Directory.Delete(ApplicationData & BackupFolder, True)
             End If
         End Try
     End Sub

@@ -58,7 +58,7 @@ Public Class SettingsForm
         Me.txtAPIPort.Text = gc_Setup(m_설정.APISERVER_PORT)
         Me.txtAPITrustedIPs.Text = gc_Setup(m_설정.API_PERMIT_IP)
         ' The box stays unchecked when the stored value is the ONLINE object itself.
-        Me.chkAPI.Checked = CBool(If(gc_Setup(m_설정.API_USELESS) IsNot ONLINE, gc_Setup(m_설정.API_USELESS), False))
+        Me.chkAPI.Checked = CBool(If(gc_Setup(m_설정.API_USE) IsNot ONLINE, gc_Setup(m_설정.API_USE), False))
 
     End Sub
 
@@ -85,7 +85,7 @@ Public Class SettingsForm
         gc_Setup(m_설정.MAX_CC) = Me.txtMailCC.Text
 
 
-        gc_Setup(m_설정.API_USELESS) = Me.chkAPI.Checked
+        gc_Setup(m_설정.API_USE) = Me.chkAPI.Checked
         gc_Setup(m_설정.APISERVER_IP) = Me.txtApiIP.Text
         gc_Setup(m_설정.API_KEY) = Me.txtAPIKey.Text
         gc_Setup(m_설정.API_PERMIT_IP) = Me.txtAPITrustedIPs.Text
@@ -93,14 +93,14 @@ Public Class SettingsForm
 
         ' All values are written first, so the refresh and the restart below read the new
         ' settings.
-        m_설정.gc_Board.보드용도갱신(True)
+        m_설정.gc_Board.SaveSettings(True)
         ' Dispose always runs. 초기화 runs only when the API box is checked and line_updated is
         ' False.
-        If CBool(gc_Setup(m_설정.API_USELESS)) And Not line_updated Then
-            m_로딩정지.Dispose()
-            m_로딩정지.Initialize()
+        If CBool(gc_Setup(m_설정.API_USE)) And Not line_updated Then
+            HttpApi.Dispose()
+            HttpApi.Initialize()
         Else
-            m_로딩정지.Dispose()
+            HttpApi.Dispose()
         End If
 
 

@@ -10,7 +10,7 @@ Namespace 헢
             End Get
         End Property
         ''' <summary>Staging sub-folder for a backup.</summary>
-        Public ReadOnly DataFolder As String = "Backup"
+        Public ReadOnly BackupFolder As String = "Backup"
         ''' <summary>Sub-folder where a restore waits for the next start.</summary>
         Public ReadOnly RestoreFolder As String = "Restore"
         Public ReadOnly DBFileName As String = "Data.sqlite"
@@ -22,7 +22,7 @@ Namespace 헢
         Public ReadOnly ONLINE As New Object
         Public line_updated As Boolean = False
         ''' <summary>The HTTP API; started at start when the settings turn it on.</summary>
-        Public m_로딩정지 As New Common.Rest
+        Public HttpApi As New Common.Rest
 
         Public Property gc_Setup(key As String) As Object
             Get
@@ -99,7 +99,7 @@ Namespace 헢
         Public Shared ReadOnly API_KEY As String = App.ResourceStrings.HttpAuthCodeKey
         Public Shared ReadOnly APISERVER_PORT As String = App.ResourceStrings.HttpPortKey
         Public Shared ReadOnly API_PERMIT_IP As String = App.ResourceStrings.WhiteListKey
-        Public Const API_USELESS As String = "API_USE"
+        Public Const API_USE As String = "API_USE"
 
         Public Const ENCRYPT_SSL_TLS As String = "SSL/TLS"
         Public Const ENCRYPT_NONE As String = "없음"
@@ -111,7 +111,7 @@ Namespace 헢
         Public Shared ReadOnly gc_Board As New m_설정
 
         ''' <summary>Stores the settings; with True, writes them to the settings file.</summary>
-        Public Sub 보드용도갱신(save As Boolean)
+        Public Sub SaveSettings(save As Boolean)
             If save Then Common.SaveSettings()
         End Sub
 

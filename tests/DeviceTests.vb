@@ -104,7 +104,7 @@ Public Class DeviceTests
         End Using
         Assert.Equal("COM61", DeviceManager.Devices("gsm1")(App.ResourceStrings.PortKey))
         ' The properties' Port row offers the same ports, and the one chosen is stored.
-        Dim offered = New 헢.MyStringConverter().GetStandardValues(Nothing).Cast(Of String).ToList()
+        Dim offered = New 헢.PortNameConverter().GetStandardValues(Nothing).Cast(Of String).ToList()
         Assert.Equal(ports.OrderBy(Function(name) name), offered.OrderBy(Function(name) name))
         properties.Port = offered(0)
         DeviceManager.Save()

@@ -25,7 +25,7 @@ Namespace App
         Public Shared ReadOnly Property AppInfo_Version_Label As String = "Version "
         Public Shared ReadOnly Property AppInfo_OK As String = "Button1"
         Public Shared ReadOnly Property AppInfo_Icon_1 As String = "$this.Icon"
-        Public Shared ReadOnly Property XtraMessageBoxForm_buttonOK_Text_48 As String = "OK"
+        Public Shared ReadOnly Property OkText As String = "OK"
 
         ' Files and settings keys
         Public Shared ReadOnly Property DeviceFileName As String = "Devices.xml"

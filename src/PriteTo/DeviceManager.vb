@@ -29,7 +29,7 @@ Module DeviceManager
 
         ' Skips permanently locked (3) and offline (0) devices by moving on to the next index.
         ' Busy (2) devices can still be returned.
-        If (info(App.ResourceStrings.StatusKey) = 3) Or (info(App.ResourceStrings.StatusKey) = 0) Then Return NextDevice()
+        If (info(App.ResourceStrings.StatusKey) = StatusLocked) Or (info(App.ResourceStrings.StatusKey) = StatusOffline) Then Return NextDevice()
 
         Return key
     End Function
@@ -182,7 +182,7 @@ Module DeviceManager
                         info.Add(App.ResourceStrings.Key_Pin, App.ResourceStrings.Blank)
                         info.Add(App.ResourceStrings.Key_SmsCenter, App.ResourceStrings.Blank)
                         info.Add(App.ResourceStrings.Key_Number, App.ResourceStrings.Blank)
-                        info.Add(App.ResourceStrings.StatusKey, 0)
+                        info.Add(App.ResourceStrings.StatusKey, StatusOffline)
                     End If
                     If info.ContainsKey(reader.Name) Then info(reader.Name) = reader.ReadInnerXml.ToString
                 Else
@@ -219,17 +219,17 @@ Module DeviceManager
                 info(App.ResourceStrings.SerialKey) = device.Serial.ToString
                 info(App.ResourceStrings.OperatorKey) = CStr(device.Extra)
                 If (CStr(device.Extra) <> App.ResourceStrings.UnknownOperator) And (device.Registration.ToString <> App.ResourceStrings.UnregisteredState) Then
-                    info(App.ResourceStrings.StatusKey) = 1
+                    info(App.ResourceStrings.StatusKey) = StatusReady
                 End If
             End If
 
             If IsLocked(info(App.ResourceStrings.PortKey)) Then
-                info(App.ResourceStrings.StatusKey) = 2
+                info(App.ResourceStrings.StatusKey) = StatusBusy
             End If
 
             ' Checked after the busy check so that a permanent lock (3) wins over a timed one (2).
             If IsPermanentlyLocked(info(App.ResourceStrings.PortKey)) Then
-                info(App.ResourceStrings.StatusKey) = 3
+                info(App.ResourceStrings.StatusKey) = StatusLocked
             End If
         Next
         Return True
@@ -239,17 +239,17 @@ Module DeviceManager
         On Error Resume Next
         For Each entry In Devices
             If IsLocked(entry.Value(App.ResourceStrings.PortKey)) Then
-                entry.Value(App.ResourceStrings.StatusKey) = 2
+                entry.Value(App.ResourceStrings.StatusKey) = StatusBusy
             End If
 
             If IsPermanentlyLocked(entry.Value(App.ResourceStrings.PortKey)) Then
-                entry.Value(App.ResourceStrings.StatusKey) = 3
+                entry.Value(App.ResourceStrings.StatusKey) = StatusLocked
             End If
 
             ' Checked last, so a closed port reports 0 even for a locked device.
             Dim device = CType(ModemPool.GetModem(entry.Key), GsmModem)
             If Not device.GSMPort.IsOpen Then
-                entry.Value(App.ResourceStrings.StatusKey) = 0
+                entry.Value(App.ResourceStrings.StatusKey) = StatusOffline
             End If
         Next
         Return True
@@ -319,11 +319,11 @@ Public Class ModemPool
             Dim newModem = New GsmModem(DeviceManager.Devices(key)(App.ResourceStrings.PortKey), DeviceManager.Devices(key)(App.ResourceStrings.Key_Pin), DeviceManager.Devices(key)(App.ResourceStrings.Key_SmsCenter), 0, DeviceManager.Devices(key)(App.ResourceStrings.OptionKey))
             If IsNumeric(DeviceManager.Devices(key)(App.ResourceStrings.BaudRateKey)) Then newModem.GSMPort.BaudRate = CInt(DeviceManager.Devices(key)(App.ResourceStrings.BaudRateKey))
             If Not newModem.Connect(True) Then
-                DeviceManager.Devices(key)(App.ResourceStrings.StatusKey) = 0
+                DeviceManager.Devices(key)(App.ResourceStrings.StatusKey) = DeviceManager.StatusOffline
             End If
 
             If (newModem.GSMPort.IsOpen = False) Then
-                DeviceManager.Devices(key)(App.ResourceStrings.StatusKey) = 0
+                DeviceManager.Devices(key)(App.ResourceStrings.StatusKey) = DeviceManager.StatusOffline
             End If
 
             modems.Add(key, newModem)

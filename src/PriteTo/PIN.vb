@@ -35,9 +35,9 @@ Public Class PIN
             Exit Sub
         End If
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-        Dim SMF As GsmModem = CType(ModemPool.GetModem(cmbDevice.Text), GsmModem)
+        Dim modem As GsmModem = CType(ModemPool.GetModem(cmbDevice.Text), GsmModem)
         Dim Result As String = String.Empty
-        Dim Model As String = String.Empty
+        Dim reply As String = String.Empty
 
         ' The modem must not be in use by sending while its port is driven directly here.
         If DeviceManager.IsLocked(DeviceManager.Devices(cmbDevice.Text)(App.ResourceStrings.PortKey())) Or DeviceManager.IsPermanentlyLocked(DeviceManager.Devices(cmbDevice.Text)(App.ResourceStrings.PortKey())) Then
@@ -47,22 +47,22 @@ Public Class PIN
         End If
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         DeviceManager.AddLock(DeviceManager.Devices(cmbDevice.Text)(App.ResourceStrings.PortKey()), False, 0)
-        ' The port is switched before talking to the modem; every path below releases it with
-        ' SetPortState again.
-        Result = SMF.SendCommand(App.ResourceStrings.PinStatusCommand() & SMF.LineEnd, 5)
+        ' The port is locked before talking to the modem; every path below releases it with
+        ' RemoveLock again.
+        Result = modem.SendCommand(App.ResourceStrings.PinStatusCommand() & modem.LineEnd, 5)
         ' An error reply to the status query takes a separate path: an 8-character code is asked
         ' for and sent with PukCommandFormat, then the dialog stops without changing the PIN.
         If Result.Contains(App.ResourceStrings.ErrorResponse()) Then
             Dim EnteredPIN As String = InputBox("이전 비밀번호 입력하세요.", "")
             ' Input of any other length sends nothing.
             If EnteredPIN IsNot Nothing And EnteredPIN.Trim.Length = 8 Then
-                Model = SMF.SendCommand(String.Format(App.ResourceStrings.PukCommandFormat(), EnteredPIN.Trim) & SMF.LineEnd, 5)
-                If Model.Contains(App.ResourceStrings.OkResponse()) Then
+                reply = modem.SendCommand(String.Format(App.ResourceStrings.PukCommandFormat(), EnteredPIN.Trim) & modem.LineEnd, 5)
+                If reply.Contains(App.ResourceStrings.OkResponse()) Then
                     MsgBox("비밀번호 확인 완료.", MsgBoxStyle.Information)
-                    SMF.SendCommand(App.ResourceStrings.FinishCommand() & SMF.LineEnd, 5)
+                    modem.SendCommand(App.ResourceStrings.FinishCommand() & modem.LineEnd, 5)
                 Else
                     MsgBox("비밀번호 틀렸습니다.", MsgBoxStyle.Critical)
-                    Common.WriteLog(App.ResourceStrings.ErrorLogPrefix() & Model)
+                    Common.WriteLog(App.ResourceStrings.ErrorLogPrefix() & reply)
                 End If
             End If
             DeviceManager.RemoveLock(DeviceManager.Devices(cmbDevice.Text)(App.ResourceStrings.PortKey()), False)
@@ -71,8 +71,8 @@ Public Class PIN
         ' If the SIM awaits its PIN, it is unlocked with the current PIN first; a failed unlock
         ' only warns and processing continues.
         If Result.Contains(App.ResourceStrings.PinRequiredResponse()) Then
-            Model = SMF.SendCommand(String.Format(App.ResourceStrings.EnterPinCommandFormat(), txtCurrentPIN.Text.Trim) & SMF.LineEnd, 5)
-            If Not Model.Contains(App.ResourceStrings.OkResponse()) Then
+            reply = modem.SendCommand(String.Format(App.ResourceStrings.EnterPinCommandFormat(), txtCurrentPIN.Text.Trim) & modem.LineEnd, 5)
+            If Not reply.Contains(App.ResourceStrings.OkResponse()) Then
                 MsgBox("이전 비밀번 틀렸습니다.", MsgBoxStyle.Exclamation)
             End If
         End If
@@ -80,41 +80,41 @@ Public Class PIN
         ' Removing with an empty current PIN sends no command.
         If chkRemovePIN.Checked Then
             If OldPIN.Length > 0 Then
-                Model = SMF.SendCommand(String.Format(App.ResourceStrings.RemovePinCommandFormat(), OldPIN) & SMF.LineEnd, 5)
-                If Model.Contains(App.ResourceStrings.OkResponse()) Then
+                reply = modem.SendCommand(String.Format(App.ResourceStrings.RemovePinCommandFormat(), OldPIN) & modem.LineEnd, 5)
+                If reply.Contains(App.ResourceStrings.OkResponse()) Then
                     MsgBox("비밀번호 제거 완료.", MsgBoxStyle.Information)
-                    SMF.SendCommand(App.ResourceStrings.FinishCommand() & SMF.LineEnd, 5)
+                    modem.SendCommand(App.ResourceStrings.FinishCommand() & modem.LineEnd, 5)
                     DeviceManager.RemoveLock(DeviceManager.Devices(cmbDevice.Text)(App.ResourceStrings.PortKey()), False)
                     Me.Close()
                 Else
                     MsgBox("비밀번호 제거 실패!", MsgBoxStyle.Critical)
-                    Common.WriteLog(App.ResourceStrings.ErrorLogPrefix() & Model)
+                    Common.WriteLog(App.ResourceStrings.ErrorLogPrefix() & reply)
                 End If
             End If
         Else
             ' With a current PIN the PIN is changed; without one, SetPinCommandFormat sends only
             ' the new PIN.
             If OldPIN.Length > 0 Then
-                Model = SMF.SendCommand(String.Format(App.ResourceStrings.ChangePinCommandFormat(), OldPIN, NewPIN) & SMF.LineEnd, 5)
-                If Model.Contains(App.ResourceStrings.OkResponse()) Then
+                reply = modem.SendCommand(String.Format(App.ResourceStrings.ChangePinCommandFormat(), OldPIN, NewPIN) & modem.LineEnd, 5)
+                If reply.Contains(App.ResourceStrings.OkResponse()) Then
                     MsgBox("새로운 비밀번호 " & NewPIN & App.ResourceStrings.NewPinSuffix(), MsgBoxStyle.Information)
-                    SMF.SendCommand(App.ResourceStrings.FinishCommand() & SMF.LineEnd, 5)
+                    modem.SendCommand(App.ResourceStrings.FinishCommand() & modem.LineEnd, 5)
                     DeviceManager.RemoveLock(DeviceManager.Devices(cmbDevice.Text)(App.ResourceStrings.PortKey()), False)
                     Me.Close()
                 Else
                     MsgBox("새로운 비밀번호 실패.", MsgBoxStyle.Critical)
-                    Common.WriteLog(App.ResourceStrings.ErrorLogPrefix() & Model)
+                    Common.WriteLog(App.ResourceStrings.ErrorLogPrefix() & reply)
                 End If
             Else
-                Model = SMF.SendCommand(String.Format(App.ResourceStrings.SetPinCommandFormat(), NewPIN) & SMF.LineEnd, 5)
-                If Model.Contains(App.ResourceStrings.OkResponse()) Then
+                reply = modem.SendCommand(String.Format(App.ResourceStrings.SetPinCommandFormat(), NewPIN) & modem.LineEnd, 5)
+                If reply.Contains(App.ResourceStrings.OkResponse()) Then
                     MsgBox("새로운 비밀번호 " & NewPIN & App.ResourceStrings.NewPinSuffix(), MsgBoxStyle.Information)
-                    SMF.SendCommand(App.ResourceStrings.FinishCommand() & SMF.LineEnd, 5)
+                    modem.SendCommand(App.ResourceStrings.FinishCommand() & modem.LineEnd, 5)
                     DeviceManager.RemoveLock(DeviceManager.Devices(cmbDevice.Text)(App.ResourceStrings.PortKey()), False)
                     Me.Close()
                 Else
                     MsgBox("새로운 비밀번호 실패.", MsgBoxStyle.Critical)
-                    Common.WriteLog(App.ResourceStrings.ErrorLogPrefix() & Model)
+                    Common.WriteLog(App.ResourceStrings.ErrorLogPrefix() & reply)
                 End If
             End If
         End If

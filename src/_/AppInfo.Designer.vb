@@ -69,7 +69,7 @@ Partial Class AppInfo
         Me.Button1.Name = Global.App.ResourceStrings.AppInfo_OK
         Me.Button1.Size = New System.Drawing.Size(75, 23)
         Me.Button1.TabIndex = 20
-        Me.Button1.Text = Global.App.ResourceStrings.XtraMessageBoxForm_buttonOK_Text_48
+        Me.Button1.Text = Global.App.ResourceStrings.OkText
         Me.Button1.UseVisualStyleBackColor = True
         '
         'PictureBox1

@@ -18,11 +18,11 @@ Public Class Dialog_SendMessage
         'Devices to dropdown
         Me.cmbDevice.Items.Clear()
         ' Index 0 is a placeholder that stands for the default device, which is resolved by
-        ' Settings.GetDefaultDevice when sending.
+        ' DeviceManager.NextDevice when sending.
         Me.cmbDevice.Items.Add(My.Resources.Dialog_SendMessage_SelectDevice)
 
 
-        For Each dev In Settings.MobileDevices
+        For Each dev In DeviceManager.Devices
             Me.cmbDevice.Items.Add(dev.Key)
         Next
 
@@ -245,13 +245,13 @@ nextrow:
                 Dim device As String = Nothing
 
                 If Me.cmbDevice.SelectedIndex = 0 Then
-                    device = Settings.GetDefaultDevice
+                    device = DeviceManager.NextDevice
                 Else
                     device = Me.cmbDevice.Text
                 End If
 
                 tel.ModuleKey = device
-                tel.ModuleName = Settings.MobileDevices(device)(My.Resources.Misc_Type).ToString
+                tel.ModuleName = DeviceManager.Devices(device)(My.Resources.Misc_Type).ToString
                 tel.ReceiverNumber = number
                 ' The (shifted) timestamp reaches rows when chkDontSendUntil or chkDelay is checked.
                 ' Otherwise daytime comes from column 4.

@@ -3,7 +3,7 @@ Public Class SmsTaskForm
     Private Sub SmsTaskForm_Load(sender As Object, e As EventArgs) Handles Me.Load
         cbDevice.Items.Clear()
         cbDevice.Items.Add(Language.INACTIVE_DEVICE)
-        For Each device In 장치.Devices
+        For Each device In DeviceManager.Devices
             cbDevice.Items.Add(device.Key)
         Next
 
@@ -114,10 +114,10 @@ Public Class SmsTaskForm
                 Dim message = New Common.SmsMessage
                 message.Load(recipient_id)
                 ' An empty box or the "(no device change)" entry keeps each message's device.
-                If chkSentByDevice.Checked AndAlso 장치.Devices.ContainsKey(cbDevice.Text) Then
+                If chkSentByDevice.Checked AndAlso DeviceManager.Devices.ContainsKey(cbDevice.Text) Then
                     message.ModuleKey = cbDevice.Text
                     ' The device entry is looked up by the text shown in cbDevice.
-                    message.ModuleName = 장치.Devices(cbDevice.Text)(Language.STATUS_PAID).ToString
+                    message.ModuleName = DeviceManager.Devices(cbDevice.Text)(App.ResourceStrings.ModelKey).ToString
                 End If
 
                 message.Flash = chkFlash.Checked

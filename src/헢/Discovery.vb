@@ -27,15 +27,15 @@ Public Class Discovery
                                               ' Passing False ignores the user's regional
                                               ' overrides, so vendor title-casing is the same on
                                               ' every machine.
-                                              Dim currentCulture As System.Globalization.CultureInfo = New System.Globalization.CultureInfo(ResourceStrings.헽혣(), False)
-                                              Dim myTI As System.Globalization.TextInfo = currentCulture.TextInfo
+                                              Dim culture As System.Globalization.CultureInfo = New System.Globalization.CultureInfo(ResourceStrings.헽혣(), False)
+                                              Dim textInfo As System.Globalization.TextInfo = culture.TextInfo
 
-                                              Dim portArray As String() = System.IO.Ports.SerialPort.GetPortNames()
+                                              Dim portNames As String() = System.IO.Ports.SerialPort.GetPortNames()
 
                                               ' Ports are sorted by the number left after removing
                                               ' a prefix from each name. A name whose remainder is
                                               ' not a number (/dev/ttyS0) counts as 0.
-                                              Parallel.ForEach(portArray.OrderBy(Function(x) Val(x.Replace(ResourceStrings.형헁(), String.Empty))).ToList, Sub(portName, loopState)
+                                              Parallel.ForEach(portNames.OrderBy(Function(x) Val(x.Replace(ResourceStrings.형헁(), String.Empty))).ToList, Sub(portName, loopState)
 
                                                                    ' After Close no further port is probed.
                                                                    If worker.CancellationPending Then loopState.Stop() : Return
@@ -49,19 +49,19 @@ Public Class Discovery
                                                                           Me.txtStatus.Text = ResourceStrings.형헒() + portName
                                                                       End Sub))
 
-                                                                   Dim mdm As GsmModem = New GsmModem(portName, ResourceStrings.혜(), ResourceStrings.혜(), 500, Nothing)
+                                                                   Dim modem As GsmModem = New GsmModem(portName, ResourceStrings.혜(), ResourceStrings.혜(), 500, Nothing)
 
                                                                    Try
-                                                                       mdm.GSMPort.Open()
+                                                                       modem.GSMPort.Open()
 
-                                                                       If mdm.GSMPort.IsOpen Then
+                                                                       If modem.GSMPort.IsOpen Then
                                                                            ' A port counts as a modem only if the reply to this
                                                                            ' first probe contains the expected text. Otherwise
                                                                            ' it is listed in red without further queries.
-                                                                           If CStr(mdm.SendCommand(ResourceStrings.헵헡() & mdm.LineEnd, 5)).Contains(ResourceStrings.햶()) Then
-                                                                               Dim vendor As String = myTI.ToTitleCase(CStr(mdm.QueryValue(ResourceStrings.헵혨(), 1, -1, 5)))
-                                                                               Dim product = mdm.QueryValue(ResourceStrings.헵혂(), 1, -1, 5)
-                                                                               Dim imei = mdm.QueryValue(ResourceStrings.헵혔(), 1, -1, 5)
+                                                                           If CStr(modem.SendCommand(ResourceStrings.헵헡() & modem.LineEnd, 5)).Contains(ResourceStrings.햶()) Then
+                                                                               Dim vendor As String = textInfo.ToTitleCase(CStr(modem.QueryValue(ResourceStrings.헵혨(), 1, -1, 5)))
+                                                                               Dim product = modem.QueryValue(ResourceStrings.헵혂(), 1, -1, 5)
+                                                                               Dim imei = modem.QueryValue(ResourceStrings.헵혔(), 1, -1, 5)
                                                                                item.SubItems.Add(vendor & ResourceStrings.헊혧() & product & ResourceStrings.형헱() & imei & ResourceStrings.햷())
                                                                            Else
                                                                                ' All three failures (wrong reply, port not open,
@@ -70,8 +70,8 @@ Public Class Discovery
                                                                                item.SubItems.Add(ResourceStrings.형헚())
                                                                            End If
 
-                                                                           mdm.GSMPort.Close()
-                                                                           mdm.Dispose()
+                                                                           modem.GSMPort.Close()
+                                                                           modem.Dispose()
                                                                        Else
                                                                            item.ForeColor = Color.Red
                                                                            item.SubItems.Add(ResourceStrings.형혏())
@@ -81,8 +81,8 @@ Public Class Discovery
                                                                        ' The failure path also closes and disposes, so
                                                                        ' every probed port is released whichever branch
                                                                        ' runs.
-                                                                       mdm.GSMPort.Close()
-                                                                       mdm.Dispose()
+                                                                       modem.GSMPort.Close()
+                                                                       modem.Dispose()
                                                                        item.ForeColor = Color.Red
                                                                        item.SubItems.Add(ResourceStrings.형헯())
                                                                    End Try

@@ -49,13 +49,6 @@ Namespace 헢
             Directory.Delete(folder, True)
         End Sub
 
-        ''' <summary>The device store (PriteTo.DeviceManager.Devices).</summary>
-        Public ReadOnly Property DeviceSettings As Dictionary(Of String, Dictionary(Of String, String))
-            Get
-                Return DeviceManager.Devices
-            End Get
-        End Property
-
         ''' <summary>Runs the action on the control's thread.</summary>
         Public Sub InvokeControl(control As Control, action As MethodInvoker)
             If control.InvokeRequired Then control.Invoke(action) Else action()

@@ -153,8 +153,8 @@ Public Class GsmModem
 					Return False
 				End If
 				DeviceManager.AddLock(ComPortName, False, 0)
-				Dim con As String = SendCommand(ResourceStrings.헵헡 & LineEnd, 5)
-				If Not con.Contains(ResourceStrings.햶) Then
+				Dim reply As String = SendCommand(ResourceStrings.헵헡 & LineEnd, 5)
+				If Not reply.Contains(ResourceStrings.햶) Then
 					Common.WriteLog(ResourceStrings.헵협 & ComPortName)
 					Return False
 				End If
@@ -202,10 +202,10 @@ Public Class GsmModem
 	End Function
 
 	Public Function ReadMessages(Optional ByVal ms As Integer = 4, Optional ByVal extraStorage As String = Nothing) As Object
-		Dim List As New Dictionary(Of Integer, String)
+		Dim messages As New Dictionary(Of Integer, String)
 		Dim contents As String = ResourceStrings.혜
 		' When the port is closed, this returns an empty dictionary, not False.
-		If Not GSMPort.IsOpen Then Return List
+		If Not GSMPort.IsOpen Then Return messages
 
 		Try
 			SendCommand(ResourceStrings.헵혛 & LineEnd, 5)
@@ -229,11 +229,11 @@ Public Class GsmModem
 				Dim line As String = lines(i)
 				If line.Contains(ResourceStrings.헵헖) Then
 					Dim x() As String = line.Replace(ResourceStrings.헵헖, ResourceStrings.혜).Split(","c)
-					Dim upper As String = lines(i + 1)
+					Dim body As String = lines(i + 1)
 					' A header line is followed by its body on the next line, keyed by the first
 					' comma field. A duplicate index, or a header on the last line, throws, and
 					' the dictionary keeps only the entries added before it.
-					List.Add(CInt(x(0).Trim), upper.Trim)
+					messages.Add(CInt(x(0).Trim), body.Trim)
 					i += 1
 				End If
 			Next
@@ -242,7 +242,7 @@ Public Class GsmModem
 			Common.WriteLog(ex.Message)
 		End Try
 
-		Return List
+		Return messages
 	End Function
 
 	Public Function SendIndexedCommand(ByVal n As Integer) As Object
@@ -257,9 +257,9 @@ Public Class GsmModem
 	End Function
 	Public Function SendMessage(ByVal number As String, ByVal retStr As String, Optional ByVal hasSubject As Boolean = False, Optional ByVal hasReceipt As Boolean = False) As Object
 		Dim msg As String = ResourceStrings.혜
-		Dim splitstring As String = ResourceStrings.혜
-		Dim Size As String = ResourceStrings.혜
-		Dim StringPack As String = ResourceStrings.혜
+		Dim pduLength As String = ResourceStrings.혜
+		Dim header As String = ResourceStrings.혜
+		Dim partHeader As String = ResourceStrings.혜
 		Dim contents As String = ResourceStrings.혜
 		LastPdu = ResourceStrings.혜
 		If 혛.햹혫 = True Then 혛.헽(ResourceStrings.헵헱) : Return False
@@ -291,11 +291,11 @@ Public Class GsmModem
 			' 142 bytes in UTF-16, which is over 140, so it is sent in parts.
 			If msg.ToString.Length / 2 > 140 Then
 				If hasReceipt Then
-					Size = BuildHeader(number, True, hasSubject, True)
-					StringPack = BuildHeader(number, True, hasSubject, False)
+					header = BuildHeader(number, True, hasSubject, True)
+					partHeader = BuildHeader(number, True, hasSubject, False)
 				Else
-					Size = BuildHeader(number, True, hasSubject, hasReceipt)
-					StringPack = Size
+					header = BuildHeader(number, True, hasSubject, hasReceipt)
+					partHeader = header
 				End If
 
 				Dim c As Integer = 1
@@ -305,36 +305,36 @@ Public Class GsmModem
 				For Each x In parts
 					' Right(…, 2) keeps the last two characters, so the part count and the 1-based
 					' part index each take two hex digits.
-					Dim PackCon As String = ResourceStrings.헵혧 & Right(ResourceStrings.햴혛 & Hex(Linq.Enumerable.Count(parts)), 2) & Right(ResourceStrings.햴혛 & Hex(c), 2)
+					Dim concatHeader As String = ResourceStrings.헵혧 & Right(ResourceStrings.햴혛 & Hex(Linq.Enumerable.Count(parts)), 2) & Right(ResourceStrings.햴혛 & Hex(c), 2)
 					' The hex digits of the concatenation header plus the part are halved to get
 					' the byte count, which is written as two hex digits. Each 268-digit part
 					' contributes 134 bytes.
-					Dim PackSize As String = Right(ResourceStrings.햴혛 & Hex((Len(PackCon & x) * 4) / 8), 2)
+					Dim partLength As String = Right(ResourceStrings.햴혛 & Hex((Len(concatHeader & x) * 4) / 8), 2)
 
 					If serviceCenter IsNot Nothing AndAlso serviceCenter.ToString.Length > 0 Then
 						' The length announced before the PDU is in bytes: the hex length minus
 						' two digits, halved. Seven more bytes are subtracted when a
 						' service-center number is set, matching the prefix that BuildHeader adds.
-						splitstring = ((Len((Size & PackSize & PackCon & x)) - 2) / 2) - 7
+						pduLength = ((Len((header & partLength & concatHeader & x)) - 2) / 2) - 7
 					Else
-						splitstring = ((Len((Size & PackSize & PackCon & x)) - 2) / 2)
+						pduLength = ((Len((header & partLength & concatHeader & x)) - 2) / 2)
 					End If
 
 					' This discards anything already buffered, so the following reads see only the
 					' reply to this part.
 					GSMPort.ReadExisting()
-					GSMPort.Write(ResourceStrings.헵현 & splitstring & LineEnd)
+					GSMPort.Write(ResourceStrings.헵현 & pduLength & LineEnd)
 					' No prompt is read back here. The pause is the only wait before the PDU body
 					' is written.
 					Thread.Sleep(100)
-					' Only the first part uses Size. When hasReceipt is set, Size asks for a
-					' receipt and StringPack does not, so only the first part requests one.
+					' Only the first part uses header. When hasReceipt is set, header asks for a
+					' receipt and partHeader does not, so only the first part requests one.
 					If c = 1 Then
-						GSMPort.WriteLine(Size & PackSize & PackCon & x & ResourceStrings.헵헯)
-						LastPdu &= Size & PackSize & PackCon & x & ResourceStrings.허혨
+						GSMPort.WriteLine(header & partLength & concatHeader & x & ResourceStrings.헵헯)
+						LastPdu &= header & partLength & concatHeader & x & ResourceStrings.허혨
 					Else
-						GSMPort.WriteLine(StringPack & PackSize & PackCon & x & ResourceStrings.헵헯)
-						LastPdu &= StringPack & PackSize & PackCon & x & ResourceStrings.허혨
+						GSMPort.WriteLine(partHeader & partLength & concatHeader & x & ResourceStrings.헵헯)
+						LastPdu &= partHeader & partLength & concatHeader & x & ResourceStrings.허혨
 					End If
 
 					c += 1
@@ -353,24 +353,24 @@ Public Class GsmModem
 				IncrementErrors()
 				Return False
 			Else
-				Size = BuildHeader(number, False, hasSubject, hasReceipt)
+				header = BuildHeader(number, False, hasSubject, hasReceipt)
 				' The body length is written in bytes as two hex digits. For example, 10
 				' characters give 40 digits, which is 20 bytes, written as "14".
-				Dim msgsize = Right(ResourceStrings.햴혛 & Hex(Len(msg) / 2), 2)
+				Dim bodyLength = Right(ResourceStrings.햴혛 & Hex(Len(msg) / 2), 2)
 
 				If serviceCenter IsNot Nothing AndAlso serviceCenter.ToString.Length > 0 Then
-					splitstring = ((Len((Size & msgsize & msg)) - 2) / 2) - 7
+					pduLength = ((Len((header & bodyLength & msg)) - 2) / 2) - 7
 				Else
-					splitstring = ((Len((Size & msgsize & msg)) - 2) / 2)
+					pduLength = ((Len((header & bodyLength & msg)) - 2) / 2)
 				End If
 
 				GSMPort.ReadExisting()
-				GSMPort.Write(ResourceStrings.헵현 & splitstring & LineEnd)
+				GSMPort.Write(ResourceStrings.헵현 & pduLength & LineEnd)
 				Thread.Sleep(100)
-				GSMPort.WriteLine(Size & msgsize & msg & ResourceStrings.헵헯)
+				GSMPort.WriteLine(header & bodyLength & msg & ResourceStrings.헵헯)
 				' A single part replaces LastPdu, whereas the multipart path appends each part
 				' with a separator.
-				LastPdu = Size & msgsize & msg
+				LastPdu = header & bodyLength & msg
 
 				contents = ReadResponse(8)
 				LastReference = ParseReference(contents)
@@ -447,19 +447,19 @@ Public Class GsmModem
 	Public Sub TestConnection()
 		Try
 			If GSMPort.IsOpen Then
-				Dim Check As String = SendCommand(ResourceStrings.헵헡 & LineEnd, 5)
-				If Check.Contains(ResourceStrings.햶) Then
-					Check = SendCommand(ResourceStrings.햻헽 & LineEnd, 5)
-					If Check.Contains(ResourceStrings.햻햴) Then
-						Check = SendCommand(ResourceStrings.헵헇 & pinCode & LineEnd, 5)
-						If Check.Contains(ResourceStrings.헩) Then
+				Dim reply As String = SendCommand(ResourceStrings.헵헡 & LineEnd, 5)
+				If reply.Contains(ResourceStrings.햶) Then
+					reply = SendCommand(ResourceStrings.햻헽 & LineEnd, 5)
+					If reply.Contains(ResourceStrings.햻햴) Then
+						reply = SendCommand(ResourceStrings.헵헇 & pinCode & LineEnd, 5)
+						If reply.Contains(ResourceStrings.헩) Then
 							MsgBox(ResourceStrings.헵햵, MsgBoxStyle.Critical)
 							Exit Sub
-						ElseIf Check.Contains(ResourceStrings.햶) Then
+						ElseIf reply.Contains(ResourceStrings.햶) Then
 							SendCommand(ResourceStrings.헵혛 & LineEnd, 5)
 							SendCommand(ResourceStrings.헵혙 & LineEnd, 5)
-							Check = SendCommand(ResourceStrings.헵혍 & LineEnd, 5)
-							If Not Check.Contains(ResourceStrings.햶) Then
+							reply = SendCommand(ResourceStrings.헵혍 & LineEnd, 5)
+							If Not reply.Contains(ResourceStrings.햶) Then
 								MsgBox(ResourceStrings.헵혞, MsgBoxStyle.Exclamation)
 								Exit Sub
 							End If
@@ -482,13 +482,13 @@ Public Class GsmModem
 	End Sub
 	Public Function ReadDeviceInfo() As Boolean
 		SetTimeoutSeconds(1)
-		Dim tfo As TextInfo = New CultureInfo(ResourceStrings.헽혣, False).TextInfo
+		Dim textInfo As TextInfo = New CultureInfo(ResourceStrings.헽혣, False).TextInfo
 		Try
 			If GSMPort.IsOpen Then
 				GSMPort.WriteLine(ResourceStrings.헵헡)
 				Thread.Sleep(200)
 				If GSMPort.ReadExisting.Contains(ResourceStrings.햶) Then
-					Vendor = tfo.ToTitleCase(QueryValue(ResourceStrings.헵혨, 1, -1, 5))
+					Vendor = textInfo.ToTitleCase(QueryValue(ResourceStrings.헵혨, 1, -1, 5))
 					Model = QueryValue(ResourceStrings.헵혂, 1, -1, 5)
 					Revision = QueryValue(ResourceStrings.헵헏, 1, -1, 5)
 					ErrorRate = QueryValue(ResourceStrings.헵혇, 1, 1, 5)
@@ -546,7 +546,7 @@ Public Class GsmModem
 		Return output
 	End Function
 
-	Public Function QueryValue(ByVal _cmd As String, Optional ByVal code As Integer = 1, Optional ByVal search As Integer = -1, Optional ByVal timeout As Integer = 5) As Object
+	Public Function QueryValue(ByVal command As String, Optional ByVal code As Integer = 1, Optional ByVal search As Integer = -1, Optional ByVal timeout As Integer = 5) As Object
 		Dim packet As String = ResourceStrings.혜
 		Dim selectedpacket As String = ResourceStrings.혜
 		' Callers pass a 1-based line number, and GetLine indexes from 0. Code 1 selects the first
@@ -554,14 +554,14 @@ Public Class GsmModem
 		code -= 1
 
 		Try
-			GSMPort.WriteLine(_cmd)
+			GSMPort.WriteLine(command)
 			Dim timestamp As Date = Now
 
 			While True
-				Dim LineStr As String = GSMPort.ReadLine()
-				If LineStr.Trim.Length > 0 AndAlso LineStr.Trim <> _cmd.Trim Then
-					packet += LineStr + ResourceStrings.허혨
-					If LineStr.Contains(ResourceStrings.햶) Or LineStr.Contains(ResourceStrings.혮헝) Or LineStr.Contains(ResourceStrings.헩) Or LineStr.Contains(ResourceStrings.혮햻) Then Exit While
+				Dim line As String = GSMPort.ReadLine()
+				If line.Trim.Length > 0 AndAlso line.Trim <> command.Trim Then
+					packet += line + ResourceStrings.허혨
+					If line.Contains(ResourceStrings.햶) Or line.Contains(ResourceStrings.혮헝) Or line.Contains(ResourceStrings.헩) Or line.Contains(ResourceStrings.혮햻) Then Exit While
 				End If
 
 				If DateDiff(ResourceStrings.혮허, timestamp, Now) >= timeout Then Exit While
@@ -588,33 +588,33 @@ Public Class GsmModem
 				Return ResourceStrings.헵험
 			End If
 		Catch ex As Exception
-			Common.WriteLog(ResourceStrings.혮햹 & _cmd.Replace(ResourceStrings.허혨, ResourceStrings.혜).Trim & ResourceStrings.헽혱 & ex.Message & ResourceStrings.햷)
+			Common.WriteLog(ResourceStrings.혮햹 & command.Replace(ResourceStrings.허혨, ResourceStrings.혜).Trim & ResourceStrings.헽혱 & ex.Message & ResourceStrings.햷)
 			Return ResourceStrings.혜
 		End Try
 		Return ResourceStrings.혜
 	End Function
 
-	Public Function SendCommand(ByVal _cmd As String, Optional ByVal timeout As Integer = 5) As Object
+	Public Function SendCommand(ByVal command As String, Optional ByVal timeout As Integer = 5) As Object
 		' This undoes any shortened timeout left by SetTimeoutSeconds before every command.
 		RestoreTimeout()
 		Dim packet As String = ResourceStrings.혜
 		Try
-			GSMPort.WriteLine(_cmd)
+			GSMPort.WriteLine(command)
 			Dim timestamp As Date = Now
-			Dim LineStr As String
+			Dim line As String
 			While True
 				' ReadLine throws TimeoutException after ReadTimeout if no line arrives. The
 				' exception is caught below and the partial packet is returned. The elapsed-time
 				' check runs only after a line arrives, so the total wait can exceed timeout.
-				LineStr = GSMPort.ReadLine().Trim
-				If LineStr.Length > 0 AndAlso LineStr <> _cmd.Trim Then
-					packet += LineStr + ResourceStrings.허혨
+				line = GSMPort.ReadLine().Trim
+				If line.Length > 0 AndAlso line <> command.Trim Then
+					packet += line + ResourceStrings.허혨
 				End If
 
-				If LineStr.Contains(ResourceStrings.햶) Or LineStr.Contains(ResourceStrings.혮헝) Then
+				If line.Contains(ResourceStrings.햶) Or line.Contains(ResourceStrings.혮헝) Then
 					Exit While
-				ElseIf LineStr.Contains(ResourceStrings.헩) Or LineStr.Contains(ResourceStrings.혮햻) Then
-					Common.WriteLog(DescribeError(LineStr))
+				ElseIf line.Contains(ResourceStrings.헩) Or line.Contains(ResourceStrings.혮햻) Then
+					Common.WriteLog(DescribeError(line))
 					Exit While
 				End If
 
@@ -624,34 +624,34 @@ Public Class GsmModem
 				Thread.Sleep(50)
 			End While
 		Catch ex As Exception
-			Common.WriteLog(ResourceStrings.혮헟 & ComPortName & ResourceStrings.헵헙 & _cmd.Replace(ResourceStrings.허혨, ResourceStrings.혜).Trim & ResourceStrings.헽혱 & ex.Message.ToString.Trim & ResourceStrings.햷)
+			Common.WriteLog(ResourceStrings.혮헟 & ComPortName & ResourceStrings.헵헙 & command.Replace(ResourceStrings.허혨, ResourceStrings.혜).Trim & ResourceStrings.헽혱 & ex.Message.ToString.Trim & ResourceStrings.햷)
 			IncrementErrors()
 		End Try
 		Return packet
 	End Function
 
 	''' <summary>
-	''' errtype is the wait limit for the DateDiff check. This loop does not filter out echo lines.
+	''' waitSeconds is the wait limit for the DateDiff check. This loop does not filter out echo lines.
 	''' </summary>
-	Public Function ReadResponse(Optional ByVal errtype As Integer = 8) As Object
+	Public Function ReadResponse(Optional ByVal waitSeconds As Integer = 8) As Object
 		Dim packet As String = ResourceStrings.혜
 
 		Try
 			Dim timestamp As Date = Now
 			While True
-				Dim LineStr As String = GSMPort.ReadLine()
-				If LineStr.Trim.Length > 0 Then
-					packet += LineStr + ResourceStrings.허혨
+				Dim line As String = GSMPort.ReadLine()
+				If line.Trim.Length > 0 Then
+					packet += line + ResourceStrings.허혨
 				End If
 
-				If LineStr.Contains(ResourceStrings.햶) Or LineStr.Contains(ResourceStrings.혮헝) Then
+				If line.Contains(ResourceStrings.햶) Or line.Contains(ResourceStrings.혮헝) Then
 					Exit While
-				ElseIf LineStr.Contains(ResourceStrings.헩) Or LineStr.Contains(ResourceStrings.혮햻) Then
-					Common.WriteLog(DescribeError(LineStr))
+				ElseIf line.Contains(ResourceStrings.헩) Or line.Contains(ResourceStrings.혮햻) Then
+					Common.WriteLog(DescribeError(line))
 					Exit While
 				End If
 
-				If DateDiff(ResourceStrings.혮허, timestamp, Now) >= errtype Then
+				If DateDiff(ResourceStrings.혮허, timestamp, Now) >= waitSeconds Then
 					Exit While
 				End If
 				Thread.Sleep(50)
@@ -663,75 +663,75 @@ Public Class GsmModem
 		Return packet.Trim
 	End Function
 
-	Private Function GetLine(ByVal code As String, Optional ByVal valuepos As Integer = 1) As Object
-		Return code.Split(New String() {Environment.NewLine}, StringSplitOptions.None)(valuepos)
+	Private Function GetLine(ByVal packet As String, Optional ByVal index As Integer = 1) As Object
+		Return packet.Split(New String() {Environment.NewLine}, StringSplitOptions.None)(index)
 	End Function
 
-	Private Function EncodeAddress(ByVal Msg As String) As Object
+	Private Function EncodeAddress(ByVal number As String) As Object
 		Dim i As Integer
-		Dim MsgE As String
+		Dim encoded As String
 		Dim Type As String = ResourceStrings.햴혎
 		' The prefix checks run in sequence, so one number can be stripped by more than one of
 		' them. Any match sets the international type.
-		If (Left(Msg, 3) = ResourceStrings.혮햴) And (Len(Msg) > 3) Then
-			Msg = Mid(Msg, 4)
+		If (Left(number, 3) = ResourceStrings.혮햴) And (Len(number) > 3) Then
+			number = Mid(number, 4)
 			Type = ResourceStrings.햴헆
 		End If
-		If (Left(Msg, 2) = ResourceStrings.햴혛) And (Len(Msg) > 2) Then
-			Msg = Mid(Msg, 3)
+		If (Left(number, 2) = ResourceStrings.햴혛) And (Len(number) > 2) Then
+			number = Mid(number, 3)
 			Type = ResourceStrings.햴헆
 		End If
-		If (Left(Msg, 1) = ResourceStrings.햹험) And (Len(Msg) > 1) Then
-			Msg = Mid(Msg, 2)
+		If (Left(number, 1) = ResourceStrings.햹험) And (Len(number) > 1) Then
+			number = Mid(number, 2)
 			Type = ResourceStrings.햴헆
 		End If
 		' The length field counts digits before padding, so 11 digits become "0B".
-		MsgE = Right(ResourceStrings.햴혛 & Hex(Len(Msg)), 2)
-		MsgE = MsgE & Type
+		encoded = Right(ResourceStrings.햴혛 & Hex(Len(number)), 2)
+		encoded = encoded & Type
 		' Digits are swapped in pairs, and an odd count takes the pad character as its final
 		' partner. For example, "12345" becomes 21, 43, then the pad followed by 5.
-		For i = 1 To Len(Msg) Step 2
-			MsgE = MsgE & Mid(Msg & ResourceStrings.햴혧, i + 1, 1)
-			MsgE = MsgE & Mid(Msg & ResourceStrings.햴혧, i, 1)
+		For i = 1 To Len(number) Step 2
+			encoded = encoded & Mid(number & ResourceStrings.햴혧, i + 1, 1)
+			encoded = encoded & Mid(number & ResourceStrings.햴혧, i, 1)
 		Next i
-		Return MsgE
+		Return encoded
 	End Function
 
-	Private Function EncodeNumber(ByVal Input As String) As Object
+	Private Function EncodeNumber(ByVal number As String) As Object
 		Dim i As Integer
-		If Common.IsValidNumber(Input) = False Then
+		If Common.IsValidNumber(number) = False Then
 			Common.WriteLog(ResourceStrings.혮헵)
 			' An invalid number gives the same value as an empty service center does in
 			' BuildHeader.
 			Return ResourceStrings.햴혛
 		End If
 
-		Input = Common.NormalizeNumber(Input)
-		Dim MsgE As String
+		number = Common.NormalizeNumber(number)
+		Dim encoded As String
 		Dim Type As String = ResourceStrings.햴혎
-		If (Left(Input, 3) = ResourceStrings.혮햴) And (Len(Input) > 3) Then
-			Input = Mid(Input, 4)
+		If (Left(number, 3) = ResourceStrings.혮햴) And (Len(number) > 3) Then
+			number = Mid(number, 4)
 			Type = ResourceStrings.햴헆
 		End If
-		If (Left(Input, 2) = ResourceStrings.햴혛) And (Len(Input) > 2) Then
-			Input = Mid(Input, 3)
+		If (Left(number, 2) = ResourceStrings.햴혛) And (Len(number) > 2) Then
+			number = Mid(number, 3)
 			Type = ResourceStrings.햴헆
 		End If
-		If (Left(Input, 1) = ResourceStrings.햹험) And (Len(Input) > 1) Then
-			Input = Mid(Input, 2)
+		If (Left(number, 1) = ResourceStrings.햹험) And (Len(number) > 1) Then
+			number = Mid(number, 2)
 			Type = ResourceStrings.햴헆
 		End If
 
 		' Unlike EncodeAddress, the leading field here is a fixed string rather than the digit
 		' count.
-		MsgE = ResourceStrings.혮혮
-		MsgE = MsgE & Type
+		encoded = ResourceStrings.혮혮
+		encoded = encoded & Type
 
-		For i = 1 To Len(Input) Step 2
-			MsgE = MsgE & Mid(Input & ResourceStrings.햴혧, i + 1, 1)
-			MsgE = MsgE & Mid(Input & ResourceStrings.햴혧, i, 1)
+		For i = 1 To Len(number) Step 2
+			encoded = encoded & Mid(number & ResourceStrings.햴혧, i + 1, 1)
+			encoded = encoded & Mid(number & ResourceStrings.햴혧, i, 1)
 		Next i
-		Return MsgE
+		Return encoded
 	End Function
 
 	Private Function ToHex(ByVal str As String) As Object

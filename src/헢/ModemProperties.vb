@@ -32,7 +32,7 @@ Public Class ModemProperties
     <DefaultValue("")>
     <DisplayName("Port")>
     <[ReadOnly](False)>
-    <TypeConverterAttribute(GetType(MyStringConverter))>
+    <TypeConverterAttribute(GetType(PortNameConverter))>
     <Bindable(False)>
     <DesignOnly(False)>
     Public Property Port As String
@@ -40,14 +40,14 @@ Public Class ModemProperties
             If _deviceName = Nothing Then
                 Return App.ResourceStrings.NoDevice
             Else
-                Return Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_Port)
+                Return DeviceManager.Devices(_deviceName)(App.ResourceStrings.Key_Port)
             End If
         End Get
         Set(value As String)
             ' Writes straight into the settings entry of the loaded device; with no device loaded
             ' the edit is dropped.
             If _deviceName = Nothing Then Return
-            Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_Port) = value
+            DeviceManager.Devices(_deviceName)(App.ResourceStrings.Key_Port) = value
         End Set
     End Property
 
@@ -64,12 +64,12 @@ Public Class ModemProperties
             If _deviceName = Nothing Then
                 Return App.ResourceStrings.NoDevice
             Else
-                Return Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_Pin)
+                Return DeviceManager.Devices(_deviceName)(App.ResourceStrings.Key_Pin)
             End If
         End Get
         Set(value As String)
             If _deviceName = Nothing Then Return
-            Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_Pin) = value
+            DeviceManager.Devices(_deviceName)(App.ResourceStrings.Key_Pin) = value
         End Set
     End Property
 
@@ -86,12 +86,12 @@ Public Class ModemProperties
             If _deviceName = Nothing Then
                 Return App.ResourceStrings.NoDevice
             Else
-                Return Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_SmsCenter)
+                Return DeviceManager.Devices(_deviceName)(App.ResourceStrings.Key_SmsCenter)
             End If
         End Get
         Set(value As String)
             If _deviceName = Nothing Then Return
-            Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_SmsCenter) = value
+            DeviceManager.Devices(_deviceName)(App.ResourceStrings.Key_SmsCenter) = value
         End Set
     End Property
 
@@ -108,12 +108,12 @@ Public Class ModemProperties
             If _deviceName = Nothing Then
                 Return App.ResourceStrings.NoDevice
             Else
-                Return Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_SmsStorage)
+                Return DeviceManager.Devices(_deviceName)(App.ResourceStrings.Key_SmsStorage)
             End If
         End Get
         Set(value As String)
             If _deviceName = Nothing Then Return
-            Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_SmsStorage) = value
+            DeviceManager.Devices(_deviceName)(App.ResourceStrings.Key_SmsStorage) = value
         End Set
     End Property
 
@@ -130,7 +130,7 @@ Public Class ModemProperties
             If _deviceName = Nothing Then
                 Return App.ResourceStrings.NoDevice
             Else
-                Return Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_Number)
+                Return DeviceManager.Devices(_deviceName)(App.ResourceStrings.Key_Number)
             End If
         End Get
     End Property
@@ -148,7 +148,7 @@ Public Class ModemProperties
             If _deviceName = Nothing Then
                 Return App.ResourceStrings.NoDevice
             Else
-                Return Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_Manufacturer)
+                Return DeviceManager.Devices(_deviceName)(App.ResourceStrings.Key_Manufacturer)
             End If
         End Get
     End Property
@@ -166,7 +166,7 @@ Public Class ModemProperties
             If _deviceName = Nothing Then
                 Return App.ResourceStrings.NoDevice
             Else
-                Return Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_Model)
+                Return DeviceManager.Devices(_deviceName)(App.ResourceStrings.Key_Model)
             End If
         End Get
     End Property
@@ -184,7 +184,7 @@ Public Class ModemProperties
             If _deviceName = Nothing Then
                 Return App.ResourceStrings.NoDevice
             Else
-                Return Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_Firmware)
+                Return DeviceManager.Devices(_deviceName)(App.ResourceStrings.Key_Firmware)
             End If
         End Get
     End Property
@@ -202,7 +202,7 @@ Public Class ModemProperties
             If _deviceName = Nothing Then
                 Return App.ResourceStrings.NoDevice
             Else
-                Return Globals.DeviceSettings(_deviceName)(App.ResourceStrings.Key_Imei)
+                Return DeviceManager.Devices(_deviceName)(App.ResourceStrings.Key_Imei)
             End If
         End Get
     End Property
@@ -293,7 +293,7 @@ Public Class ModemProperties
     ''' returns True.
     ''' </summary>
     Public Function LoadDevice(name) As Object
-        Dim runningDevices = Globals.DeviceSettings
+        Dim runningDevices = DeviceManager.Devices
         If Not runningDevices.ContainsKey(name) Then Return False
         _deviceName = name
         Dim deviceInDirectory As GsmModem = ModemPool.GetModem(_deviceName)
@@ -316,7 +316,7 @@ Public Class ModemProperties
         Select Case ss
             Case 0 To 1 : _signalStrength = App.ResourceStrings.Signal_None
             Case 2 To 9 : _signalStrength = App.ResourceStrings.Signal_Marginal
-            Case 10 To 14 : _signalStrength = App.ResourceStrings.XtraMessageBoxForm_buttonOK_Text_48
+            Case 10 To 14 : _signalStrength = App.ResourceStrings.OkText
             Case 15 To 19 : _signalStrength = App.ResourceStrings.Signal_Good
             Case 20 To 30 : _signalStrength = App.ResourceStrings.Signal_Excellent
             Case 31 : _signalStrength = App.ResourceStrings.Signal_Maximum
@@ -331,7 +331,7 @@ End Class
 ''' <summary>
 ''' Turns the Port property into a drop-down list of the serial ports present right now.
 ''' </summary>
-Public Class MyStringConverter
+Public Class PortNameConverter
     Inherits StringConverter
     Public Overrides Function GetStandardValuesSupported(context As ITypeDescriptorContext) As Boolean
         Return True

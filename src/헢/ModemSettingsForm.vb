@@ -7,15 +7,15 @@ Public Class ModemSettingsForm
         On Error Resume Next
         Me.cmbPort.Items.Clear()
 
-        Dim stringComPortsList() As String = System.IO.Ports.SerialPort.GetPortNames()
+        Dim portNames() As String = System.IO.Ports.SerialPort.GetPortNames()
 
         ' Port names are sorted by the number after "COM", so COM10 follows COM9, not COM1. A
         ' name without a number (/dev/ttyS0) counts as 0 and is listed first.
-        Me.cmbPort.DataSource = stringComPortsList.OrderBy(Function(string1) Val((string1.Replace("COM", String.Empty)))).ToList()
+        Me.cmbPort.DataSource = portNames.OrderBy(Function(portName) Val((portName.Replace("COM", String.Empty)))).ToList()
 
         ' Binding the data source replaces the shown text, so text set before Load is kept here
         ' and restored below.
-        Dim txtSEQ As String = Me.cmbSMSCenter.Text
+        Dim shownCentre As String = Me.cmbSMSCenter.Text
 
         Me.cmbSMSCenter.Items.Clear()
 
@@ -23,8 +23,8 @@ Public Class ModemSettingsForm
         Me.cmbSMSCenter.DisplayMember = "Key"
         Me.cmbSMSCenter.ValueMember = "Value"
 
-        If txtSEQ IsNot Nothing Then
-            Me.cmbSMSCenter.Text = txtSEQ
+        If shownCentre IsNot Nothing Then
+            Me.cmbSMSCenter.Text = shownCentre
         End If
 
 
@@ -47,7 +47,7 @@ Public Class ModemSettingsForm
 
         ' A duplicate name is refused only when adding. In edit mode the entry is overwritten, or
         ' added if the name is not there yet.
-        If (모뎀설정.SMS_CLS_Settings.ContainsKey(Me.txtName.Text) And 수정모드 = False) Then
+        If (DeviceManager.Devices.ContainsKey(Me.txtName.Text) And 수정모드 = False) Then
             MsgBox("이미 동일한 장비 이름이 등록 되어있습니다.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -59,18 +59,18 @@ Public Class ModemSettingsForm
 
 
         '------------------------------------- 
-        Dim arrData As New Dictionary(Of String, String)
-        arrData.Add(App.ResourceStrings.Key_Port, Me.cmbPort.Text)
-        arrData.Add(App.ResourceStrings.Key_Pin, Me.txtPIN.Text)
-        arrData.Add(App.ResourceStrings.Key_SmsStorage, Me.cmbStorage.Text)
+        Dim settings As New Dictionary(Of String, String)
+        settings.Add(App.ResourceStrings.Key_Port, Me.cmbPort.Text)
+        settings.Add(App.ResourceStrings.Key_Pin, Me.txtPIN.Text)
+        settings.Add(App.ResourceStrings.Key_SmsStorage, Me.cmbStorage.Text)
         ' An index of 0 or -1 (nothing picked) saves the typed text. Any later entry saves its
         ' bound Value instead of the shown Key.
-        arrData.Add(App.ResourceStrings.Key_SmsCenter, CStr(If(Me.cmbSMSCenter.SelectedIndex <= 0, Me.cmbSMSCenter.Text, Me.cmbSMSCenter.SelectedValue)))
+        settings.Add(App.ResourceStrings.Key_SmsCenter, CStr(If(Me.cmbSMSCenter.SelectedIndex <= 0, Me.cmbSMSCenter.Text, Me.cmbSMSCenter.SelectedValue)))
 
-        If (수정모드 = True AndAlso 모뎀설정.SMS_CLS_Settings.ContainsKey(Me.txtName.Text)) Then
-            모뎀설정.SMS_CLS_Settings(Me.txtName.Text) = arrData
+        If (수정모드 = True AndAlso DeviceManager.Devices.ContainsKey(Me.txtName.Text)) Then
+            DeviceManager.Devices(Me.txtName.Text) = settings
         Else
-            모뎀설정.SMS_CLS_Settings.Add(Me.txtName.Text, arrData)
+            DeviceManager.Devices.Add(Me.txtName.Text, settings)
         End If
 
         모뎀설정.설정파일_쓰기()

@@ -1,12 +1,6 @@
 Namespace 헢
-    ''' <summary>The device settings as ModemSettingsForm sees them: the device store (PriteTo.DeviceManager).</summary>
+    ''' <summary>What the device form adds to the device store (PriteTo.DeviceManager).</summary>
     Public Module 모뎀설정
-        Public ReadOnly Property SMS_CLS_Settings As Dictionary(Of String, Dictionary(Of String, String))
-            Get
-                Return DeviceManager.Devices
-            End Get
-        End Property
-
         ''' <summary>Ports given to a device in this run.</summary>
         Public ReadOnly DeviceList As New Dictionary(Of String, Boolean)
 
@@ -28,7 +22,7 @@ Namespace 헢
                 For Each key In {App.ResourceStrings.BaudRateKey, App.ResourceStrings.DescriptionKey, App.ResourceStrings.ModelKey, App.ResourceStrings.ManufacturerKey, App.ResourceStrings.RevisionKey, App.ResourceStrings.SerialKey, App.ResourceStrings.OperatorKey, App.ResourceStrings.Key_Number}
                     If Not info.ContainsKey(key) Then info.Add(key, App.ResourceStrings.Blank)
                 Next
-                If Not info.ContainsKey(App.ResourceStrings.StatusKey) Then info.Add(App.ResourceStrings.StatusKey, 0)
+                If Not info.ContainsKey(App.ResourceStrings.StatusKey) Then info.Add(App.ResourceStrings.StatusKey, DeviceManager.StatusOffline)
             Next
             DeviceManager.Save()
         End Sub

@@ -183,21 +183,21 @@ Public Class ModemSettingsForm
 
             Else
 
-                Dim tmp As New ProbeWorker()
-                tmp.comport = Me.cmbPort.Text
-                tmp.pin = Me.txtPIN.Text
-                tmp.SMS_CENTER = CStr(If(Me.cmbSMSCenter.SelectedIndex <= 0, Me.cmbSMSCenter.Text, Me.cmbSMSCenter.SelectedValue))
-                Dim th As New Threading.Thread(AddressOf tmp.RunProbe)
+                Dim probe As New ProbeWorker()
+                probe.comport = Me.cmbPort.Text
+                probe.pin = Me.txtPIN.Text
+                probe.SMS_CENTER = CStr(If(Me.cmbSMSCenter.SelectedIndex <= 0, Me.cmbSMSCenter.Text, Me.cmbSMSCenter.SelectedValue))
+                Dim probeThread As New Threading.Thread(AddressOf probe.RunProbe)
 
-                th.Start()
+                probeThread.Start()
                 ' The probe thread gets 4 seconds while the UI thread blocks. If it is still alive
                 ' after that (running or waiting on the port), or could not open the port, it is
                 ' aborted and reported as a failure. Any other ended probe shows no message here.
                 System.Threading.Thread.Sleep(4000)
 
-                If (th.IsAlive Or tmp.failed) Then
+                If (probeThread.IsAlive Or probe.failed) Then
                     '스레드 루틴 체크 
-                    th.Abort()
+                    probeThread.Abort()
                     MsgBox("모뎀 접근에 실패 하였습니다.", MsgBoxStyle.Critical)
                 End If
 

@@ -18,7 +18,7 @@ Namespace My.Resources
         Friend ReadOnly Property Misc_NoTask As String = ResourceManager.GetString(NameOf(Misc_NoTask))
         Friend ReadOnly Property Misc_TextExcelfiles As String = ResourceManager.GetString(NameOf(Misc_TextExcelfiles))
         Friend ReadOnly Property Misc_FileExtensionCsv As String = ResourceManager.GetString(NameOf(Misc_FileExtensionCsv))
-        Friend ReadOnly Property Misc_FileExtensionXLS As String = ResourceManager.GetString(NameOf(Misc_FileExtensionXLS))
+        Friend ReadOnly Property Misc_TextTrue As String = ResourceManager.GetString(NameOf(Misc_TextTrue))
         Friend ReadOnly Property Misc_SpatieUur As String = ResourceManager.GetString(NameOf(Misc_SpatieUur))
         Friend ReadOnly Property Misc_Type As String = ResourceManager.GetString(NameOf(Misc_Type))
         Friend ReadOnly Property Misc_TextYes As String = ResourceManager.GetString(NameOf(Misc_TextYes))

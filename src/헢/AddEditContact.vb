@@ -47,14 +47,14 @@ Public Class AddEditContact
 
         End If
 
-        Dim r = New 사용자() With {
+        Dim contact = New 사용자() With {
                 .사용자이름 = txtName.Text,
                 .연락처 = Number,
                 .분류 = cbGroup.SelectedValue
         }
 
         ' If saving fails, the dialog stays open and DialogResult is not set to OK.
-        If CBool(r.추가()) = False Then
+        If contact.추가() = False Then
 
             MsgBox("Error Saving Contact", MsgBoxStyle.Exclamation)
             Exit Sub

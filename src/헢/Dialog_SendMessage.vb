@@ -33,13 +33,13 @@ Public Class Dialog_SendMessage
         End If
 
         'Add tasks to list
-        Dim listOfTas As DataTable = CampaignSender.LoadTasksFromDatabase(100)
+        Dim tasks As DataTable = CampaignSender.LoadTasksFromDatabase(100)
         ' Inserted at index 0 as the "no task" entry. Display and value are both Naam, so
         ' cbTasks.Text is the name passed to HasTask and GetTaskID.
-        Dim row As DataRow = listOfTas.NewRow
+        Dim row As DataRow = tasks.NewRow
         row("Naam") = My.Resources.Misc_NoTask
-        listOfTas.Rows.InsertAt(row, 0)
-        Me.cbTasks.DataSource = listOfTas
+        tasks.Rows.InsertAt(row, 0)
+        Me.cbTasks.DataSource = tasks
         Me.cbTasks.DisplayMember = "Naam"
         Me.cbTasks.ValueMember = "Naam"
 
@@ -70,27 +70,27 @@ Public Class Dialog_SendMessage
                         ' Only the first sheet is read. The column count decides which fields
                         ' exist: recipient, text, flash, delivery report, send date. Missing ones
                         ' get the defaults given at the Rows.Add below.
-                        Dim ncols As Integer = result.Tables(0).Columns.Count
+                        Dim columnCount As Integer = result.Tables(0).Columns.Count
                         For Each row As DataRow In result.Tables(0).Rows
-                            Dim smartReplacer As String
-                            Dim temp As Integer = 0
+                            Dim flagText As String
+                            Dim flagValue As Integer = 0
                             ' Non-numeric flag cells become 1 or 0 here so that CInt in Rows.Add
                             ' does not throw on text.
-                            If ncols >= 3 Then
-                                smartReplacer = row(2).ToString()
-                                If Not Integer.TryParse(smartReplacer, temp) Then
-                                    If smartReplacer = My.Resources.Misc_FileExtensionXLS Then
+                            If columnCount >= 3 Then
+                                flagText = row(2).ToString()
+                                If Not Integer.TryParse(flagText, flagValue) Then
+                                    If flagText = My.Resources.Misc_TextTrue Then
                                         row(2) = 1
                                     Else
                                         row(2) = 0
                                     End If
                                 End If
                             End If
-                            If ncols >= 4 Then
-                                smartReplacer = row(3).ToString()
-                                temp = 0
-                                If Not Integer.TryParse(smartReplacer, temp) Then
-                                    If smartReplacer = My.Resources.Misc_FileExtensionXLS Then
+                            If columnCount >= 4 Then
+                                flagText = row(3).ToString()
+                                flagValue = 0
+                                If Not Integer.TryParse(flagText, flagValue) Then
+                                    If flagText = My.Resources.Misc_TextTrue Then
                                         row(3) = 1
                                     Else
                                         row(3) = 0
@@ -99,7 +99,7 @@ Public Class Dialog_SendMessage
                             End If
                             ' The argument order must match the grid columns: recipient, text,
                             ' flash, delivery report, send date.
-                            Me.gridMessages.Rows.Add(row(0).ToString(), If(ncols >= 2, row(1).ToString(), My.Resources.Misc_NoTask), If(ncols >= 3, CInt(row(2)), 0), If(ncols >= 4, CInt(row(3)), 0), If(ncols >= 5, row(4).ToString(), Nothing))
+                            Me.gridMessages.Rows.Add(row(0).ToString(), If(columnCount >= 2, row(1).ToString(), My.Resources.Misc_NoTask), If(columnCount >= 3, CInt(row(2)), 0), If(columnCount >= 4, CInt(row(3)), 0), If(columnCount >= 5, row(4).ToString(), Nothing))
                         Next
                     End Using
                 End Using
@@ -139,8 +139,8 @@ Public Class Dialog_SendMessage
 
             ' This pass only validates and colours rows. Blank recipients are skipped here and in
             ' the write pass.
-            For Each dgr As DataGridViewRow In Me.gridMessages.Rows
-                Dim number As String = Common.NormalizeNumber(CStr(dgr.Cells(0).Value))
+            For Each gridRow As DataGridViewRow In Me.gridMessages.Rows
+                Dim number As String = Common.NormalizeNumber(CStr(gridRow.Cells(0).Value))
                 'If is empty. Just leave it be.
                 If number.Length = 0 Then
                     GoTo nextrow
@@ -149,26 +149,26 @@ Public Class Dialog_SendMessage
                 If Common.IsValidNumber(number) Then
                     ' An empty Color lets the row fall back to the grid's own style, which clears
                     ' earlier error colours.
-                    dgr.DefaultCellStyle.BackColor = New Color
-                    dgr.DefaultCellStyle.ForeColor = New Color
+                    gridRow.DefaultCellStyle.BackColor = New Color
+                    gridRow.DefaultCellStyle.ForeColor = New Color
                 Else
-                    dgr.DefaultCellStyle.BackColor = Color.FromArgb(242, 222, 222)
-                    dgr.DefaultCellStyle.ForeColor = Color.FromArgb(169, 68, 66)
+                    gridRow.DefaultCellStyle.BackColor = Color.FromArgb(242, 222, 222)
+                    gridRow.DefaultCellStyle.ForeColor = Color.FromArgb(169, 68, 66)
                     failedRecipients += 1
                 End If
 
                 ' The per-row date is only checked when no global start time is set, because only
                 ' then is it used as daytime.
-                If dgr.Cells(4).Value IsNot Nothing And Not Me.chkDontSendUntil.Checked Then
-                    If Not IsDate(dgr.Cells(4).Value) Then
-                        dgr.DefaultCellStyle.BackColor = Color.FromArgb(242, 222, 222)
-                        dgr.DefaultCellStyle.ForeColor = Color.FromArgb(169, 68, 66)
+                If gridRow.Cells(4).Value IsNot Nothing And Not Me.chkDontSendUntil.Checked Then
+                    If Not IsDate(gridRow.Cells(4).Value) Then
+                        gridRow.DefaultCellStyle.BackColor = Color.FromArgb(242, 222, 222)
+                        gridRow.DefaultCellStyle.ForeColor = Color.FromArgb(169, 68, 66)
                         failedDates += 1
                     End If
                 End If
 
                 ' Empty texts are counted but the row is not coloured.
-                If dgr.Cells(1).Value Is Nothing OrElse dgr.Cells(1).Value.ToString.Length = 0 Then
+                If gridRow.Cells(1).Value Is Nothing OrElse gridRow.Cells(1).Value.ToString.Length = 0 Then
                     failedTexts += 1
                 End If
 nextrow:
@@ -198,18 +198,18 @@ nextrow:
         If Me.chkCreateTask.Checked Then
             If Not CampaignSender.HasTask(Me.cbTasks.Text, 0) Then
                 'Create non-existent task
-                Dim tsk As New CampaignSender
-                tsk.Name = Me.cbTasks.Text
-                tsk.CreateInDatabase()
-                taskid = tsk.id
+                Dim task As New CampaignSender
+                task.Name = Me.cbTasks.Text
+                task.CreateInDatabase()
+                taskid = task.Id
 
             Else
                 'Get or update task
                 taskid = CampaignSender.GetTaskID(Me.cbTasks.Text)
-                Dim tsk As New CampaignSender
-                tsk.Load(taskid)
+                Dim task As New CampaignSender
+                task.Load(taskid)
                 ' Tasks in status 3 are refused with the removed-task message.
-                If tsk.status = 3 Then
+                If task.Status = 3 Then
                     MsgBox(My.Resources.Dialog_SendMessage_SelectedTaskIsRemoved, MsgBoxStyle.Exclamation)
                     Me.Cursor = Cursors.Default
                     Exit Sub
@@ -219,7 +219,7 @@ nextrow:
 
 
         Me.Cursor = Cursors.WaitCursor
-        Dim delayc = 0
+        Dim queuedCount = 0
         Dim timestamp As Date
         If Me.chkDontSendUntil.Checked Then
             ' Date and time are joined as text and parsed back with CDate. Both long formats must
@@ -229,18 +229,18 @@ nextrow:
             timestamp = Date.Now
         End If
 
-        For Each dgr As DataGridViewRow In Me.gridMessages.Rows
+        For Each gridRow As DataGridViewRow In Me.gridMessages.Rows
 
-            Dim number As String = Common.NormalizeNumber(CStr(dgr.Cells(0).Value))
+            Dim number As String = Common.NormalizeNumber(CStr(gridRow.Cells(0).Value))
             If number.Length = 0 Then
                 GoTo nextmessage
             End If
 
-            Dim message As String = dgr.Cells(1).Value.ToString
+            Dim message As String = gridRow.Cells(1).Value.ToString
 
             ' MOBILE DEVIES
             If Common.IsValidNumber(number) Then
-                Dim tel As New Common.SmsMessage
+                Dim queued As New Common.SmsMessage
 
                 Dim device As String = Nothing
 
@@ -250,40 +250,40 @@ nextrow:
                     device = Me.cmbDevice.Text
                 End If
 
-                tel.ModuleKey = device
-                tel.ModuleName = DeviceManager.Devices(device)(My.Resources.Misc_Type).ToString
-                tel.ReceiverNumber = number
+                queued.ModuleKey = device
+                queued.ModuleName = DeviceManager.Devices(device)(My.Resources.Misc_Type).ToString
+                queued.ReceiverNumber = number
                 ' The (shifted) timestamp reaches rows when chkDontSendUntil or chkDelay is checked.
                 ' Otherwise daytime comes from column 4.
-                tel.ReserveTime = If(Me.chkDontSendUntil.Checked Or Me.chkDelay.Checked, timestamp, dgr.Cells(4).Value)
-                tel.Content = message
-                tel.RetryCount = 2
+                queued.ReserveTime = If(Me.chkDontSendUntil.Checked Or Me.chkDelay.Checked, timestamp, gridRow.Cells(4).Value)
+                queued.Content = message
+                queued.RetryCount = 2
                 ' Suspended tasks get message type 4, and all others get 2.
-                tel.DeliveryType = If(Me.chkTaskSuspended.Checked, 4, 2)
+                queued.DeliveryType = If(Me.chkTaskSuspended.Checked, 4, 2)
                 ' A checked box forces the flag for every row. Otherwise the row's own cell value
                 ' is used.
-                tel.flash = If(Me.chkFlash.Checked = True, True, dgr.Cells(2).Value)
-                tel.deliveryreport = If(Me.chkDeliveryReport.Checked = True, True, dgr.Cells(3).Value)
-                tel.taskid = taskid
-                tel.InitSend()
-                dgr.DefaultCellStyle.BackColor = Color.FromArgb(223, 240, 216)
-                dgr.DefaultCellStyle.ForeColor = Color.FromArgb(60, 118, 61)
+                queued.Flash = If(Me.chkFlash.Checked = True, True, gridRow.Cells(2).Value)
+                queued.DeliveryReport = If(Me.chkDeliveryReport.Checked = True, True, gridRow.Cells(3).Value)
+                queued.TaskId = taskid
+                queued.InitSend()
+                gridRow.DefaultCellStyle.BackColor = Color.FromArgb(223, 240, 216)
+                gridRow.DefaultCellStyle.ForeColor = Color.FromArgb(60, 118, 61)
                 If Me.chkDelay.Checked Then
                     ' The time advances once every txtDelayAmount rows. For example, with amount
                     ' 10, time 20 and start T, the first row gets T, the next ten get T+20s, and
                     ' the following ten get T+40s.
-                    If delayc Mod Me.txtDelayAmount.Value = 0 Then
+                    If queuedCount Mod Me.txtDelayAmount.Value = 0 Then
                         timestamp = timestamp.AddSeconds(CDbl(Me.txtDelayTime.Value))
                     End If
                 End If
 
             End If
             ' Counts every non-blank row. The total is passed to SetLastTasked.
-            delayc += 1
+            queuedCount += 1
 nextmessage:
         Next
 
-        CampaignSender.SetLastTasked(taskid, delayc)
+        CampaignSender.SetLastTasked(taskid, queuedCount)
 
         ' Suspension is applied after all of the task's messages are written.
         If Me.chkTaskSuspended.Checked Then
@@ -317,10 +317,10 @@ nextmessage:
                         cols(3) = True
                     End If
 
-                    If cols(2).ToString <> My.Resources.Misc_FileExtensionXLS And cols(2).ToString <> My.Resources.Misc_TextOne Then
+                    If cols(2).ToString <> My.Resources.Misc_TextTrue And cols(2).ToString <> My.Resources.Misc_TextOne Then
                         cols(2) = False
                     End If
-                    If cols(3).ToString <> My.Resources.Misc_FileExtensionXLS And cols(3).ToString <> My.Resources.Misc_TextOne Then
+                    If cols(3).ToString <> My.Resources.Misc_TextTrue And cols(3).ToString <> My.Resources.Misc_TextOne Then
                         cols(3) = False
                     End If
 
@@ -344,7 +344,7 @@ nextrow:
         Application.DoEvents()
         ' Keys are the raw cell values, so only identical entries count as duplicates. The first
         ' occurrence is kept.
-        Dim hFilter As New Hashtable
+        Dim seenNumbers As New Hashtable
         Dim deleteRows As New ArrayList
 
         Try
@@ -352,10 +352,10 @@ nextrow:
             'Verzamel alle dubbele nummers
             For Each row As DataGridViewRow In Me.gridMessages.Rows
                 If row.Cells(0).Value IsNot Nothing Then
-                    If hFilter.Contains(row.Cells(0).Value) Then
+                    If seenNumbers.Contains(row.Cells(0).Value) Then
                         deleteRows.Add(row)
                     Else
-                        hFilter.Add(row.Cells(0).Value, String.Empty)
+                        seenNumbers.Add(row.Cells(0).Value, String.Empty)
                     End If
                 End If
             Next

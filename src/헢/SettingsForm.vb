@@ -8,26 +8,26 @@ Imports System.Threading
 Namespace 헢
 Public Class SettingsForm
 
-    Private Sub 설정_Close(sender As Object, e As EventArgs) Handles btnCancel.Click
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         ' 취소 버튼 클릭 시 창 닫기
         Me.Close()
     End Sub
 
-    Private Sub 설정으로__Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub SettingsForm_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Each failing assignment below is skipped and the control keeps its designer default. For
         ' example, a stored auto time outside 5–999 makes Value throw, so the box stays at 5.
         On Error Resume Next
 
         ' 임시 딕셔너리 생성
-        Dim vTemp As New Dictionary(Of Integer, String)
+        Dim encryptions As New Dictionary(Of Integer, String)
         ' These keys are what SVR_ENCRYPT stores and what SelectedValue returns, so renumbering
         ' them changes how saved settings are read back.
-        vTemp.Add(0, m_설정.ENCRYPT_SSL_TLS)
-        vTemp.Add(1, m_설정.ENCRYPT_NONE)
-        vTemp.Add(2, m_설정.ENCRYPT_STARTTLS)
+        encryptions.Add(0, m_설정.ENCRYPT_SSL_TLS)
+        encryptions.Add(1, m_설정.ENCRYPT_NONE)
+        encryptions.Add(2, m_설정.ENCRYPT_STARTTLS)
 
         '파라메타 바인딩
-        Me.cmbMailEncryption.DataSource = New BindingSource(vTemp, Nothing)
+        Me.cmbMailEncryption.DataSource = New BindingSource(encryptions, Nothing)
         Me.cmbMailEncryption.ValueMember = m_설정.VALUE
         Me.cmbMailEncryption.DisplayMember = m_설정.NAME
 
@@ -94,7 +94,7 @@ Public Class SettingsForm
         ' All values are written first, so the refresh and the restart below read the new
         ' settings.
         m_설정.gc_Board.SaveSettings(True)
-        ' Dispose always runs. 초기화 runs only when the API box is checked and line_updated is
+        ' Dispose always runs. Initialize runs only when the API box is checked and line_updated is
         ' False.
         If CBool(gc_Setup(m_설정.API_USE)) And Not line_updated Then
             HttpApi.Dispose()
@@ -109,7 +109,7 @@ Public Class SettingsForm
     End Sub
 
     Private Sub btnSendTestMsg_Click(sender As Object, e As EventArgs) Handles btnSendTestMsg.Click
-        Dim vTemp As EmailValidator = New EmailValidator
+        Dim validator As EmailValidator = New EmailValidator
 
         ' Sender name and CC are optional. Any other empty field stops the test.
         If Me.txtMailAddress.Text.Length = 0 Or Me.txtMailLogin.Text.Length = 0 Or Me.txtMailPassword.Text.Length = 0 Or Me.txtMailPort.Text.Length = 0 Or Me.txtMailServer.Text.Length = 0 Then
@@ -120,30 +120,30 @@ Public Class SettingsForm
         Me.Cursor = Cursors.WaitCursor
         Try
 
-            Dim banana As New MimeMessage()
+            Dim message As New MimeMessage()
             ' A sender address that is not a valid mail address falls back to the login name.
-            banana.From.Add(New MailboxAddress(Me.txtMailFrom.Text, If(vTemp.IsValidEmail(Me.txtMailAddress.Text), Me.txtMailAddress.Text, Me.txtMailLogin.Text)))
-            banana.To.Add(New MailboxAddress(Me.txtMailAddress.Text, Me.txtMailAddress.Text))
+            message.From.Add(New MailboxAddress(Me.txtMailFrom.Text, If(validator.IsValidEmail(Me.txtMailAddress.Text), Me.txtMailAddress.Text, Me.txtMailLogin.Text)))
+            message.To.Add(New MailboxAddress(Me.txtMailAddress.Text, Me.txtMailAddress.Text))
             ' An invalid CC is dropped without a message.
-            If (Me.txtMailCC.Text.Length > 0 AndAlso vTemp.IsValidEmail(Me.txtMailCC.Text)) Then
-                banana.Cc.Add(New MailboxAddress(Me.txtMailCC.Text, Me.txtMailCC.Text))
+            If (Me.txtMailCC.Text.Length > 0 AndAlso validator.IsValidEmail(Me.txtMailCC.Text)) Then
+                message.Cc.Add(New MailboxAddress(Me.txtMailCC.Text, Me.txtMailCC.Text))
             End If
-            banana.Subject = "PriteTo 설정 메일"
+            message.Subject = "PriteTo 설정 메일"
 
             Dim body As New BodyBuilder
             body.HtmlBody = TEXT_TEST_MESSAGE + Me.txtMailFrom.Text + TEXT_TEST_MESSAGE2
-            banana.Body = body.ToMessageBody
+            message.Body = body.ToMessageBody
 
-            Using bananaSend As New SmtpClient()
-            bananaSend.ServerCertificateValidationCallback = Function(certSender, certificate, chain, policyErrors) policyErrors = SslPolicyErrors.None
-            bananaSend.Timeout = 5000
+            Using client As New SmtpClient()
+            client.ServerCertificateValidationCallback = Function(certSender, certificate, chain, policyErrors) policyErrors = SslPolicyErrors.None
+            client.Timeout = 5000
             ' CInt throws on a non-numeric port, and the general handler reports it.
-            bananaSend.Connect(Me.txtMailServer.Text, CInt(Me.txtMailPort.Text),
+            client.Connect(Me.txtMailServer.Text, CInt(Me.txtMailPort.Text),
                               Common.MailSecurity(Me.cmbMailEncryption.SelectedValue))
-            bananaSend.Authenticate(Me.txtMailLogin.Text, Me.txtMailPassword.Text)
+            client.Authenticate(Me.txtMailLogin.Text, Me.txtMailPassword.Text)
 
-            bananaSend.Send(banana)
-            bananaSend.Disconnect(True)
+            client.Send(message)
+            client.Disconnect(True)
             End Using
 
             MsgBox(TEXT_MAIL_TEST_OK, MsgBoxStyle.Information)

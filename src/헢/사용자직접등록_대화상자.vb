@@ -5,25 +5,25 @@ Public Class 사용자직접등록_대화상자
     ''' Sid 0 means a new contact; any other value edits that record. Set it before the dialog is
     ''' shown, because Load reads it only once.
     ''' </summary>
-    Private __sid As Integer = 0
+    Private _sid As Integer = 0
     Public Property Sid() As Integer
         Get
-            Return __sid
+            Return _sid
         End Get
         Set(ByVal value As Integer)
-            __sid = value
+            _sid = value
         End Set
     End Property
     ''' <summary>
     ''' Category is written with the record on save but never loaded back when editing.
     ''' </summary>
-    Private __category As Integer = 0
+    Private _category As Integer = 0
     Public Property Category() As Integer
         Get
-            Return __category
+            Return _category
         End Get
         Set(ByVal value As Integer)
-            __category = value
+            _category = value
         End Set
     End Property
     Sub New()

@@ -1,7 +1,7 @@
 Namespace hens
 Public Class DeleteMessagesDlg
 
-    Dim _DeleteFromServer As Boolean
+    Dim _removeMessages As Boolean
 
     Public Sub New()
         MyBase.New()
@@ -13,10 +13,10 @@ Public Class DeleteMessagesDlg
 
     Public Property RemoveMessages As Boolean
         Get
-            Return _DeleteFromServer
+            Return _removeMessages
         End Get
         Set(value As Boolean)
-            _DeleteFromServer = value
+            _removeMessages = value
         End Set
     End Property
 

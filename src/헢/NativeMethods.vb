@@ -5,15 +5,15 @@ Namespace 헢
 Module NativeMethods
 
     <DllImport("Shell32.dll", EntryPoint:="SHGetStockIconInfo")>
-    Public Function SHGetStockIconInfo(ByVal p0 As SHSTOCKICONID, ByVal p1 As SHGSI, ByRef p2 As SHSTOCKICONINFO) As Integer
+    Public Function SHGetStockIconInfo(ByVal siid As SHSTOCKICONID, ByVal flags As SHGSI, ByRef info As SHSTOCKICONINFO) As Integer
     End Function
 
     <DllImport("user32.dll", EntryPoint:="DestroyIcon", SetLastError:=True)>
-    Public Function DestroyIcon(ByVal p0 As System.IntPtr) As Boolean
+    Public Function DestroyIcon(ByVal hIcon As System.IntPtr) As Boolean
     End Function
 
     <DllImport("user32.dll", EntryPoint:="LoadIcon")>
-    Public Function LoadIcon(ByVal p0 As System.IntPtr, ByVal p1 As System.IntPtr) As System.IntPtr
+    Public Function LoadIcon(ByVal hInstance As System.IntPtr, ByVal iconName As System.IntPtr) As System.IntPtr
     End Function
 
     ''' <summary>The stock icon's handle (the caller destroys it); IntPtr.Zero where there is no shell32.</summary>

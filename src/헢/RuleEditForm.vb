@@ -61,45 +61,45 @@ Namespace 헢
                 Exit Sub
             End If
 
-            Dim sms As 이벤트액션정보 = New 이벤트액션정보
-            sms.EventName = Me.txtName.Text.Trim
-            sms.Priority = CInt(Me.cmbPriority.Text)
-            sms.Flags = CStr(Me.cmbFlags.SelectedValue)
-            sms.Active = Me.chkActive.Checked
-            sms.UseConditionContent = Me.chkConditionContent.Checked
-            sms.UseConditionDate = Me.chkConditionDate.Checked
-            sms.UseConditionDevice = Me.chkConditionDevice.Checked
-            sms.UseConditionHours = Me.chkConditionHours.Checked
-            sms.UseConditionSender = Me.chkConditionSender.Checked
-            sms.UseActionCmd = Me.chkActionCMD.Checked
-            sms.UseActionEmail = Me.chkActionEmail.Checked
-            sms.UseActionResponse = Me.chkActionResponse.Checked
-            sms.UseActionSms = Me.chkActionSMS.Checked
-            sms.UseActionUrl = Me.chkActionURL.Checked
-            sms.ConditionDateFrom = Me.dtaCondidionDateFrom.Value
-            sms.ConditionDateTo = Me.dtaConditionDateTo.Value
-            sms.ConditionTimeFrom = Me.dtaConditionTimeFrom.Value
-            sms.ConditionTimeTo = Me.dtaConditionTimeTo.Value
-            sms.ConditionSender = Me.txtConditionSender.Text
-            sms.ConditionDevice = Me.cmbConditionDevice.Text
-            sms.ConditionContent = Me.txtConditionContent.Text
-            sms.ResponseContent = Me.txtResponseContent.Text
-            sms.SmsContent = Me.txtSmsContent.Text
-            sms.SmsDevice = Me.cmbSmsDevice.Text
-            sms.SmsRecipient = Me.txtSmsRecipient.Text
-            sms.EmailContent = Me.txtEmailContent.Text
-            sms.EmailRecipient = Me.txtEmailRecipient.Text
-            sms.EmailSubject = Me.txtEmailSubject.Text
-            sms.Url = Me.txtURL.Text
-            sms.Command = Me.txtCMD.Text
+            Dim rule As 이벤트액션정보 = New 이벤트액션정보
+            rule.EventName = Me.txtName.Text.Trim
+            rule.Priority = CInt(Me.cmbPriority.Text)
+            rule.Flags = CStr(Me.cmbFlags.SelectedValue)
+            rule.Active = Me.chkActive.Checked
+            rule.UseConditionContent = Me.chkConditionContent.Checked
+            rule.UseConditionDate = Me.chkConditionDate.Checked
+            rule.UseConditionDevice = Me.chkConditionDevice.Checked
+            rule.UseConditionHours = Me.chkConditionHours.Checked
+            rule.UseConditionSender = Me.chkConditionSender.Checked
+            rule.UseActionCmd = Me.chkActionCMD.Checked
+            rule.UseActionEmail = Me.chkActionEmail.Checked
+            rule.UseActionResponse = Me.chkActionResponse.Checked
+            rule.UseActionSms = Me.chkActionSMS.Checked
+            rule.UseActionUrl = Me.chkActionURL.Checked
+            rule.ConditionDateFrom = Me.dtaCondidionDateFrom.Value
+            rule.ConditionDateTo = Me.dtaConditionDateTo.Value
+            rule.ConditionTimeFrom = Me.dtaConditionTimeFrom.Value
+            rule.ConditionTimeTo = Me.dtaConditionTimeTo.Value
+            rule.ConditionSender = Me.txtConditionSender.Text
+            rule.ConditionDevice = Me.cmbConditionDevice.Text
+            rule.ConditionContent = Me.txtConditionContent.Text
+            rule.ResponseContent = Me.txtResponseContent.Text
+            rule.SmsContent = Me.txtSmsContent.Text
+            rule.SmsDevice = Me.cmbSmsDevice.Text
+            rule.SmsRecipient = Me.txtSmsRecipient.Text
+            rule.EmailContent = Me.txtEmailContent.Text
+            rule.EmailRecipient = Me.txtEmailRecipient.Text
+            rule.EmailSubject = Me.txtEmailSubject.Text
+            rule.Url = Me.txtURL.Text
+            rule.Command = Me.txtCMD.Text
             ' If the insert fails, the form stays open and the entered values are kept.
             If IsEdit = False Then
-                If sms.Insert() = False Then
+                If rule.Insert() = False Then
                     MsgBox("이벤트 추가에 실패하였습니다", MsgBoxStyle.Exclamation)
                     Exit Sub
                 End If
             Else
-                sms.Update(EditId)
+                rule.Update(EditId)
             End If
             Me.Close()
         End Sub

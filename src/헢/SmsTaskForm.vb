@@ -7,25 +7,25 @@ Public Class SmsTaskForm
             cbDevice.Items.Add(device.Key)
         Next
 
-        Dim sender_id As New CampaignSender()
-        sender_id.Load(Me.Id)
+        Dim task As New CampaignSender()
+        task.Load(Me.Id)
 
-        txtTaskName.Text = sender_id.Name
-        lblMessagesCount.Text = sender_id.MessagesCount
-        lblMessagesSent.Text = sender_id.SentMessagesCount
-        lblErrors.Text = sender_id.Errors
-        lblCreationDate.Text = sender_id.CreationDate
-        lblLastupdateDate.Text = sender_id.UpdateDate
+        txtTaskName.Text = task.Name
+        lblMessagesCount.Text = task.MessagesCount
+        lblMessagesSent.Text = task.SentMessagesCount
+        lblErrors.Text = task.Errors
+        lblCreationDate.Text = task.CreationDate
+        lblLastupdateDate.Text = task.UpdateDate
         ' DEFAULT_DATE means the campaign has not finished.
-        lblFinishedDate.Text = If(sender_id.FinishedDate = CampaignSender.DEFAULT_DATE, Language.NOT_AVAILABLE, sender_id.FinishedDate)
-        txtNotificationEmail.Text = sender_id.Alerts_Email
+        lblFinishedDate.Text = If(task.FinishedDate = CampaignSender.DEFAULT_DATE, Language.NOT_AVAILABLE, task.FinishedDate)
+        txtNotificationEmail.Text = task.Alerts_Email
 
-        chkEventFinished.Checked = sender_id.Alerts_Finished
-        chkEventErrors.Checked = sender_id.Alerts_Errors
+        chkEventFinished.Checked = task.Alerts_Finished
+        chkEventErrors.Checked = task.Alerts_Errors
 
         Dim statusLabel As String = Language.NO_EVENT_DEFINED
         Dim statusLabelColor As Color
-        Select Case sender_id.Status
+        Select Case task.Status
             Case CampaignSender.States.Ready
                 statusLabelColor = Color.Gray
                 statusLabel = Language.STATUS_READY
@@ -65,7 +65,7 @@ Public Class SmsTaskForm
     ''' </summary>
     Public Property Id As Integer = 0
 
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles chkDontSendUntil.CheckedChanged
+    Private Sub chkDontSendUntil_CheckedChanged(sender As Object, e As EventArgs) Handles chkDontSendUntil.CheckedChanged
         dateUntil.Enabled = chkDontSendUntil.Checked
         timeUntil.Enabled = chkDontSendUntil.Checked
         ' Throttling shifts the delayed start time, so it can only be turned on together with the
@@ -73,12 +73,12 @@ Public Class SmsTaskForm
         chkDelay.Enabled = chkDontSendUntil.Checked
     End Sub
 
-    Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs) Handles chkDelay.CheckedChanged
+    Private Sub chkDelay_CheckedChanged(sender As Object, e As EventArgs) Handles chkDelay.CheckedChanged
         txtDelayAmount.Enabled = chkDelay.Checked
         txtDelayTime.Enabled = chkDelay.Checked
     End Sub
 
-    Private Sub checkboxSendByDevice_CheckedChanged(sender As Object, e As EventArgs) Handles chkChangeMessagesSettings.CheckedChanged
+    Private Sub chkChangeMessagesSettings_CheckedChanged(sender As Object, e As EventArgs) Handles chkChangeMessagesSettings.CheckedChanged
         Label17.Enabled = chkChangeMessagesSettings.Checked
         chkDeliveryReport.Enabled = chkChangeMessagesSettings.Checked
         chkDontSendUntil.Enabled = chkChangeMessagesSettings.Checked
@@ -88,13 +88,13 @@ Public Class SmsTaskForm
 
     Private Sub SaveChanges_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave.Click
 
-        Dim sender_id As New CampaignSender()
-        sender_id.Load(Me.Id)
+        Dim task As New CampaignSender()
+        task.Load(Me.Id)
 
-        sender_id.Name = txtTaskName.Text
-        sender_id.Alerts_Email = txtNotificationEmail.Text
-        sender_id.Alerts_Errors = chkEventErrors.Checked
-        sender_id.Alerts_Finished = chkEventFinished.Checked
+        task.Name = txtTaskName.Text
+        task.Alerts_Email = txtNotificationEmail.Text
+        task.Alerts_Errors = chkEventErrors.Checked
+        task.Alerts_Finished = chkEventFinished.Checked
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -127,7 +127,7 @@ Public Class SmsTaskForm
                 End If
                 ' Every message of the campaign is reset to Pending, or to Canceled if the
                 ' campaign is canceled.
-                message.Status = If(sender_id.Status = CampaignSender.States.Canceled, Common.SmsMessage.States.Canceled, Common.SmsMessage.States.Pending)
+                message.Status = If(task.Status = CampaignSender.States.Canceled, Common.SmsMessage.States.Canceled, Common.SmsMessage.States.Pending)
                 message.Save(recipient_id)
                 messagesSent += 1
                 If chkDelay.Checked Then
@@ -144,7 +144,7 @@ Public Class SmsTaskForm
         Me.Cursor = Cursors.Default
 
         ' Messages are already saved at this point, so a failed campaign save does not undo them.
-        If sender_id.Save(Me.Id) Then
+        If task.Save(Me.Id) Then
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         Else

@@ -4,16 +4,16 @@ Imports System.Text.RegularExpressions
 Namespace PriteTo
 Public Class EmailValidator
     Private invalid As Boolean = False
-    Public Function IsValidEmail([string] As String) As Boolean
+    Public Function IsValidEmail(address As String) As Boolean
         ' DomainMapper sets this flag during Replace, so it must be cleared on every call.
         Me.invalid = False
-        If String.IsNullOrEmpty([string]) Then
+        If String.IsNullOrEmpty(address) Then
             Return False
         End If
         Try
             ' The domain part is converted to its IDN ASCII form before the pattern check; a
             ' timeout counts as invalid.
-            [string] = Regex.Replace([string], App.ResourceStrings.DomainPattern(), AddressOf DomainMapper, RegexOptions.None, TimeSpan.FromMilliseconds(200))
+            address = Regex.Replace(address, App.ResourceStrings.DomainPattern(), AddressOf DomainMapper, RegexOptions.None, TimeSpan.FromMilliseconds(200))
         Catch ex As RegexMatchTimeoutException
             Return False
         End Try
@@ -21,7 +21,7 @@ Public Class EmailValidator
             Return False
         End If
         Try
-            Return Regex.IsMatch([string], App.ResourceStrings.EmailPattern(), RegexOptions.IgnoreCase, TimeSpan.FromMilliseconds(250))
+            Return Regex.IsMatch(address, App.ResourceStrings.EmailPattern(), RegexOptions.IgnoreCase, TimeSpan.FromMilliseconds(250))
         Catch ex As RegexMatchTimeoutException
             Return False
         End Try
